@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Builds everything (native stand-ins in stubs/ included) and runs every test project under Xvfb.
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+for s in stubs/*/build.sh; do bash "$s"; done
+dotnet build All.sln -nologo -v q
+rc=0
+for t in tests/*/*.csproj tests/*/*.vbproj; do
+  [ -f "$t" ] || continue
+  xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1
+done
+exit $rc
