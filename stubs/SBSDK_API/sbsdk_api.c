@@ -508,15 +508,20 @@ int SendCmd(int nDataLen, const char *lpData)
 
 int SendFileA(const char *pFileName)
 {
-	static char buf[1 << 16];
+	long n = file_size(pFileName);
+	char *buf;
 	FILE *f;
-	long n;
 	NEED_PORT(0);
-	if (!(f = fopen(pFileName, "rb")))
+	if (n < 0 || !(f = fopen(pFileName, "rb")))
 		return 0;
-	n = fread(buf, 1, sizeof buf, f);
+	if (!(buf = malloc(n + 1))) {
+		fclose(f);
+		return 0;
+	}
+	n = fread(buf, 1, n, f);
 	fclose(f);
 	out_bytes("SendFileA", buf, n);
+	free(buf);
 	return n;
 }
 
