@@ -1053,14 +1053,14 @@ namespace TalmeTix
 			try
 			{
 				srcFile.Seek(0, System.IO.SeekOrigin.Begin);
-				srcFile.Read(font.mark, 0, 10); // Mark "CALVERIO FONT".
+				srcFile.Read(font.mark, 0, 10); // Mark "CALVERIO", NUL padded to 10 bytes.
 
 				// NUL padding is stripped before the comparison, so the mark may be shorter than
 				// its 10 bytes.
 				comparer = ByteArrayToString(font.mark, 0, font.mark.Length);
 				comparer = comparer.Replace("\0", "");
 
-				if (comparer != "CALVERIO FONT")
+				if (comparer != "CALVERIO")
 				{
 					srcFile.Close();
 					srcFile = null;
@@ -1312,7 +1312,7 @@ namespace TalmeTix
 				}
 			}
 
-			if (tsbMain.Maximum > 0)
+			if (BootInfo.btyLoad.Count > 0)
 			{
 				this.tsbMain.Value = 0;
 				this.tsbMain.Maximum = BootInfo.btyLoad.Count;
@@ -1367,6 +1367,7 @@ namespace TalmeTix
 			// Check File.
 			if ((BootInfo.FullName == "") || (System.IO.File.Exists(BootInfo.FullName) == false))
 			{
+				BootInfo.Repeat = false;
 				bgwMain.ReportProgress(BL_INVALID_PATH, "Invalid File Path!!");
 				return;
 			}
@@ -1386,6 +1387,7 @@ namespace TalmeTix
 
 				if (ret != 0)
 				{
+					BootInfo.Repeat = false;
 					bgwMain.ReportProgress(BL_PORT_FAILED, "Port Open Failed[" + ret.ToString() + "] !!");
 					return;
 				}
@@ -1401,6 +1403,7 @@ namespace TalmeTix
 
 				if (Comm.PortOpen() == false)
 				{
+					BootInfo.Repeat = false;
 					bgwMain.ReportProgress(BL_PORT_FAILED, "Port Open Failed!!");
 					return;
 				}
