@@ -145,6 +145,7 @@ def main():
     def stop(*_):
         for pr in procs:
             pr.terminate()
+            pr.wait()
         if entry:
             shutil.rmtree(entry, ignore_errors=True)
         shutil.rmtree(tmp, ignore_errors=True)
