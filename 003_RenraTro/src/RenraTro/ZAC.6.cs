@@ -4,7 +4,7 @@ using System.IO;
 
 namespace RenraTro
 {
-    public class ZAC
+    public partial class ZAC
     {
         /// <summary>
         /// Has 31 members, matching the 31 PROMPT entries allocated in STARTUP.Initialize. Adding a

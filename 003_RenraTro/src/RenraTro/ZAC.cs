@@ -2,7 +2,7 @@ using System;
 using System.IO;
 using System.Data;
 using System.Text;
-using System.Data.OleDb;
+using Mono.Data.Sqlite;
 using RenraTro.Properties;
 using System.Collections.Generic;
 
@@ -30,8 +30,8 @@ namespace RenraTro
 
         #region Private Member
         //[== Database ==]
-        private OleDbConnection cnn;
-        private OleDbDataReader dbReader;
+        private SqliteConnection cnn;
+        private SqliteDataReader dbReader;
         #endregion
 
         #region Construction / Destruction
@@ -228,7 +228,7 @@ namespace RenraTro
             {
                 // Any exception while creating or opening is swallowed, so a failed open surfaces
                 // only when a command runs.
-                cnn = new OleDbConnection("provider=microsoft.jet.oledb.4.0;data source=" + fn);
+                cnn = new SqliteConnection("Data Source=" + fn + ";FailIfMissing=True");
                 cnn.Open();
             }
             catch(Exception) { }
@@ -254,25 +254,23 @@ namespace RenraTro
         private bool AddData_ToZAC(string fn, List<ZAC_PACKAGE> rawdata)
         {
             bool retVal = false;
-            OleDbCommand cmd;
+            SqliteCommand cmd;
 
             //Inital DB connect
             dbinit(fn);
 
             for (int i = 0; i < rawdata.Count; i++)
             {
-                //Initial OleDB Command
-                cmd = new OleDbCommand();
+                //Initial DB Command
+                cmd = new SqliteCommand();
                 cmd.Connection = cnn;                
                 cmd.CommandType = CommandType.Text;
-                // Jet's OLE DB provider binds parameters by position, not by name, so they must be
-                // added in the order their placeholders appear: Content first, then Name.
                 cmd.CommandText = "UPDATE ZAC SET Content = @btyContent WHERE Name = @strName;";
-                //Replace system data type into OleDB data type   
-                cmd.Parameters.Add("@btyContent", OleDbType.Binary).Value = rawdata[i].data;
+                //Replace system data type into DB data type   
+                cmd.Parameters.Add("@btyContent", DbType.Binary).Value = rawdata[i].data;
                 // A null name is sent as DBNull, and "Name = NULL" matches no row, so such a
                 // package is never written.
-                cmd.Parameters.Add("@strName", OleDbType.VarWChar).Value = (object)rawdata[i].name ?? DBNull.Value;
+                cmd.Parameters.Add("@strName", DbType.String).Value = (object)rawdata[i].name ?? DBNull.Value;
 
                 cmd.ExecuteNonQuery();
 
@@ -287,15 +285,15 @@ namespace RenraTro
         private bool QueryData_ToZAC(string fn, ref List<ZAC_PACKAGE> rawdata)
         {
             bool retVal = true;
-            OleDbCommand cmd;
+            SqliteCommand cmd;
 
             //Clear outside variables
             rawdata.Clear();
 
             //Inital DB connect
             dbinit(fn);
-            //Initial OleDB Command
-            cmd = new OleDbCommand();
+            //Initial DB Command
+            cmd = new SqliteCommand();
             cmd.Connection = cnn;
             cmd.CommandType = CommandType.Text;
             cmd.CommandText = "SELECT * FROM ZAC;";                        
