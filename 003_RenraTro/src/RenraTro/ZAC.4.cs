@@ -355,7 +355,7 @@ namespace RenraTro
             Change_Bit(ref b_content, 5, 4, zacFile.barcode.code39.FullCode39_Enable);
             Change_Bit(ref b_content, 5, 5, zacFile.barcode.code39.ITPRConversion);
             Change_Bit(ref b_content, 5, 6, zacFile.barcode.code39.ITPR_TransmitAChar);
-            Change_Bit(ref b_content, 5, 7, zacFile.barcode.code39.CheckDigitVerification);
+            Change_Bit(ref b_content, 5, 7, zacFile.barcode.code39.ConcatenationEnable);
 
             // Min and max lengths are narrowed to one byte, so a value of 300 would be written as
             // 44.
@@ -442,9 +442,10 @@ namespace RenraTro
             Change_Bit(ref b_content, 42, 4, zacFile.barcode.code11.CheckDigitVerification);
 
             // OneTwoCheckDigit lands at bits 2 and 3 of byte 42, so a value of 1 becomes 0x04 and
-            // 2 becomes 0x08. It is OR-ed in after bits 0, 1 and 4 are set, and the template's
-            // bits 2 and 3 are not cleared first.
+            // 2 becomes 0x08. It is OR-ed in after bits 0, 1 and 4 are set, once the template's
+            // bits 2 and 3 are cleared.
             b_newSetting[0] = (byte)(zacFile.barcode.code11.OneTwoCheckDigit << 2);
+            b_content[42] &= 0xf3;
             b_content[42] |= b_newSetting[0];
             b_content[43] = (byte)zacFile.barcode.code11.Min;
             b_content[44] = (byte)zacFile.barcode.code11.Max;

@@ -272,10 +272,10 @@ namespace RenraTro
             // A zero-filled 21-byte line is appended, so list 29 always ends with eight entries.
             ZAxC.startup.prompt[29].data.Add(new byte[21]);
             // The cursor prompts exist only in packages of at least 30400 bytes. Their three
-            // 16-byte lines are read from 30287, 30303 and 30319.
+            // 16-byte lines are read from 30271, 30287 and 30303.
             if (package.Length >= 30400)
             {
-                Seek = 30271;
+                Seek = 30255;
                 ZAxC.startup.prompt[30].data.Add(GetFragmentArray(package, Seek += 16, 16));
                 ZAxC.startup.prompt[30].data.Add(GetFragmentArray(package, Seek += 16, 16));
                 ZAxC.startup.prompt[30].data.Add(GetFragmentArray(package, Seek += 16, 16));
@@ -302,11 +302,11 @@ namespace RenraTro
             ZAxC.initial.Backlight_Idle = (byte)(package[18592] - 48);
             ZAxC.initial.Warning_Beep = (byte)(package[18701] - 1);
             ZAxC.initial.Good_Read = (byte)(package[18700] - 1);
-            // Upload and download interfaces are both taken from byte 18567. The dial numbers are
-            // not read from the package and start as 20 zero bytes.
+            // The upload interface is byte 18567 and the download interface byte 18589. The dial
+            // numbers are not read from the package and start as 20 zero bytes.
             ZAxC.initial.Upload_Interface = (byte)(package[18567] - 1);
             ZAxC.initial.Upload_DialNumber = new byte[20];
-            ZAxC.initial.Download_Interface = (byte)(package[18567] - 1);
+            ZAxC.initial.Download_Interface = (byte)(package[18589] - 1);
             ZAxC.initial.Download_DialNumber = new byte[20];
             ZAxC.initial.Baudrate = (byte)(package[18590] - 1);
             ZAxC.initial.Modem_Speed = (byte)(package[18677] - 1);
@@ -428,7 +428,7 @@ namespace RenraTro
             ZAxC.symbology.Inter25.Min = package[Seek + 15];
             ZAxC.symbology.Matrix25.Enable = (byte)(Try_Bit(package[Seek], 2) ? 1 : 0);
             ZAxC.symbology.Matrix25.VCD = (byte)(Try_Bit(package[Seek + 6], 5) ? 1 : 0);
-            ZAxC.symbology.Matrix25.TCD = (byte)(Try_Bit(package[Seek + 6], 5) ? 1 : 0);
+            ZAxC.symbology.Matrix25.TCD = (byte)(Try_Bit(package[Seek + 6], 4) ? 1 : 0);
             ZAxC.symbology.Matrix25.STSP = package[Seek + 7];
             // The Matrix25 start/stop setting is the top two bits of byte 7. For example, 0xC0
             // gives 3.
@@ -452,7 +452,7 @@ namespace RenraTro
             0x00,
             0x04
             };
-            ZAxC.symbology.Codabar.STSP = (byte)(Try_Bit(package[Seek], 1) ? 1 : 0);
+            ZAxC.symbology.Codabar.Enable = (byte)(Try_Bit(package[Seek], 1) ? 1 : 0);
             ZAxC.symbology.Codabar.STSP = package[Seek + 7];
             ZAxC.symbology.Codabar.STSP = (byte)(ZAxC.symbology.Codabar.STSP & 0x38);
             ZAxC.symbology.Codabar.STSP = (byte)(ZAxC.symbology.Codabar.STSP >> 0x3);
@@ -609,9 +609,9 @@ namespace RenraTro
                 ZAxC.barcode.industry25.CheckDigitVerification = Try_Bit(package[Seek + 0x20], 0x7);
                 ZAxC.barcode.industry25.Min = package[Seek + 0x21];
                 ZAxC.barcode.industry25.Max = package[Seek + 0x22];
-                ZAxC.barcode.rss14.Enable = Try_Bit(package[Seek + 0x24], 0x0);
-                ZAxC.barcode.rss14.Limited_Enable = Try_Bit(package[Seek + 0x24], 0x1);
-                ZAxC.barcode.rss14.Expanded_Enable = Try_Bit(package[Seek + 0x24], 0x2);
+                ZAxC.barcode.rss14.Enable = Try_Bit(package[Seek + 0x23], 0x0);
+                ZAxC.barcode.rss14.Limited_Enable = Try_Bit(package[Seek + 0x23], 0x1);
+                ZAxC.barcode.rss14.Expanded_Enable = Try_Bit(package[Seek + 0x23], 0x2);
                 ZAxC.barcode.rss14.RSS14E_Min = package[Seek + 0x25];
                 ZAxC.barcode.rss14.RSS14E_Max = package[Seek + 0x26];
                 ZAxC.barcode.code11.Enable = Try_Bit(package[Seek + 0x2A], 0x0);
@@ -620,9 +620,9 @@ namespace RenraTro
                 ZAxC.barcode.code11.OneTwoCheckDigit = (byte)((package[Seek + 0x2A] & 0xC) >> 0x2);
                 ZAxC.barcode.code11.Min = package[Seek + 0x2B];
                 ZAxC.barcode.code11.Max = package[Seek + 0x2C];
-                ZAxC.barcode.matrix25.Enable = Try_Bit(package[Seek + 0x2E], 0x0);
-                ZAxC.barcode.matrix25.SendCheckDigit = Try_Bit(package[Seek + 0x2E], 0x6);
-                ZAxC.barcode.matrix25.CheckDigitVerification = Try_Bit(package[Seek + 0x2E], 0x7);
+                ZAxC.barcode.matrix25.Enable = Try_Bit(package[Seek + 0x2D], 0x0);
+                ZAxC.barcode.matrix25.SendCheckDigit = Try_Bit(package[Seek + 0x2D], 0x6);
+                ZAxC.barcode.matrix25.CheckDigitVerification = Try_Bit(package[Seek + 0x2D], 0x7);
                 ZAxC.barcode.matrix25.Min = package[Seek + 0x2E];
                 ZAxC.barcode.matrix25.Max = package[Seek + 0x2F];
                 ZAxC.barcode.telepen.Enable = Try_Bit(package[Seek + 0x30], 0x0);
