@@ -616,6 +616,7 @@ namespace RenraTro
                 ZAxC.barcode.rss14.RSS14E_Max = package[Seek + 0x26];
                 ZAxC.barcode.code11.Enable = Try_Bit(package[Seek + 0x2A], 0x0);
                 ZAxC.barcode.code11.SendCheckDigit = Try_Bit(package[Seek + 0x2A], 0x1);
+                ZAxC.barcode.code11.CheckDigitVerification = Try_Bit(package[Seek + 0x2A], 0x4);
                 // Bits 2 and 3 select the Code 11 check-digit count, from 0 to 3.
                 ZAxC.barcode.code11.OneTwoCheckDigit = (byte)((package[Seek + 0x2A] & 0xC) >> 0x2);
                 ZAxC.barcode.code11.Min = package[Seek + 0x2B];
