@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-for s in stubs/*/build.sh; do bash "$s"; done
+for s in stubs/*/build.sh; do [ -f "$s" ] && bash "$s"; done
 dotnet build All.slnx -nologo -v q
 rc=0
 for t in tests/*/*.csproj tests/*/*.vbproj; do
