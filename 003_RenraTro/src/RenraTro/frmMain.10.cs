@@ -1,6 +1,4 @@
-using Language;
 using Microsoft.VisualBasic;
-using ZAC;
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -10,11 +8,6 @@ namespace RenraTro
 {
   public partial class frmMain : Form
   {
-    /// <summary>
-    /// Every handler below reads and writes the design through this shared object, indexed as
-    /// form[idxForm].item[idxFormItem].
-    /// </summary>
-    public static ZACFile zacFile = default(ZACFile);
     public static string title = "";
     public static string Company = "";
     public static string Contact = "";
@@ -22,9 +15,8 @@ namespace RenraTro
     public static string Website = "";
     public static string Copyright = "";
     public static bool ZAC_SaveFile = true;
-    public static List<_LangInfo> lang = new List<_LangInfo>();
+    public static List<Language._LangInfo> lang = new List<Language._LangInfo>();
     public static List<string> langArray = new List<string>();
-    private static string matchStr = "";
 
     /// <summary>
     /// Finds which column was clicked from the click's X position, then lays the matching editor

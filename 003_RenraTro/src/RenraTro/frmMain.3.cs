@@ -155,11 +155,6 @@ namespace RenraTro
         #endregion
         #region Language
 
-        private ComboBox cbxLanguage;
-
-        private string m_lang = "";
-        public static List<Language._LangInfo> lang;
-
         /// <summary>
         /// Disables the control while its strings are replaced, then re-enables and shows it.
         /// </summary>

@@ -6,10 +6,6 @@
     using System.Net.Sockets;
 	using System.Windows.Forms;
 	
-	using RenraTro.File_Formats;
-	using RenraTro.Calverio_Barcode_Scanner_Class;
-	using RenraTro.Calverio_Barcode_Scanner_Command;
-	
 #endregion
 
 namespace RenraTro
