@@ -2710,7 +2710,7 @@ namespace RenraTro
             // txtFn_Form0
             // 
             this.txtFn_Form0.Location = new System.Drawing.Point(140, 44);
-            this.txtFn_Form0.MaxLength = 12;
+            this.txtFn_Form0.MaxLength = 16;
             this.txtFn_Form0.Name = "txtFn_Form0";
             this.txtFn_Form0.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form0.TabIndex = 112;
@@ -2728,7 +2728,7 @@ namespace RenraTro
             // txtFn_Form1
             // 
             this.txtFn_Form1.Location = new System.Drawing.Point(140, 74);
-            this.txtFn_Form1.MaxLength = 12;
+            this.txtFn_Form1.MaxLength = 16;
             this.txtFn_Form1.Name = "txtFn_Form1";
             this.txtFn_Form1.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form1.TabIndex = 114;
@@ -2746,7 +2746,7 @@ namespace RenraTro
             // txtFn_Form2
             // 
             this.txtFn_Form2.Location = new System.Drawing.Point(140, 104);
-            this.txtFn_Form2.MaxLength = 12;
+            this.txtFn_Form2.MaxLength = 16;
             this.txtFn_Form2.Name = "txtFn_Form2";
             this.txtFn_Form2.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form2.TabIndex = 116;
@@ -2764,7 +2764,7 @@ namespace RenraTro
             // txtFn_Form3
             // 
             this.txtFn_Form3.Location = new System.Drawing.Point(140, 134);
-            this.txtFn_Form3.MaxLength = 12;
+            this.txtFn_Form3.MaxLength = 16;
             this.txtFn_Form3.Name = "txtFn_Form3";
             this.txtFn_Form3.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form3.TabIndex = 118;
@@ -2782,7 +2782,7 @@ namespace RenraTro
             // txtFn_Form4
             // 
             this.txtFn_Form4.Location = new System.Drawing.Point(140, 164);
-            this.txtFn_Form4.MaxLength = 12;
+            this.txtFn_Form4.MaxLength = 16;
             this.txtFn_Form4.Name = "txtFn_Form4";
             this.txtFn_Form4.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form4.TabIndex = 120;
@@ -2800,7 +2800,7 @@ namespace RenraTro
             // txtFn_Form5
             // 
             this.txtFn_Form5.Location = new System.Drawing.Point(140, 194);
-            this.txtFn_Form5.MaxLength = 12;
+            this.txtFn_Form5.MaxLength = 16;
             this.txtFn_Form5.Name = "txtFn_Form5";
             this.txtFn_Form5.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form5.TabIndex = 122;
@@ -2818,7 +2818,7 @@ namespace RenraTro
             // txtFn_Form6
             // 
             this.txtFn_Form6.Location = new System.Drawing.Point(140, 224);
-            this.txtFn_Form6.MaxLength = 12;
+            this.txtFn_Form6.MaxLength = 16;
             this.txtFn_Form6.Name = "txtFn_Form6";
             this.txtFn_Form6.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form6.TabIndex = 124;
@@ -2836,7 +2836,7 @@ namespace RenraTro
             // txtFn_Form7
             // 
             this.txtFn_Form7.Location = new System.Drawing.Point(140, 254);
-            this.txtFn_Form7.MaxLength = 12;
+            this.txtFn_Form7.MaxLength = 16;
             this.txtFn_Form7.Name = "txtFn_Form7";
             this.txtFn_Form7.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form7.TabIndex = 126;
@@ -2854,7 +2854,7 @@ namespace RenraTro
             // txtFn_Form8
             // 
             this.txtFn_Form8.Location = new System.Drawing.Point(140, 284);
-            this.txtFn_Form8.MaxLength = 12;
+            this.txtFn_Form8.MaxLength = 16;
             this.txtFn_Form8.Name = "txtFn_Form8";
             this.txtFn_Form8.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form8.TabIndex = 128;
@@ -2872,7 +2872,7 @@ namespace RenraTro
             // txtFn_Form9
             // 
             this.txtFn_Form9.Location = new System.Drawing.Point(140, 314);
-            this.txtFn_Form9.MaxLength = 12;
+            this.txtFn_Form9.MaxLength = 16;
             this.txtFn_Form9.Name = "txtFn_Form9";
             this.txtFn_Form9.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form9.TabIndex = 130;
