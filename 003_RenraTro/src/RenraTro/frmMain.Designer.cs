@@ -2360,8 +2360,8 @@ namespace RenraTro
             this.lblSecurity_Pwd_1.Name = "lblSecurity_Pwd_1";
             this.lblSecurity_Pwd_1.Size = new System.Drawing.Size(400, 16);
             this.lblSecurity_Pwd_1.TabIndex = 80;
-            this.lblSecurity_Pwd_1.Tag = "( up to 10 digits )";
-            this.lblSecurity_Pwd_1.Text = "( up to 10 digits )";
+            this.lblSecurity_Pwd_1.Tag = "( 10 characters at most )";
+            this.lblSecurity_Pwd_1.Text = "( 10 characters at most )";
             // 
             // lblSecurity_Pwd_2
             // 
@@ -2693,8 +2693,8 @@ namespace RenraTro
             this.chkFn_SaveCollect.Name = "chkFn_SaveCollect";
             this.chkFn_SaveCollect.Size = new System.Drawing.Size(500, 20);
             this.chkFn_SaveCollect.TabIndex = 110;
-            this.chkFn_SaveCollect.Tag = "Save the collected data of each form in its own file";
-            this.chkFn_SaveCollect.Text = "Save the collected data of each form in its own file";
+            this.chkFn_SaveCollect.Tag = "Save Collected Data";
+            this.chkFn_SaveCollect.Text = "Save Collected Data";
             this.chkFn_SaveCollect.UseVisualStyleBackColor = true;
             // 
             // chkFn_Form0
