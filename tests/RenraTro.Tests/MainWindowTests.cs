@@ -23,6 +23,7 @@ namespace RenraTro.Tests
         /// <summary>Answers for the next modal windows: a button text for a message box, or an action for a dialog.</summary>
         readonly Queue<object> answers = new Queue<object>();
         readonly List<string> dialogs = new List<string>();
+        readonly Dictionary<Form, object> handled = new Dictionary<Form, object>();
         readonly Timer timer = new Timer();
 
         public MainWindowTests()
@@ -49,21 +50,29 @@ namespace RenraTro.Tests
             foreach (Form form in new List<Form>(FormsOpen()))
             {
                 if (form == f || !form.Visible || !form.Modal) continue;
-                object answer = answers.Count > 0 ? answers.Dequeue() : null;
                 FieldInfo text = form.GetType().GetField("msgbox_text", BF);
-                if (text != null)
+                object answer;
+                if (!handled.TryGetValue(form, out answer))
                 {
-                    messages.Add((string)text.GetValue(form));
+                    // Counted when first seen, answered from the next tick on, once it has loaded.
+                    handled[form] = answers.Count > 0 ? answers.Dequeue() : null;
+                    if (text != null)
+                        messages.Add((string)text.GetValue(form));
+                    else
+                        dialogs.Add(form.GetType().Name);
+                }
+                else if (text != null)
+                {
                     foreach (Control c in form.Controls)
                         if (c is Button && c.Text == (string)(answer ?? "OK"))
                             Click(c);
                 }
                 else
                 {
-                    dialogs.Add(form.GetType().Name);
+                    handled[form] = null;
                     if (answer is Action<Form>) ((Action<Form>)answer)(form);
+                    if (form.Visible) form.Close();
                 }
-                if (form.Visible) form.Close();
             }
         }
 
@@ -202,7 +211,7 @@ namespace RenraTro.Tests
             answers.Enqueue("No");
             Ctl<ToolStripMenuItem>("tsmFile_New").PerformClick();
             Assert.True(frmMain.ZAC_SaveFile);
-            Assert.Equal(2, messages.Count);
+            Assert.Equal(3, messages.Count);
         }
 
         [Fact]
@@ -294,7 +303,8 @@ namespace RenraTro.Tests
             Ctl<CheckBox>("chkLC128_3").Checked = false;
             Assert.False(Z.barcode.code128.CheckDigitEnable);
             Ctl<ComboBox>("cbxLCodabar_STSP").SelectedIndex = 2;
-            Ctl<ComboBox>("cbxLMSI_1").SelectedIndex = 3;
+            Ctl<ComboBox>("cbxLMSI_1").SelectedIndex = 4;
+            Ctl<CheckBox>("chkLC11_2").Checked = true;
             Ctl<ComboBox>("cbxLC11_nCheck").SelectedIndex = 1;
             Ctl<ComboBox>("cbxTelepen_Mode").SelectedIndex = 1;
             Ctl<TextBox>("txtLaser_Preambe").Text = "PRE";
@@ -302,7 +312,7 @@ namespace RenraTro.Tests
             Assert.Equal("Set Pre/Postamble completed !!", messages[0]);
             Assert.Equal(40, Z.barcode.code39.Max);
             Assert.Equal(8, Z.barcode.codabar.STSP);
-            Assert.Equal(131, Z.barcode.msi.MSI_Flag);
+            Assert.Equal(203, Z.barcode.msi.MSI_Flag);
 
             SaveNewOpen();
             Page("201");
@@ -310,7 +320,7 @@ namespace RenraTro.Tests
             Assert.Equal("40", Ctl<ComboBox>("cbxC39_Max").Text);
             Assert.False(Ctl<CheckBox>("chkLC128_3").Checked);
             Assert.Equal(2, Ctl<ComboBox>("cbxLCodabar_STSP").SelectedIndex);
-            Assert.Equal(3, Ctl<ComboBox>("cbxLMSI_1").SelectedIndex);
+            Assert.Equal(4, Ctl<ComboBox>("cbxLMSI_1").SelectedIndex);
             Assert.Equal(1, Ctl<ComboBox>("cbxLC11_nCheck").SelectedIndex);
             Assert.Equal(1, Ctl<ComboBox>("cbxTelepen_Mode").SelectedIndex);
             Assert.Equal("PRE", Ctl<TextBox>("txtLaser_Preambe").Text);
