@@ -93,7 +93,8 @@ namespace ExcelLibrary.SpreadSheet
                         excelApp.Quit();
                         // Releasing the COM object and collecting lets the Excel process exit
                         // after Quit.
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
+                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
                         wBook = null;
                         wSheet = null;
                         excelApp = null;
@@ -216,7 +217,8 @@ namespace ExcelLibrary.SpreadSheet
                         //自動關閉 Excel 介面
                         wBook.Close(false, Type.Missing, Type.Missing);
                         excelApp.Quit();
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
+                        if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
+                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
                         wBook = null;
                         wSheet = null;
                         excelApp = null;
