@@ -232,11 +232,13 @@ namespace RenraTro
             // 
             // colFieldName
             // 
+            this.colFieldName.Tag = "Field Name";
             this.colFieldName.Text = "Field Name";
             this.colFieldName.Width = 160;
             // 
             // colFieldLength
             // 
+            this.colFieldLength.Tag = "Length";
             this.colFieldLength.Text = "Length";
             this.colFieldLength.Width = 80;
             // 
