@@ -18,6 +18,8 @@ namespace RenraTro
             Modem_Connection, Phone_Number_Error_Message, Data_Error_Message, Data_Matched_Message, Download_Lookup_Error_Message, 
             Others, Cursor_Mode
         };
+        // The customer project a build is for (frmMain.proj_alias).
+        public enum PROJ_NAME { CALVERIO, PRIRIRO };
         //ZAC File structure
         public struct PROMPT
         {
@@ -530,6 +532,7 @@ namespace RenraTro
 
             public byte cdv;
             public byte auto_enter;
+            public byte show_time_on_display;
 
             /// <summary>
             /// Buffers are allocated only when missing: a 21-byte prompt, 10 bytes each for initial

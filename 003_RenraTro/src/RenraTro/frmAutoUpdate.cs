@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.Drawing;
 using System.Threading;
 using System.Windows.Forms;
@@ -20,9 +21,10 @@ namespace RenraTro
         private string FileName = "Update.set";
         private string DirName = "C:\\Calverio_Update\\";
         // class download file
-        private string hostIP = "ftp://updates.example/fw/software/";
-        private string userName = "AutoUpdate";
-        private string Password = "<ftp-password>";
+        // The program's settings UpdateHost, UpdateUser and UpdatePassword (RenraTro.exe.config) override these.
+        private string hostIP = ConfigurationManager.AppSettings["UpdateHost"] ?? "ftp://updates.example/fw/software/";
+        private string userName = ConfigurationManager.AppSettings["UpdateUser"] ?? "AutoUpdate";
+        private string Password = ConfigurationManager.AppSettings["UpdatePassword"] ?? "<ftp-password>";
         private string infoPath = "Information.txt";
         // class connect
         private AutoUpdate.Udpate ftp = new AutoUpdate.Udpate();
