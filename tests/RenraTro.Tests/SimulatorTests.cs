@@ -27,7 +27,7 @@ namespace RenraTro.Tests
                 {
                     if (f.GetType().Name != "MessageBoxForm") continue;
                     Text += (string)f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(f) + "\n";
-                    MethodInfo click = f.GetType().GetMethod(answer + "Click", BindingFlags.NonPublic | BindingFlags.Instance);
+                    MethodInfo click = f.GetType().GetMethod(answer + "Click", BindingFlags.NonPublic | BindingFlags.Instance | BindingFlags.IgnoreCase);
                     if (click != null)
                         click.Invoke(f, new object[] { null, EventArgs.Empty });
                     else

@@ -208,10 +208,13 @@ namespace AutoUpdate
         /// </summary>
         public void WirteAppInformation(pcinfo info)
         {
-            folder = info.fileName.Substring(0, info.fileName.LastIndexOfAny(new char[] { '\\', '/' }) + 1);
+            // Written with this system's separator: on Linux "C:\\Calverio_Update\\" is the
+            // folder C:/Calverio_Update/ under the working folder.
+            string fileName = info.fileName.Replace('\\', Path.DirectorySeparatorChar);
+            folder = fileName.Substring(0, fileName.LastIndexOf(Path.DirectorySeparatorChar) + 1);
             if (folder != "")
                 Directory.CreateDirectory(folder);
-            File.WriteAllLines(info.fileName, new string[] {
+            File.WriteAllLines(fileName, new string[] {
                 "Title = " + info.title,
                 "Install = " + info.Install,
                 "Project = " + info.Project,
