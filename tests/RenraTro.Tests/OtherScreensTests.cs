@@ -255,6 +255,10 @@ namespace RenraTro.Tests
             design.Initialize("New File.ZAC");
             new ZAC().LoadZAC_FromResource(ref design);
             design.form[1].item[2].show_time_on_display = 1;
+            // The stamp dialog lists printable separators only.
+            design.form[1].stamp.date_separator = (byte)'/';
+            design.form[1].stamp.time_separator = (byte)':';
+            design.form[1].stamp.dt_separate = (byte)' ';
             frmMain.ZAC_SaveFile = true;
 
             frmShowTime form = new frmShowTime(design, 1, 2, "English");
@@ -274,7 +278,7 @@ namespace RenraTro.Tests
             {
                 foreach (Form f in Application.OpenForms)
                 {
-                    if (f is frmStamp)
+                    if (f is frmStamp && f.Visible && f.Modal)
                     {
                         opened = f.Text;
                         timer.Stop();
@@ -289,6 +293,7 @@ namespace RenraTro.Tests
             Assert.NotNull(opened);
             form.Close();
             form.Dispose();
+            frmMain.ZAC_SaveFile = true;
         }
     }
 }
