@@ -2,7 +2,7 @@
 // frmBTMessage uses through InTheHand.Net; this platform has no Bluetooth stack. Only the members
 // frmBTMessage calls. The radio and the devices are what the file "bluetooth.txt" beside the
 // program tells (read at each call; no file = no radio):
-//   radio <name>
+//   radio
 //   device <address> <pin> <name>
 // Pairing, removal and service states are kept for the process; InRange is raised once for each
 // listed device when a handler subscribes.
@@ -59,8 +59,6 @@ namespace InTheHand.Net.Bluetooth
 
     public class BluetoothRadio
     {
-        public string Name;
-
         public static bool IsSupported
         {
             get { return PrimaryRadio != null; }
@@ -72,7 +70,7 @@ namespace InTheHand.Net.Bluetooth
             {
                 foreach (string[] line in Stack.Lines())
                     if (line[0] == "radio")
-                        return new BluetoothRadio { Name = line.Length > 1 ? line[1] : "" };
+                        return new BluetoothRadio();
                 return null;
             }
         }

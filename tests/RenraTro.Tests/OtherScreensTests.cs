@@ -222,7 +222,7 @@ namespace RenraTro.Tests
         [Fact]
         public void BTMessage_PairsTheDevice_ThenStopsAtTheComPortSearch()
         {
-            File.WriteAllText(devices, "radio PC\ndevice 00:11:22:33:44:55 1234 Z-9000 terminal\n");
+            File.WriteAllText(devices, "radio\ndevice 00:11:22:33:44:55 1234 Z-9000 terminal\n");
             using (MessageBoxes boxes = new MessageBoxes(DialogResult.OK))
             {
                 frmBTMessage form = Pair("00:11:22:33:44:55", "1234");
