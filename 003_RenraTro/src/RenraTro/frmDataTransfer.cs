@@ -2,7 +2,7 @@ using System;
 using System.IO;
 using System.IO.Ports;
 using System.Data;
-using System.Data.OleDb;
+using Mono.Data.Sqlite;
 using System.Text;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -15,8 +15,8 @@ namespace RenraTro
     public partial class frmDataTransfer : Form
     {
                 
-        private OleDbConnection cnn;
-        private OleDbDataReader dbReader;
+        private SqliteConnection cnn;
+        private SqliteDataReader dbReader;
         private string m_DevFile = Application.StartupPath + "\\settings.dat";
         private bool IsOpen;
         private bool started = true;
@@ -118,7 +118,7 @@ namespace RenraTro
         private void dbinit(string fn)
         {
             try{
-                cnn = new OleDbConnection("provider=microsoft.jet.oledb.4.0;data source=" + fn);
+                cnn = new SqliteConnection("data source=" + fn);
                 cnn.Open();
             }catch{
             }
@@ -241,14 +241,14 @@ namespace RenraTro
         // Initialize the general communication setting
         private void ReadComSetting()
         {
-            OleDbCommand dbCmd;
+            SqliteCommand dbCmd;
             string[] sValues = new string[] {};
             bool IsSetting = false;
             string sResult = "";
             
             dbinit(m_DevFile);
             
-            dbCmd = new OleDbCommand();
+            dbCmd = new SqliteCommand();
             dbCmd.Connection = cnn;
             dbCmd.CommandType = CommandType.Text;
             dbCmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Data Trandfer';";
@@ -308,7 +308,7 @@ namespace RenraTro
                 return;
             }
                         
-            OleDbCommand dbCmd;
+            SqliteCommand dbCmd;
             byte[] btySetting = new byte[] {};
             bool IsSetting = false;
             string sResult = "";
@@ -329,7 +329,7 @@ namespace RenraTro
             
             dbinit(m_DevFile);
             
-            dbCmd = new OleDbCommand();
+            dbCmd = new SqliteCommand();
             dbCmd.Connection = cnn;
             dbCmd.CommandType = CommandType.Text;
             dbCmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Data Trandfer';";
@@ -340,7 +340,7 @@ namespace RenraTro
             IsSetting = dbReader.Read();
             
             dbCmd = null;
-            dbCmd = new OleDbCommand();
+            dbCmd = new SqliteCommand();
             dbCmd.Connection = cnn;
             dbCmd.CommandType = CommandType.Text;
             
@@ -350,7 +350,7 @@ namespace RenraTro
                 dbCmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Data Trandfer';";
             }
             
-            dbCmd.Parameters.Add("@btyContent", OleDbType.Binary).Value = btySetting;
+            dbCmd.Parameters.Add("@btyContent", DbType.Binary).Value = btySetting;
             dbCmd.ExecuteNonQuery();
             dbCmd = null;
             dbRelease();

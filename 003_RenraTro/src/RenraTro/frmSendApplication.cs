@@ -4,7 +4,7 @@ namespace RenraTro
     using System.Collections.Generic;
     using System.ComponentModel;
     using System.Data;
-    using System.Data.OleDb;
+    using Mono.Data.Sqlite;
     using System.IO.Ports;
     using System.Threading;
     using System.Windows.Forms;
@@ -21,7 +21,7 @@ namespace RenraTro
         private const byte modeAutoTrigStand = 5;
         private ZAC.ZACFile zacFile;
         /// <summary>
-        /// settings.dat in the program folder is opened as a Jet database holding the SETTINGS
+        /// settings.dat in the program folder is opened as a SQLite database holding the SETTINGS
         /// table.
         /// </summary>
         private string m_DevFile = (System.Windows.Forms.Application.StartupPath + @"\settings.dat");
@@ -31,8 +31,8 @@ namespace RenraTro
         /// </summary>
         private bool started = true;
 
-        private System.Data.OleDb.OleDbConnection cnn;
-        private System.Data.OleDb.OleDbDataReader dbReader ;        
+        private SqliteConnection cnn;
+        private SqliteDataReader dbReader ;        
 
         public System.IO.Ports.SerialPort hComm = new System.IO.Ports.SerialPort();
         private bool IsOpen;
@@ -108,12 +108,12 @@ namespace RenraTro
         }
 
         /// <summary>
-        /// Opens the file with the Jet 4.0 provider; an exception while opening is caught here.
+        /// Opens the file with the SQLite provider; an exception while opening is caught here.
         /// </summary>
         private void dbinit(string fn)
         {
             try { 
-            cnn = new OleDbConnection("provider=microsoft.jet.oledb.4.0;data source=" + fn);
+            cnn = new SqliteConnection("data source=" + fn);
             cnn.Open();
             }
             catch { }
@@ -235,7 +235,7 @@ namespace RenraTro
             bool result = false;
 
             dbinit(m_DevFile);
-            System.Data.OleDb.OleDbCommand cmd = new System.Data.OleDb.OleDbCommand();
+            SqliteCommand cmd = new SqliteCommand();
 
             cmd.Connection = cnn;
             cmd.CommandType = System.Data.CommandType.Text;
@@ -285,7 +285,7 @@ namespace RenraTro
             PromptingToArray(str, ref data);
 
             dbinit(m_DevFile);
-            System.Data.OleDb.OleDbCommand cmd = new System.Data.OleDb.OleDbCommand();
+            SqliteCommand cmd = new SqliteCommand();
 
             cmd.Connection = cnn;
             cmd.CommandType = System.Data.CommandType.Text;
@@ -297,16 +297,15 @@ namespace RenraTro
                 exist = false;
 
             cmd = null;
-            cmd = new System.Data.OleDb.OleDbCommand();
+            cmd = new SqliteCommand();
             cmd.Connection = cnn;
             cmd.CommandType = System.Data.CommandType.Text;
             if (!exist)
                 cmd.CommandText = "INSERT INTO SETTINGS (Name, Content) VALUES ('Send Application',@btyContent);";
             else
                 cmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Send Application';";
-            // Jet binds OLE DB parameters by position, so this single value fills @btyContent in
-            // either statement.
-            cmd.Parameters.Add("@btyContent", OleDbType.Binary).Value = data;
+            // This single value fills @btyContent in either statement.
+            cmd.Parameters.Add("@btyContent", DbType.Binary).Value = data;
             cmd.ExecuteNonQuery();
 
             cmd = null;
@@ -1192,7 +1191,7 @@ namespace RenraTro
             rawdata [25] = zacFile.symbology.Ind25.Min;
             Change_Bit (ref rawdata, 12, 3, zacFile.symbology.Inter25.Enable);
             Change_Bit (ref rawdata, 17, 1, zacFile.symbology.Inter25.VCD);
-            Change_Bit (ref rawdata, 17, 3, zacFile.symbology.Inter25.TCD);
+            Change_Bit (ref rawdata, 17, 0, zacFile.symbology.Inter25.TCD);
             // This shifts the value stored in zacFile itself, as does the <<= on Matrix25.STSP
             // below. Building the package again from the same object would shift them again.
             zacFile.symbology.Inter25.STSP <<= 2;
@@ -1523,8 +1522,8 @@ namespace RenraTro
                     rawdata[j + 213 + k] = zacFile.form[i].item[k].min;
                     rawdata[j + 221 + k] = zacFile.form[i].item[k].max;
                     rawdata[j + 229 + k] = zacFile.form[i].item[k].fix_data_enable;
-                    rawdata[j + 245 + k] = zacFile.form[i].item[k].fix_data_length;
-                    rawdata[j + 237 + k] = zacFile.form[i].item[k].aligns;
+                    rawdata[j + 237 + k] = zacFile.form[i].item[k].fix_data_length;
+                    rawdata[j + 245 + k] = zacFile.form[i].item[k].aligns;
                     rawdata[j + 253 + k] = zacFile.form[i].item[k].init_value_enable;
                     Array.Copy(zacFile.form[i].item[k].init_value, 0, rawdata, j + 261 + k * 10, 10);
                     rawdata[j + 341 + k] = zacFile.form[i].item[k].add_prefix_enable;
@@ -1745,7 +1744,7 @@ namespace RenraTro
                        {
                            if (memcmp(IR_ACK, 0, g_cReceBuf, 0, 4))
                            {
-                               bgwRemote.ReportProgress(k + 1, "Send package " + (k+1).ToString() + "/" + (cmdPackage.Count-1).ToString());
+                               bgwRemote.ReportProgress(k + 1, "Send package " + (k+1).ToString() + "/" + cmdPackage.Count.ToString());
                                continue;
                            }
                            else if (memcmp(IR_NAK, 0, g_cReceBuf, 0, 4))

@@ -6,7 +6,7 @@ using System.IO.Ports;
 using System.Text;
 using System.Windows.Forms;
 using System.IO;
-using OleDb = System.Data.OleDb;
+using Mono.Data.Sqlite;
 
 namespace RenraTro
 {
@@ -19,8 +19,8 @@ namespace RenraTro
         private List<byte[]> lookUpTable = new List<byte[]>();
         int BaudRate = 115200;
         string COM = "";
-        private OleDb.OleDbConnection cnn;
-        private OleDb.OleDbDataReader dbReader;
+        private SqliteConnection cnn;
+        private SqliteDataReader dbReader;
         private bool IsOpen;
 
         public frmSendLookup()
@@ -88,7 +88,7 @@ namespace RenraTro
         {
             try
             {
-                this.cnn = new OleDb.OleDbConnection("provider=microsoft.jet.oledb.4.0;data source=" + fn);
+                this.cnn = new SqliteConnection("data source=" + fn);
                 this.cnn.Open();
             }
             catch { }
@@ -177,12 +177,12 @@ namespace RenraTro
 
         private void ReadComSetting()
         {
-            OleDb.OleDbCommand cmd;
+            SqliteCommand cmd;
             string[] stAr = new string[] { };
             bool ggChk = false;
             string ggSet = "";
             this.dbinit(this.m_DevFile);
-            cmd = new OleDb.OleDbCommand();
+            cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
 
             cmd.CommandType = CommandType.Text;
@@ -223,7 +223,7 @@ namespace RenraTro
             // Until Load clears this flag, those changes are not written over the stored settings.
             if (this.started == true)
                 return;
-            OleDb.OleDbCommand cmd;
+            SqliteCommand cmd;
             byte[] gg = new byte[] { };
             bool ggChk = false;
             string ggSet = "";
@@ -233,7 +233,7 @@ namespace RenraTro
             ggSet = this.cbxComport.Text + "\u0003" + this.cbxBaudrate.Text + "\u0003" + this.cbxDownload.SelectedIndex.ToString() + "\u0003" + this.txtFile_Directory.Text.Trim();
             PromptingToArray(ggSet, ref gg);
             this.dbinit(this.m_DevFile);
-            cmd = new OleDb.OleDbCommand();
+            cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
 
             cmd.CommandType = CommandType.Text;
@@ -241,7 +241,7 @@ namespace RenraTro
             this.dbReader = cmd.ExecuteReader();
             ggChk = this.dbReader.Read();
             cmd = null;
-            cmd = new OleDb.OleDbCommand();
+            cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
             cmd.CommandType = CommandType.Text;
             // The 'Send Lookup' row is updated if it exists and inserted otherwise, so the table
@@ -250,7 +250,7 @@ namespace RenraTro
                 cmd.CommandText = "INSERT INTO SETTINGS (Name, Content) VALUES ('Send Lookup',@btyContent);";
             else
                 cmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Send Lookup';";
-            cmd.Parameters.Add("@btyContent", OleDb.OleDbType.Binary).Value = gg;
+            cmd.Parameters.Add("@btyContent", DbType.Binary).Value = gg;
             cmd.ExecuteNonQuery();
             cmd = null;
             this.dbRelease();

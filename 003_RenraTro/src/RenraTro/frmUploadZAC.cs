@@ -5,7 +5,7 @@ using System.Data;
 using System.IO;
 using System.IO.Ports;
 using System.Text;
-using System.Data.OleDb;
+using Mono.Data.Sqlite;
 using System.Windows.Forms;
 using System.Drawing;
 #endregion
@@ -16,11 +16,11 @@ namespace RenraTro
     { 
         #region Local variable
         /// <summary>
-        /// The settings database is a Jet file stored next to the executable.
+        /// The settings database is a SQLite file stored next to the executable.
         /// </summary>
         private string m_DevFile = Application.StartupPath + "\\settings.dat";
-        OleDbConnection cnn;
-        OleDbDataReader dbReader;
+        SqliteConnection cnn;
+        SqliteDataReader dbReader;
         ZAC zac = new ZAC();
 
         bool started = true;
@@ -79,7 +79,7 @@ namespace RenraTro
             {
                 // Errors while opening are swallowed, so a bad or missing settings file first
                 // shows up as an exception from the command that follows.
-                cnn = new OleDbConnection("provider=microsoft.jet.oledb.4.0;data source=" + fn);
+                cnn = new SqliteConnection("data source=" + fn);
                 cnn.Open();
             }
             catch
@@ -159,13 +159,13 @@ namespace RenraTro
         // Read comm setting
         private void ReadComSetting()
         {
-            OleDbCommand dbCommand;
+            SqliteCommand dbCommand;
             string[] strs = new string[0];
             bool dbFlag = false;
 
             // open database file
             dbinit(m_DevFile);
-            dbCommand = new OleDbCommand();
+            dbCommand = new SqliteCommand();
             dbCommand.Connection = cnn;
             dbCommand.CommandType = CommandType.Text;
             dbCommand.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Upload ZAC';";
@@ -212,7 +212,7 @@ namespace RenraTro
             // Initialize fills the controls from writing half-loaded values back to the database.
             if (started) return;
 
-            OleDbCommand dbCommand;
+            SqliteCommand dbCommand;
             byte[] value = new byte[0];
             bool dbFlag = false;
 
@@ -221,7 +221,7 @@ namespace RenraTro
 
             // open database file
             dbinit(m_DevFile);
-            dbCommand = new OleDbCommand();
+            dbCommand = new SqliteCommand();
             dbCommand.Connection = cnn;
             dbCommand.CommandType = CommandType.Text;
             dbCommand.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Upload ZAC';";
@@ -229,14 +229,14 @@ namespace RenraTro
             dbFlag = dbReader.Read();
             dbCommand = null;
 
-            dbCommand = new OleDbCommand();
+            dbCommand = new SqliteCommand();
             dbCommand.Connection = cnn;
             dbCommand.CommandType = CommandType.Text;
             // There is one row keyed by the name 'Upload ZAC'. It is inserted the first time and
             // updated after that.
             if (dbFlag == false) dbCommand.CommandText = "INSERT INTO SETTINGS (Name, Content) VALUES ('Upload ZAC',@btyContent);";
             else dbCommand.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Upload ZAC';";
-            dbCommand.Parameters.Add("@btyContent", OleDbType.Binary).Value = value;
+            dbCommand.Parameters.Add("@btyContent", DbType.Binary).Value = value;
             dbCommand.ExecuteNonQuery();
             dbCommand = null;
 
