@@ -21,6 +21,7 @@ Protocol (all replies in one write):
 import os
 import select
 import sys
+import termios
 import tty
 
 ACK, NAK, OVER = b"ACK\r", b"NAK\r", b"OVER\r"
@@ -33,7 +34,7 @@ class Timeout(Exception):
 class Terminal:
     def __init__(self, device, folder, version, nak):
         self.fd = os.open(device, os.O_RDWR | os.O_NOCTTY)
-        tty.setraw(self.fd)
+        tty.setraw(self.fd, termios.TCSANOW)
         self.folder, self.version, self.nak = folder, version, nak
         self.buf = b""
 
