@@ -8,6 +8,6 @@ dotnet build All.slnx -nologo -v q
 rc=0
 for t in tests/*/*.csproj tests/*/*.vbproj; do
   [ -f "$t" ] || continue
-  xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1
+  timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1
 done
 exit $rc
