@@ -21,7 +21,8 @@ namespace RenraTro.Tests
     [Collection("UI")]
     public class TransferTests : IDisposable
     {
-        const string Port = "/dev/ttyS77";
+        // A name of this run's own, listed by Mono as a serial port.
+        static readonly string Port = "/dev/ttyS7" + Process.GetCurrentProcess().Id;
         static readonly string Root = FindRoot();
         readonly string dir = Path.Combine(Path.GetTempPath(), "transfer_" + Guid.NewGuid().ToString("N"));
         readonly List<Process> started = new List<Process>();
@@ -31,8 +32,8 @@ namespace RenraTro.Tests
         public TransferTests()
         {
             Directory.CreateDirectory(dir);
-            // The shipped settings.dat, copied beside the test; the forms look for it beside the
-            // exe, which here is the test host.
+            // Each form is pointed at a copy of the shipped settings.dat (it looks beside the exe,
+            // which here is the test host).
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"), Path.Combine(dir, "settings.dat"));
         }
 
@@ -68,8 +69,7 @@ namespace RenraTro.Tests
             File.Delete(Port);
             Start("socat", "pty,raw,echo=0,link=" + Port + " pty,raw,echo=0,link=" + devside);
             Assert.True(Until(() => File.Exists(Port) && File.Exists(devside), 5), "socat did not start");
-            // Raised priority: the forms give the device as little as 100 ms to answer.
-            Start("nice", "-n -10 python3 " + Path.Combine(Root, "stubs", "Terminal", "terminal.py") + " " + devside + " " + dir + " " + options);
+            Start("python3", Path.Combine(Root, "stubs", "Terminal", "terminal.py") + " " + devside + " " + dir + " " + options);
             Thread.Sleep(300);
         }
 
@@ -129,7 +129,9 @@ namespace RenraTro.Tests
         /// <summary>Picks the pty port and presses Send; returns the last message once the worker is done.</summary>
         static string Send(Form form, int seconds = 60)
         {
-            Get<ComboBox>(form, "cbxComport").Text = Port;
+            ComboBox port = Get<ComboBox>(form, "cbxComport");
+            port.Text = Port;
+            Assert.Equal(Port, port.Text);
             Get<Button>(form, "btnSend").PerformClick();
             BackgroundWorker bgw = Get<BackgroundWorker>(form, "bgwRemote");
             Assert.True(Until(() => !bgw.IsBusy, seconds), "the transfer did not end");
