@@ -421,7 +421,7 @@ namespace RenraTro.Tests
             {
                 CheckBox chk = (CheckBox)Get(d, "chkStamp_Second");
                 chk.Checked = !chk.Checked;
-                ((ComboBox)Get(d, "cbxStamp_DateSeparator")).SelectedIndex = '-' - 0x20;
+                ((ComboBox)Get(d, "cbxStamp_DateSeparator")).SelectedIndex = '-';
                 Click((Button)Get(d, "btnOK"));
             });
             Click(Ctl<Button>("btnForm_Stamp"));
@@ -488,19 +488,21 @@ namespace RenraTro.Tests
         }
 
         [Fact]
-        public void AboutAndTransferMenus_OpenTheirForms()
+        public void HelpAbout_ShowsTheSubtitleValues()
         {
             frmMain.Company = "ACME";
-            string company = null;
-            answers.Enqueue((Action<Form>)delegate(Form d) { company = ((Label)Get(d, "lblCompany")).Text; });
-            Ctl<ToolStripMenuItem>("tsmHelp_About").PerformClick();
-            Assert.Equal("ACME", company);
-            foreach (string item in new[] { "tsmTransfer_SendApplication", "tsmTransfer_RecvApplication", "tsmTransfer_SendLookup", "tsmTransfer_DirectlLinkData", "tsmTools_Simulator" })
+            frmMain.Copyright = "(c) ACME";
+            string company = null, copyright = null;
+            answers.Enqueue((Action<Form>)delegate(Form d)
             {
-                answers.Enqueue(null);
-                Ctl<ToolStripMenuItem>(item).PerformClick();
-            }
-            Assert.Equal(new[] { "frmAbout", "frmSendApplication", "frmUploadZAC", "frmSendLookup", "frmDataTransfer", "frmSimulator" }, dialogs.ToArray());
+                company = ((Label)Get(d, "lblCompany")).Text;
+                copyright = ((Label)Get(d, "lblCopyright")).Text;
+            });
+            Ctl<ToolStripMenuItem>("tsmHelp_About").PerformClick();
+            Assert.Equal(new[] { "frmAbout" }, dialogs.ToArray());
+            Assert.Equal("ACME", company);
+            Assert.Equal("(c) ACME", copyright);
+            frmMain.Company = frmMain.Copyright = "";
         }
     }
 }

@@ -31,26 +31,26 @@ namespace RenraTro
 
             frmMain.LanguageSetting(this);
             lblForm.Text = "Form : " + (idxForm + 1);
-            // The separators are printable characters; the list index is the code minus 0x20.
+            // A separator is any character code; the list index is the code.
             ComboBox[] separator = new ComboBox[] { cbxStamp_DateSeparator, cbxStamp_TimeSeparator, cbxStamp_DTSeparate };
             foreach (ComboBox cbx in separator)
-                for (int c = 0x20; c <= 0x7E; c++)
-                    cbx.Items.Add(c.ToString("X2") + " " + (char)c);
+                for (int c = 0x00; c <= 0xFF; c++)
+                    cbx.Items.Add(c.ToString("X2") + " " + ((c >= 0x20 && c < 0x7F) ? (char)c : ' '));
 
             chkStamp_Year.Checked = (stamp.year_enable == 1);
-            cbxStamp_YearFormat.SelectedIndex = stamp.year_format;
+            cbxStamp_YearFormat.SelectedIndex = (stamp.year_format < cbxStamp_YearFormat.Items.Count) ? stamp.year_format : -1;
             chkStamp_Month.Checked = (stamp.month_enable == 1);
             chkStamp_Day.Checked = (stamp.day_enable == 1);
             chkStamp_DateSeparator.Checked = (stamp.date_separator_enable == 1);
-            cbxStamp_DateSeparator.SelectedIndex = stamp.date_separator - 0x20;
-            cbxStamp_DateStyle.SelectedIndex = stamp.date_style;
+            cbxStamp_DateSeparator.SelectedIndex = stamp.date_separator;
+            cbxStamp_DateStyle.SelectedIndex = (stamp.date_style < cbxStamp_DateStyle.Items.Count) ? stamp.date_style : -1;
             chkStamp_Hour.Checked = (stamp.hour_enable == 1);
             chkStamp_Minute.Checked = (stamp.minute_enable == 1);
             chkStamp_Second.Checked = (stamp.second_enable == 1);
             chkStamp_TimeSeparator.Checked = (stamp.time_separator_enable == 1);
-            cbxStamp_TimeSeparator.SelectedIndex = stamp.time_separator - 0x20;
+            cbxStamp_TimeSeparator.SelectedIndex = stamp.time_separator;
             chkStamp_DTSeparate.Checked = (stamp.dt_separate_enable == 1);
-            cbxStamp_DTSeparate.SelectedIndex = stamp.dt_separate - 0x20;
+            cbxStamp_DTSeparate.SelectedIndex = stamp.dt_separate;
             EnableSeparators();
             StartUp = false;
         }
@@ -65,15 +65,15 @@ namespace RenraTro
             zacFile.form[idxForm].stamp.month_enable = (byte)(chkStamp_Month.Checked ? 1 : 0);
             zacFile.form[idxForm].stamp.day_enable = (byte)(chkStamp_Day.Checked ? 1 : 0);
             zacFile.form[idxForm].stamp.date_separator_enable = (byte)(chkStamp_DateSeparator.Checked ? 1 : 0);
-            zacFile.form[idxForm].stamp.date_separator = (byte)(cbxStamp_DateSeparator.SelectedIndex + 0x20);
+            zacFile.form[idxForm].stamp.date_separator = (byte)cbxStamp_DateSeparator.SelectedIndex;
             zacFile.form[idxForm].stamp.date_style = (byte)cbxStamp_DateStyle.SelectedIndex;
             zacFile.form[idxForm].stamp.hour_enable = (byte)(chkStamp_Hour.Checked ? 1 : 0);
             zacFile.form[idxForm].stamp.minute_enable = (byte)(chkStamp_Minute.Checked ? 1 : 0);
             zacFile.form[idxForm].stamp.second_enable = (byte)(chkStamp_Second.Checked ? 1 : 0);
             zacFile.form[idxForm].stamp.time_separator_enable = (byte)(chkStamp_TimeSeparator.Checked ? 1 : 0);
-            zacFile.form[idxForm].stamp.time_separator = (byte)(cbxStamp_TimeSeparator.SelectedIndex + 0x20);
+            zacFile.form[idxForm].stamp.time_separator = (byte)cbxStamp_TimeSeparator.SelectedIndex;
             zacFile.form[idxForm].stamp.dt_separate_enable = (byte)(chkStamp_DTSeparate.Checked ? 1 : 0);
-            zacFile.form[idxForm].stamp.dt_separate = (byte)(cbxStamp_DTSeparate.SelectedIndex + 0x20);
+            zacFile.form[idxForm].stamp.dt_separate = (byte)cbxStamp_DTSeparate.SelectedIndex;
             foreach (Form form in Application.OpenForms)
                 if (form is frmMain)
                     ((frmMain)form).ZAC_Chenged(false);
