@@ -476,7 +476,7 @@ namespace RenraTro.Tests
                 Click((Button)Get(d, "btnOK"));
             });
             Click(((Button[])Get(f, "btnMore"))[2]);
-            Assert.Equal("frmLookup", dialogs[2]);
+            Assert.Equal("frmLookup", dialogs[dialogs.Count - 1]);
             Assert.Equal("100", System.Text.Encoding.ASCII.GetString(Z.form[0].item[2].init_value, 0, 3));
             Assert.False(frmMain.ZAC_SaveFile);
 
