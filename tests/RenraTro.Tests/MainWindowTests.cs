@@ -488,6 +488,44 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void OpenAndDrop_RefuseOtherFiles()
+        {
+            string txt = NewFile(".txt");
+            File.WriteAllText(txt, "x");
+            answers.Enqueue(FileAnswer(txt));
+            Ctl<ToolStripMenuItem>("tsmFile_Open").PerformClick();
+            Assert.Equal("This file is not ZAC access patterns !!", messages[0]);
+            Assert.Equal("New File", Z.filename);
+
+            Call(f, "tvwMain_DragDrop", Ctl<TreeView>("tvwMain"), new DragEventArgs(new DataObject(DataFormats.FileDrop, new[] { txt }), 0, 0, 0, DragDropEffects.All, DragDropEffects.None));
+            Assert.True(f.Enabled);
+            Assert.Single(messages);
+        }
+
+        [Fact]
+        public void UserPromptEditor_LeaveStoresOnlyAChange_WithinTheBuffer()
+        {
+            Page("1");
+            TreeView tvw = Ctl<TreeView>("tvwPrompt");
+            tvw.SelectedNode = Find(tvw.Nodes, "3");
+            ListView lvw = Ctl<ListView>("lvwPrompt");
+            ClickCell(lvw, "lvwPrompt", 1, 1);
+            TextBox txt = Ctl<TextBox>("txtStartup_UserPrompt");
+            byte[] data = Z.startup.prompt[3].data[1];
+            Assert.True(txt.MaxLength <= data.Length);
+            Call(f, "txtStartup_UserPrompt_Leave", txt, EventArgs.Empty);
+            Assert.True(frmMain.ZAC_SaveFile);
+            Assert.False(txt.Visible);
+
+            ClickCell(lvw, "lvwPrompt", 1, 1);
+            txt.Text = "Other";
+            Call(f, "txtStartup_UserPrompt_Leave", txt, EventArgs.Empty);
+            Assert.False(frmMain.ZAC_SaveFile);
+            Assert.Equal("Other", System.Text.Encoding.ASCII.GetString(data, 0, 5));
+            Assert.Equal(0, data[5]);
+        }
+
+        [Fact]
         public void HelpAbout_ShowsTheSubtitleValues()
         {
             frmMain.Company = "ACME";
