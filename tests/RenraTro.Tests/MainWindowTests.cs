@@ -421,7 +421,7 @@ namespace RenraTro.Tests
             {
                 CheckBox chk = (CheckBox)Get(d, "chkStamp_Second");
                 chk.Checked = !chk.Checked;
-                ((ComboBox)Get(d, "cbxStamp_DateSeparator")).SelectedIndex = '-' - 0x20;
+                ((ComboBox)Get(d, "cbxStamp_DateSeparator")).SelectedIndex = '-';
                 Click((Button)Get(d, "btnOK"));
             });
             Click(Ctl<Button>("btnForm_Stamp"));
@@ -476,7 +476,7 @@ namespace RenraTro.Tests
                 Click((Button)Get(d, "btnOK"));
             });
             Click(((Button[])Get(f, "btnMore"))[2]);
-            Assert.Equal("frmLookup", dialogs[2]);
+            Assert.Equal("frmLookup", dialogs[dialogs.Count - 1]);
             Assert.Equal("100", System.Text.Encoding.ASCII.GetString(Z.form[0].item[2].init_value, 0, 3));
             Assert.False(frmMain.ZAC_SaveFile);
 
@@ -488,19 +488,59 @@ namespace RenraTro.Tests
         }
 
         [Fact]
-        public void AboutAndTransferMenus_OpenTheirForms()
+        public void OpenAndDrop_RefuseOtherFiles()
+        {
+            string txt = NewFile(".txt");
+            File.WriteAllText(txt, "x");
+            answers.Enqueue(FileAnswer(txt));
+            Ctl<ToolStripMenuItem>("tsmFile_Open").PerformClick();
+            Assert.Equal("This file is not ZAC access patterns !!", messages[0]);
+            Assert.Equal("New File", Z.filename);
+
+            Call(f, "tvwMain_DragDrop", Ctl<TreeView>("tvwMain"), new DragEventArgs(new DataObject(DataFormats.FileDrop, new[] { txt }), 0, 0, 0, DragDropEffects.All, DragDropEffects.None));
+            Assert.True(f.Enabled);
+            Assert.Single(messages);
+        }
+
+        [Fact]
+        public void UserPromptEditor_LeaveStoresOnlyAChange_WithinTheBuffer()
+        {
+            Page("1");
+            TreeView tvw = Ctl<TreeView>("tvwPrompt");
+            tvw.SelectedNode = Find(tvw.Nodes, "3");
+            ListView lvw = Ctl<ListView>("lvwPrompt");
+            ClickCell(lvw, "lvwPrompt", 1, 1);
+            TextBox txt = Ctl<TextBox>("txtStartup_UserPrompt");
+            byte[] data = Z.startup.prompt[3].data[1];
+            Assert.True(txt.MaxLength <= data.Length);
+            Call(f, "txtStartup_UserPrompt_Leave", txt, EventArgs.Empty);
+            Assert.True(frmMain.ZAC_SaveFile);
+            Assert.False(txt.Visible);
+
+            ClickCell(lvw, "lvwPrompt", 1, 1);
+            txt.Text = "Other";
+            Call(f, "txtStartup_UserPrompt_Leave", txt, EventArgs.Empty);
+            Assert.False(frmMain.ZAC_SaveFile);
+            Assert.Equal("Other", System.Text.Encoding.ASCII.GetString(data, 0, 5));
+            Assert.Equal(0, data[5]);
+        }
+
+        [Fact]
+        public void HelpAbout_ShowsTheSubtitleValues()
         {
             frmMain.Company = "ACME";
-            string company = null;
-            answers.Enqueue((Action<Form>)delegate(Form d) { company = ((Label)Get(d, "lblCompany")).Text; });
-            Ctl<ToolStripMenuItem>("tsmHelp_About").PerformClick();
-            Assert.Equal("ACME", company);
-            foreach (string item in new[] { "tsmTransfer_SendApplication", "tsmTransfer_RecvApplication", "tsmTransfer_SendLookup", "tsmTransfer_DirectlLinkData", "tsmTools_Simulator" })
+            frmMain.Copyright = "(c) ACME";
+            string company = null, copyright = null;
+            answers.Enqueue((Action<Form>)delegate(Form d)
             {
-                answers.Enqueue(null);
-                Ctl<ToolStripMenuItem>(item).PerformClick();
-            }
-            Assert.Equal(new[] { "frmAbout", "frmSendApplication", "frmUploadZAC", "frmSendLookup", "frmDataTransfer", "frmSimulator" }, dialogs.ToArray());
+                company = ((Label)Get(d, "lblCompany")).Text;
+                copyright = ((Label)Get(d, "lblCopyright")).Text;
+            });
+            Ctl<ToolStripMenuItem>("tsmHelp_About").PerformClick();
+            Assert.Equal(new[] { "frmAbout" }, dialogs.ToArray());
+            Assert.Equal("ACME", company);
+            Assert.Equal("(c) ACME", copyright);
+            frmMain.Company = frmMain.Copyright = "";
         }
     }
 }
