@@ -28,6 +28,8 @@ namespace RenraTro.Tests
 
         public MainWindowTests()
         {
+            // The shipped settings file beside the exe, which here is the test host.
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"), Path.Combine(Application.StartupPath, "settings.dat"), true);
             f = new frmMain();
             f.Show();
             Application.DoEvents();
@@ -541,6 +543,22 @@ namespace RenraTro.Tests
             Assert.Equal("ACME", company);
             Assert.Equal("(c) ACME", copyright);
             frmMain.Company = frmMain.Copyright = "";
+        }
+
+        [Fact]
+        public void TransferAndToolsMenus_OpenTheirForms()
+        {
+            // A serial port listed (the transfer tests' pty pair), else the transfer forms close in Load.
+            using (TransferTests port = new TransferTests())
+            {
+                port.StartTerminal();
+                foreach (string item in new[] { "tsmTransfer_SendApplication", "tsmTransfer_RecvApplication", "tsmTransfer_SendLookup", "tsmTransfer_DirectlLinkData" })
+                    Ctl<ToolStripMenuItem>(item).PerformClick();
+            }
+            Assert.Empty(messages);
+            using (new MessageBoxes(DialogResult.Yes))
+                Ctl<ToolStripMenuItem>("tsmTools_Simulator").PerformClick();
+            Assert.Equal(new[] { "frmSendApplication", "frmUploadZAC", "frmSendLookup", "frmDataTransfer", "frmSimulator" }, dialogs.ToArray());
         }
     }
 }

@@ -63,7 +63,7 @@ namespace RenraTro.Tests
         }
 
         /// <summary>Starts the pty pair and the terminal stand-in holding its files in dir.</summary>
-        void StartTerminal(string options = "")
+        internal void StartTerminal(string options = "")
         {
             string devside = Path.Combine(dir, "devside");
             File.Delete(Port);
