@@ -1593,6 +1593,8 @@ namespace RenraTro
             this.lvwPrompt.TabIndex = 25;
             this.lvwPrompt.UseCompatibleStateImageBehavior = false;
             this.lvwPrompt.View = System.Windows.Forms.View.Details;
+            // An empty label ahead of the cell editors keeps them drawn over the rows (Mono).
+            this.lvwPrompt.Controls.Add(new System.Windows.Forms.Label() { Size = System.Drawing.Size.Empty });
             this.lvwPrompt.SelectedIndexChanged += new System.EventHandler(this.lvwPrompt_SelectedIndexChanged);
             this.lvwPrompt.Click += new System.EventHandler(this.lvwPrompt_Click);
             this.lvwPrompt.MouseDown += new System.Windows.Forms.MouseEventHandler(this.lvwPrompt_MouseDown);
@@ -7636,6 +7638,7 @@ namespace RenraTro
             this.lvwMenu.TabIndex = 392;
             this.lvwMenu.UseCompatibleStateImageBehavior = false;
             this.lvwMenu.View = System.Windows.Forms.View.Details;
+            this.lvwMenu.Controls.Add(new System.Windows.Forms.Label() { Size = System.Drawing.Size.Empty });
             this.lvwMenu.SelectedIndexChanged += new System.EventHandler(this.lvwMenu_SelectedIndexChanged);
             this.lvwMenu.Click += new System.EventHandler(this.lvwMenu_Click);
             this.lvwMenu.MouseDown += new System.Windows.Forms.MouseEventHandler(this.lvwMenu_MouseDown);
@@ -8024,6 +8027,7 @@ namespace RenraTro
             this.lvwLookup.TabIndex = 412;
             this.lvwLookup.UseCompatibleStateImageBehavior = false;
             this.lvwLookup.View = System.Windows.Forms.View.Details;
+            this.lvwLookup.Controls.Add(new System.Windows.Forms.Label() { Size = System.Drawing.Size.Empty });
             this.lvwLookup.SelectedIndexChanged += new System.EventHandler(this.lvwLookup_SelectedIndexChanged);
             this.lvwLookup.Click += new System.EventHandler(this.lvwLookup_Click);
             this.lvwLookup.MouseDown += new System.Windows.Forms.MouseEventHandler(this.lvwLookup_MouseDown);
