@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Reflection;
+using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using RenraTro;
 using Xunit;
@@ -502,6 +503,41 @@ namespace RenraTro.Tests
             Call(f, "tvwMain_DragDrop", Ctl<TreeView>("tvwMain"), new DragEventArgs(new DataObject(DataFormats.FileDrop, new[] { txt }), 0, 0, 0, DragDropEffects.All, DragDropEffects.None));
             Assert.True(f.Enabled);
             Assert.Single(messages);
+        }
+
+        [DllImport("libX11")]
+        static extern int XQueryTree(IntPtr display, IntPtr w, out IntPtr root, out IntPtr parent, out IntPtr children, out int n);
+
+        /// <summary>True when the control's window lies above the list's row area in the window stacking, so it is seen.</summary>
+        static bool AboveRows(Control c, ListView lvw)
+        {
+            Type hwnd = typeof(Control).Assembly.GetType("System.Windows.Forms.Hwnd");
+            Func<Control, IntPtr> whole = ctl => (IntPtr)hwnd.GetField("whole_window", BF).GetValue(hwnd.GetMethod("ObjectFromHandle", BF).Invoke(null, new object[] { ctl.Handle }));
+            object display = typeof(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("DisplayHandle", BF).GetValue(null);
+            IntPtr root, parent, children;
+            int n;
+            XQueryTree((IntPtr)display, lvw.Handle, out root, out parent, out children, out n);
+            List<IntPtr> order = new List<IntPtr>();
+            for (int i = 0; i < n; i++) order.Add(Marshal.ReadIntPtr(children, i * IntPtr.Size));
+            return order.IndexOf(whole(c)) > order.IndexOf(whole((Control)Get(lvw, "item_control")));
+        }
+
+        [Fact]
+        public void CellEditors_LieAboveTheListRows()
+        {
+            Page("1");
+            TreeView tvw = Ctl<TreeView>("tvwPrompt");
+            tvw.SelectedNode = Find(tvw.Nodes, "3");
+            ClickCell(Ctl<ListView>("lvwPrompt"), "lvwPrompt", 1, 1);
+            Assert.True(AboveRows(Ctl<TextBox>("txtStartup_UserPrompt"), Ctl<ListView>("lvwPrompt")));
+            Page("301");
+            ClickCell(Ctl<ListView>("lvwMenu"), "lvwMenu", 1, 1);
+            Assert.True(AboveRows(Ctl<TextBox>("txtMenu_ItemName"), Ctl<ListView>("lvwMenu")));
+            Page("400");
+            Ctl<ComboBox>("cbxLookUp_Number").Text = "3";
+            ClickCell(Ctl<ListView>("lvwLookup"), "lvwLookup", 1, 2);
+            Assert.True(AboveRows(Ctl<NumericUpDown>("nudLookUp_Length"), Ctl<ListView>("lvwLookup")));
+            Assert.True(AboveRows(((RadioButton[])Get(f, "rdoKeyField"))[0], Ctl<ListView>("lvwLookup")));
         }
 
         [Fact]
