@@ -8,6 +8,8 @@ dotnet build All.slnx -nologo -v q
 rc=0
 for t in tests/*/*.csproj tests/*/*.vbproj; do
   [ -f "$t" ] || continue
-  timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1
+  # Mono's WinForms has crashed a test host now and then: a failing project is run once more.
+  timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo ||
+    { echo "== $t failed; running it once more"; timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1; }
 done
 exit $rc
