@@ -9,7 +9,7 @@ rc=0
 for t in tests/*/*.csproj tests/*/*.vbproj; do
   [ -f "$t" ] || continue
   # Mono's WinForms has crashed a test host now and then: a failing project is run once more.
-  timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo ||
-    { echo "== $t failed; running it once more"; timeout 1200 xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1; }
+  timeout -k 10 600 xvfb-run -a dotnet test "$t" --no-build -nologo ||
+    { echo "== $t failed; running it once more"; pkill -f testhost.net48 || true; timeout -k 10 600 xvfb-run -a dotnet test "$t" --no-build -nologo || rc=1; }
 done
 exit $rc
