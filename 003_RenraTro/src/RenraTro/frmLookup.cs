@@ -1,5 +1,4 @@
 using System;
-using System.Text;
 using System.Windows.Forms;
 
 namespace RenraTro
@@ -46,11 +45,11 @@ namespace RenraTro
             rdoLookup_Left.Checked = (item.aligns == 0);
             rdoLookup_Right.Checked = (item.aligns != 0);
             chkLookup_InitValue.Checked = (item.init_value_enable == 1);
-            txtLookup_InitValue.Text = ByteToText(item.init_value);
+            txtLookup_InitValue.Text = frmMore.ByteToText(item.init_value);
             chkLookup_Prefix.Checked = (item.add_prefix_enable == 1);
-            txtLookup_Prefix.Text = ByteToText(item.add_prefix_code);
+            txtLookup_Prefix.Text = frmMore.ByteToText(item.add_prefix_code);
             chkLookup_Suffix.Checked = (item.add_suffix_enable == 1);
-            txtLookup_Suffix.Text = ByteToText(item.add_suffix_code);
+            txtLookup_Suffix.Text = frmMore.ByteToText(item.add_suffix_code);
             chkLookup_AutoEnter.Checked = (item.auto_enter == 1);
             EnableControls();
             StartUp = false;
@@ -69,11 +68,11 @@ namespace RenraTro
                 item.fix_data_length = byte.Parse(cbxLookup_FixLength.Text);
             item.aligns = (byte)(rdoLookup_Right.Checked ? 1 : 0);
             item.init_value_enable = (byte)(chkLookup_InitValue.Checked ? 1 : 0);
-            TextToByte(txtLookup_InitValue.Text, item.init_value);
+            frmMore.TextToByte(txtLookup_InitValue.Text, item.init_value);
             item.add_prefix_enable = (byte)(chkLookup_Prefix.Checked ? 1 : 0);
-            TextToByte(txtLookup_Prefix.Text, item.add_prefix_code);
+            frmMore.TextToByte(txtLookup_Prefix.Text, item.add_prefix_code);
             item.add_suffix_enable = (byte)(chkLookup_Suffix.Checked ? 1 : 0);
-            TextToByte(txtLookup_Suffix.Text, item.add_suffix_code);
+            frmMore.TextToByte(txtLookup_Suffix.Text, item.add_suffix_code);
             item.auto_enter = (byte)(chkLookup_AutoEnter.Checked ? 1 : 0);
             zacFile.form[idxForm].item[idxFormItem] = item;
             foreach (Form form in Application.OpenForms)
@@ -92,26 +91,6 @@ namespace RenraTro
             txtLookup_InitValue.Enabled = chkLookup_InitValue.Checked;
             txtLookup_Prefix.Enabled = chkLookup_Prefix.Checked;
             txtLookup_Suffix.Enabled = chkLookup_Suffix.Checked;
-        }
-
-        /// <summary>
-        /// The text up to the first zero byte.
-        /// </summary>
-        private string ByteToText(byte[] data)
-        {
-            string text = Encoding.ASCII.GetString(data);
-            int n = text.IndexOf('\0');
-            return (n >= 0) ? text.Substring(0, n) : text;
-        }
-
-        /// <summary>
-        /// Writes the text into the buffer and pads it with zero bytes; the text boxes' MaxLength
-        /// keeps it within the buffer.
-        /// </summary>
-        private void TextToByte(string text, byte[] data)
-        {
-            Array.Clear(data, 0, data.Length);
-            Encoding.ASCII.GetBytes(text, 0, text.Length, data, 0);
         }
 
         private void btnOK_Click(object sender, EventArgs e)

@@ -122,7 +122,7 @@ namespace RenraTro
         /// <summary>
         /// The text up to the first zero byte.
         /// </summary>
-        private string ByteToText(byte[] data)
+        internal static string ByteToText(byte[] data)
         {
             string text = Encoding.ASCII.GetString(data);
             int n = text.IndexOf('\0');
@@ -133,7 +133,7 @@ namespace RenraTro
         /// Writes the text into the buffer and pads it with zero bytes; the text boxes' MaxLength
         /// keeps it within the buffer.
         /// </summary>
-        private void TextToByte(string text, byte[] data)
+        internal static void TextToByte(string text, byte[] data)
         {
             Array.Clear(data, 0, data.Length);
             Encoding.ASCII.GetBytes(text, 0, text.Length, data, 0);
