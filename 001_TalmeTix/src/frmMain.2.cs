@@ -6,6 +6,7 @@ using System.Diagnostics;
 using System.Drawing;
 using System.IO;
 using System.IO.Ports;
+using System.Linq;
 using System.Management;
 using System.Reflection;
 using System.Text;
@@ -380,7 +381,8 @@ namespace TalmeTix
 						this.lvwHistoricalPath.Items[i].Text = (i + 1).ToString();
 					}
 
-					if (lvwHistoricalPath.SelectedItems.Count <= 0)
+					// The list is hidden here, so its items are asked whether one is selected.
+					if (!lvwHistoricalPath.Items.Cast<ListViewItem>().Any(item => item.Selected))
 					{
 						lvwHistoricalPath.Items[0].Selected = true;
 					}
@@ -528,7 +530,7 @@ namespace TalmeTix
 								this.lvwHistoricalPath.Items[i].Text = (i + 1).ToString();
 							}
 
-							if (lvwHistoricalPath.SelectedItems.Count <= 0)
+							if (!lvwHistoricalPath.Items.Cast<ListViewItem>().Any(item => item.Selected))
 							{
 								lvwHistoricalPath.Items[0].Selected = true;
 							}

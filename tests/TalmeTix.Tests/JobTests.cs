@@ -110,6 +110,10 @@ namespace TalmeTix.Tests
 			Ui.Answer(() => Ui.C<Button>(f, "btnBrowse").PerformClick(), fileName: b);
 			Assert.Equal(b, Ui.C<TextBox>(f, "txtBootLoadFile").Text);
 			Assert.Equal(new[] { b, a }, File.ReadAllLines(Path.Combine(AppDir, "Comm.Set")).Skip(5).ToArray());
+			// Paths added while the list is hidden keep one entry selected, so Delete removes one.
+			Ui.C<Button>(f, "btnHistoricalPath").PerformClick();
+			Ui.Answer(() => Ui.C<ToolStripMenuItem>(f, "tsmDelete").PerformClick(), "Yes");
+			Assert.Single(File.ReadAllLines(Path.Combine(AppDir, "Comm.Set")).Skip(5));
 			Ui.Close(f);
 		}
 
