@@ -503,6 +503,16 @@ namespace RenraTro.Tests
             Call(f, "tvwMain_DragDrop", Ctl<TreeView>("tvwMain"), new DragEventArgs(new DataObject(DataFormats.FileDrop, new[] { txt }), 0, 0, 0, DragDropEffects.All, DragDropEffects.None));
             Assert.True(f.Enabled);
             Assert.Single(messages);
+
+            // A text file named .ZAC is no design: refused, the open design stays.
+            string notes = NewFile(".ZAC");
+            File.WriteAllText(notes, "notes");
+            answers.Enqueue(FileAnswer(notes));
+            Ctl<ToolStripMenuItem>("tsmFile_Open").PerformClick();
+            Assert.Equal("File format read errors, please confirm!!", messages[1]);
+            Assert.Equal("New File", Z.filename);
+            Assert.EndsWith("[ New File.ZAC ]", f.Text);
+            Assert.True(frmMain.ZAC_SaveFile);
         }
 
         [DllImport("libX11")]

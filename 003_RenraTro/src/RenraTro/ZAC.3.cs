@@ -33,8 +33,10 @@ namespace RenraTro
                 promptDataItem[i] = zacFile.startup.prompt[i].data.Count;
                 promptDataSize[i] = zacFile.startup.prompt[i].data[0].Length;
             }
+            // A file that is not a design database is refused before the design is touched.
+            if (!QueryData_ToZAC(fn, ref q))
+                return false;
             zacFile.Initialize(fn);
-            QueryData_ToZAC(fn, ref q);
             
             // Packages are applied in the order QueryData_ToZAC returns them. A repeated
             // fixed-layout package overwrites the earlier values. A repeated "Prompt" package
@@ -538,8 +540,8 @@ namespace RenraTro
                 }
 
             }
-            // This method never returns false. Parse failures surface as exceptions from the
-            // indexing and copy calls instead.
+            // Parse failures of a readable database surface as exceptions from the indexing and
+            // copy calls.
             return ret;
         }
         /// <summary>

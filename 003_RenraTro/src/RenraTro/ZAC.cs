@@ -297,18 +297,26 @@ namespace RenraTro
             cmd.Connection = cnn;
             cmd.CommandType = CommandType.Text;
             cmd.CommandText = "SELECT * FROM ZAC;";                        
-            dbReader = cmd.ExecuteReader();           
-
-            while (dbReader.Read())
+            try
             {
-                ZAC_PACKAGE tmpItem=new ZAC_PACKAGE();
-                String name = dbReader["Name"].ToString();
-                // A NULL Content is DBNull and would throw InvalidCastException here.
-                byte[] data = (byte[])dbReader["Content"];
-                
-                tmpItem.Initialize(name, data);
+                dbReader = cmd.ExecuteReader();
 
-                rawdata.Add(tmpItem);
+                while (dbReader.Read())
+                {
+                    ZAC_PACKAGE tmpItem=new ZAC_PACKAGE();
+                    String name = dbReader["Name"].ToString();
+                    // A NULL Content is DBNull and fails the cast, like a file that is no design.
+                    byte[] data = (byte[])dbReader["Content"];
+
+                    tmpItem.Initialize(name, data);
+
+                    rawdata.Add(tmpItem);
+                }
+            }
+            catch (Exception)
+            {
+                // A file that can't be opened or read as a design database.
+                retVal = false;
             }
 
             cmd = null;
