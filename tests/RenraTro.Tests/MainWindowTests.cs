@@ -291,6 +291,37 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void StartupAndSettingsEdits_AreSavedWithTheDesign()
+        {
+            Page("1");
+            Page("2");
+            Assert.True(frmMain.ZAC_SaveFile);
+            Page("1");
+            Ctl<RadioButton>("rdoStartUp_Menu1").Checked = true;
+            Ctl<ComboBox>("cbxStartup_Delimeter").SelectedIndex = 2;
+            Ctl<ComboBox>("cbxField_Delimiter_2").SelectedIndex = 0x3B;
+            Assert.False(frmMain.ZAC_SaveFile);
+            Page("2");
+            Ctl<CheckBox>("chkFunc").Checked = true;
+            Ctl<ComboBox>("cbxFunc_2").SelectedIndex = 3;
+            Ctl<TextBox>("txtSecurity_Password5").Text = "42";
+            Ctl<RadioButton>("rdoInit_StayLCD").Checked = true;
+            Ctl<ComboBox>("cbxInit_StayLCD").SelectedIndex = 5;
+
+            SaveNewOpen();
+            Assert.Equal(1, Z.startup.start_form);
+            Assert.Equal(0x3B, Z.startup.data_delimiter[1]);
+            Page("1");
+            Assert.True(Ctl<RadioButton>("rdoStartUp_Menu1").Checked);
+            Assert.Equal(2, Ctl<ComboBox>("cbxStartup_Delimeter").SelectedIndex);
+            Page("2");
+            Assert.True(Ctl<Panel>("panFunction").Enabled);
+            Assert.Equal(3, Ctl<ComboBox>("cbxFunc_2").SelectedIndex);
+            Assert.Equal("42", Ctl<TextBox>("txtSecurity_Password5").Text);
+            Assert.Equal(5, Ctl<ComboBox>("cbxInit_StayLCD").SelectedIndex);
+        }
+
+        [Fact]
         public void BarcodePage_EditsRestoreAndPreamble()
         {
             Page("201");
@@ -306,7 +337,9 @@ namespace RenraTro.Tests
             Ctl<CheckBox>("chkLC128_3").Checked = false;
             Assert.False(Z.barcode.code128.CheckDigitEnable);
             Ctl<ComboBox>("cbxLCodabar_STSP").SelectedIndex = 2;
+            Ctl<CheckBox>("chkLMSI_Enable").Checked = false;
             Ctl<ComboBox>("cbxLMSI_1").SelectedIndex = 4;
+            Ctl<ComboBox>("cbxLaser_ScanMode").SelectedIndex = 2;
             Ctl<CheckBox>("chkLC11_2").Checked = true;
             Ctl<ComboBox>("cbxLC11_nCheck").SelectedIndex = 1;
             Ctl<ComboBox>("cbxTelepen_Mode").SelectedIndex = 1;
@@ -324,6 +357,8 @@ namespace RenraTro.Tests
             Assert.False(Ctl<CheckBox>("chkLC128_3").Checked);
             Assert.Equal(2, Ctl<ComboBox>("cbxLCodabar_STSP").SelectedIndex);
             Assert.Equal(4, Ctl<ComboBox>("cbxLMSI_1").SelectedIndex);
+            Assert.False(Ctl<CheckBox>("chkLMSI_Enable").Checked);
+            Assert.Equal(2, Ctl<ComboBox>("cbxLaser_ScanMode").SelectedIndex);
             Assert.Equal(1, Ctl<ComboBox>("cbxLC11_nCheck").SelectedIndex);
             Assert.Equal(1, Ctl<ComboBox>("cbxTelepen_Mode").SelectedIndex);
             Assert.Equal("PRE", Ctl<TextBox>("txtLaser_Preambe").Text);

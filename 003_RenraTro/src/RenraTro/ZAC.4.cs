@@ -409,6 +409,7 @@ namespace RenraTro
 
             //MSI
             b_content[25] = (byte)zacFile.barcode.msi.MSI_Flag;
+            Change_Bit(ref b_content, 25, 0, zacFile.barcode.msi.Enable);
             b_content[26] = (byte)zacFile.barcode.msi.Min;
             b_content[27] = (byte)zacFile.barcode.msi.Max;
 

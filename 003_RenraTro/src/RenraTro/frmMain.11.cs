@@ -116,6 +116,136 @@ namespace RenraTro
             }
         }
 
+        /// <summary>
+        /// Shared handler for the radios of the Startup and Settings pages; the radio that becomes
+        /// checked stores what LoadStartUp and LoadSetting show.
+        /// </summary>
+        private void rdoSetting_CheckedChanged(object sender, EventArgs e)
+        {
+            RadioButton sd = (RadioButton)sender;
+            ReleaseFocus();
+            if (Setting || !sd.Checked)
+                return;
+            switch (sd.Name)
+            {
+                // Form 1 is start form 0 and Menu 1 is 1.
+                case "rdoStartUp_Form1": zacFile.startup.start_form = 0; break;
+                case "rdoStartUp_Menu1": zacFile.startup.start_form = 1; break;
+                // 0 means the message stays until a key is pressed.
+                case "rdoInit_Press": zacFile.initial.Stay_LCD_ms = 0; break;
+                case "rdoInit_StayLCD": zacFile.initial.Stay_LCD_ms = (byte)cbxInit_StayLCD.SelectedIndex; break;
+            }
+
+            ZAC_Chenged(false);
+        }
+
+        /// <summary>
+        /// Shared handler for the combos of the Startup and Settings pages; each index is the
+        /// stored value, as LoadStartUp and LoadSetting show it.
+        /// </summary>
+        private void cbxSetting_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            ComboBox sd = (ComboBox)sender;
+            ReleaseFocus();
+            if (Setting)
+                return;
+            byte index = (byte)sd.SelectedIndex;
+            switch (sd.Name)
+            {
+                // Delimiter mode 0 stores no delimiter, mode 1 the first one only, mode 2 both.
+                case "cbxStartup_Delimeter":
+                case "cbxField_Delimiter_1":
+                case "cbxField_Delimiter_2":
+                    {
+                        int mode = cbxStartup_Delimeter.SelectedIndex;
+                        zacFile.startup.data_delimiter[0] = (byte)((mode >= 1) ? cbxField_Delimiter_1.SelectedIndex : 0);
+                        zacFile.startup.data_delimiter[1] = (byte)((mode == 2) ? cbxField_Delimiter_2.SelectedIndex : 0);
+                        break;
+                    }
+                case "cbxInit_DataDeletion": zacFile.initial.Data_Deletion = index; break;
+                case "cbxInit_EntryOptions": zacFile.initial.Entry_Options = index; break;
+                case "cbxInit_StayLCD":
+                    {
+                        if (rdoInit_StayLCD.Checked)
+                            zacFile.initial.Stay_LCD_ms = index;
+                        break;
+                    }
+                case "cbxInit_KeyClick": zacFile.initial.Key_Click = index; break;
+                case "cbxInit_Backlight": zacFile.initial.Backlight = index; break;
+                case "cbxInit_Backlight_ms": zacFile.initial.Backlight_Idle = index; break;
+                case "cbxInit_WarningBeep": zacFile.initial.Warning_Beep = index; break;
+                case "cbxInit_GoodRead": zacFile.initial.Good_Read = index; break;
+                case "cbxInit_CursorMode": zacFile.initial.Corsor_Mode = index; break;
+                // cbxFunc[n] stores function_key.fn[n].
+                default: zacFile.function_key.fn[Array.IndexOf(cbxFunc, sd)] = index; break;
+            }
+
+            ZAC_Chenged(false);
+        }
+
+        /// <summary>
+        /// Shared handler for the check boxes of the Settings page; checked is stored as 1.
+        /// </summary>
+        private void chkSetting_CheckedChanged(object sender, EventArgs e)
+        {
+            CheckBox sd = (CheckBox)sender;
+            ReleaseFocus();
+            switch (sd.Name)
+            {
+                case "chkFunc": panFunction.Enabled = sd.Checked; break;
+            }
+
+            if (Setting)
+                return;
+            byte value = (byte)(sd.Checked ? 1 : 0);
+            switch (sd.Name)
+            {
+                case "chkFunc": zacFile.function_key.enable = value; break;
+                case "chkSecurity_Settings": zacFile.security.Settings = value; break;
+                case "chkSecurity_EditData": zacFile.security.EditData = value; break;
+                case "chkSecurity_DeleteData": zacFile.security.DeleteData = value; break;
+                case "chkSecurity_SetDateTime": zacFile.security.SetDateTime = value; break;
+                case "chkSecurity_LoadApplication": zacFile.security.LoadApplication = value; break;
+                case "chkSecurity_LoadLookup": zacFile.security.LoadLookupFile = value; break;
+                case "chkSecurity_KeyClick": zacFile.security.KeyClick = value; break;
+                case "chkSecurity_BarcodeGoodRead": zacFile.security.BarcodeGoodRead = value; break;
+                case "chkSecurity_MobileLink": zacFile.security.MobileLink = value; break;
+                case "chkSecurity_UploadPort": zacFile.security.UploadPort = value; break;
+                case "chkSecurity_DownloadPort": zacFile.security.DownloadPort = value; break;
+                case "chkSecurity_Baudrate": zacFile.security.Baudrate = value; break;
+                case "chkSecurity_Backlight": zacFile.security.Backlight = value; break;
+                case "chkSecurity_DataDeletion": zacFile.security.DataDeletion = value; break;
+                case "chkSecurity_EntryOption": zacFile.security.EntryOptions = value; break;
+                case "chkSecurity_WarningBeep": zacFile.security.WarningBeep = value; break;
+                case "chkSecurity_AllowUpload": zacFile.security.AllowUploadAGX = value; break;
+                case "chkFn_SaveCollect": zacFile.save_collect_data = value; break;
+                // chkFn[n] stores data_file[n].enable.
+                default: zacFile.data_file[Array.IndexOf(chkFn, sd)].enable = value; break;
+            }
+
+            ZAC_Chenged(false);
+        }
+
+        /// <summary>
+        /// Shared handler for the passwords and data file names: the text fills its buffer,
+        /// padded with zero bytes.
+        /// </summary>
+        private void txtSetting_TextChanged(object sender, EventArgs e)
+        {
+            TextBox sd = (TextBox)sender;
+            if (Setting)
+                return;
+            switch (sd.Name)
+            {
+                case "txtSecurity_Password": StrToByteArray(sd.Text, ref zacFile.security.Password10); break;
+                case "txtSecurity_Password5": StrToByteArray(sd.Text, ref zacFile.security.Password5); break;
+                // txtFn[n] stores data_file[n].filename.
+                default: StrToByteArray(sd.Text, ref zacFile.data_file[Array.IndexOf(txtFn, sd)].filename); break;
+            }
+
+            ZAC_Chenged(false);
+        }
+
         //*************************************************
         //***** Barcode ***********************************
         //*************************************************
@@ -266,6 +396,24 @@ namespace RenraTro
 
             txtLaser_Preambe.Text = ArrayToPrompting(bar.text[0].text, 0, bar.text[0].text.Length);
             txtLaser_Postambe.Text = ArrayToPrompting(bar.text[1].text, 0, bar.text[1].text.Length);
+        }
+
+        /// <summary>
+        /// Shared handler for the scan mode (stored as its index) and time-out combos.
+        /// </summary>
+        private void cbxLaser_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            ComboBox sd = (ComboBox)sender;
+            ReleaseFocus();
+            if (Setting)
+                return;
+            switch (sd.Name)
+            {
+                case "cbxLaser_ScanMode": zacFile.barcode.Scan_Mode = (byte)sd.SelectedIndex; break;
+                case "cbxLaser_TimeOut": zacFile.barcode.TimeOut = byte.Parse(sd.Text); break;
+            }
+
+            ZAC_Chenged(false);
         }
 
         //*************************************************

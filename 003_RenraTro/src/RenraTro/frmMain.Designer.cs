@@ -1172,6 +1172,7 @@ namespace RenraTro
             this.rdoStartUp_Form1.Tag = "Form 1";
             this.rdoStartUp_Form1.Text = "Form 1";
             this.rdoStartUp_Form1.UseVisualStyleBackColor = true;
+            this.rdoStartUp_Form1.CheckedChanged += new System.EventHandler(this.rdoSetting_CheckedChanged);
             // 
             // rdoStartUp_Menu1
             // 
@@ -1182,6 +1183,7 @@ namespace RenraTro
             this.rdoStartUp_Menu1.Tag = "Menu 1";
             this.rdoStartUp_Menu1.Text = "Menu 1";
             this.rdoStartUp_Menu1.UseVisualStyleBackColor = true;
+            this.rdoStartUp_Menu1.CheckedChanged += new System.EventHandler(this.rdoSetting_CheckedChanged);
             // 
             // gbxStartUp_Delimeter
             // 
@@ -1218,6 +1220,7 @@ namespace RenraTro
             this.cbxStartup_Delimeter.Name = "cbxStartup_Delimeter";
             this.cbxStartup_Delimeter.Size = new System.Drawing.Size(190, 22);
             this.cbxStartup_Delimeter.TabIndex = 20;
+            this.cbxStartup_Delimeter.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // cbxField_Delimiter_1
             // 
@@ -1356,6 +1359,7 @@ namespace RenraTro
             this.cbxField_Delimiter_1.Name = "cbxField_Delimiter_1";
             this.cbxField_Delimiter_1.Size = new System.Drawing.Size(90, 22);
             this.cbxField_Delimiter_1.TabIndex = 21;
+            this.cbxField_Delimiter_1.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // cbxField_Delimiter_2
             // 
@@ -1494,6 +1498,7 @@ namespace RenraTro
             this.cbxField_Delimiter_2.Name = "cbxField_Delimiter_2";
             this.cbxField_Delimiter_2.Size = new System.Drawing.Size(90, 22);
             this.cbxField_Delimiter_2.TabIndex = 22;
+            this.cbxField_Delimiter_2.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // tvwPrompt
             // 
@@ -1714,6 +1719,7 @@ namespace RenraTro
             this.cbxInit_KeyClick.Name = "cbxInit_KeyClick";
             this.cbxInit_KeyClick.Size = new System.Drawing.Size(170, 22);
             this.cbxInit_KeyClick.TabIndex = 34;
+            this.cbxInit_KeyClick.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblInit_Backlight
             // 
@@ -1735,6 +1741,7 @@ namespace RenraTro
             this.cbxInit_Backlight.Name = "cbxInit_Backlight";
             this.cbxInit_Backlight.Size = new System.Drawing.Size(170, 22);
             this.cbxInit_Backlight.TabIndex = 36;
+            this.cbxInit_Backlight.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblInit_Backlight_ms
             // 
@@ -1764,6 +1771,7 @@ namespace RenraTro
             this.cbxInit_Backlight_ms.Name = "cbxInit_Backlight_ms";
             this.cbxInit_Backlight_ms.Size = new System.Drawing.Size(70, 22);
             this.cbxInit_Backlight_ms.TabIndex = 38;
+            this.cbxInit_Backlight_ms.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblInit_Backlight_ms1
             // 
@@ -1795,6 +1803,7 @@ namespace RenraTro
             this.cbxInit_CursorMode.Name = "cbxInit_CursorMode";
             this.cbxInit_CursorMode.Size = new System.Drawing.Size(170, 22);
             this.cbxInit_CursorMode.TabIndex = 41;
+            this.cbxInit_CursorMode.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // gbxInit_Notification
             // 
@@ -1830,6 +1839,7 @@ namespace RenraTro
             this.cbxInit_GoodRead.Name = "cbxInit_GoodRead";
             this.cbxInit_GoodRead.Size = new System.Drawing.Size(175, 22);
             this.cbxInit_GoodRead.TabIndex = 44;
+            this.cbxInit_GoodRead.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblInit_WarningBeep
             // 
@@ -1851,6 +1861,7 @@ namespace RenraTro
             this.cbxInit_WarningBeep.Name = "cbxInit_WarningBeep";
             this.cbxInit_WarningBeep.Size = new System.Drawing.Size(175, 22);
             this.cbxInit_WarningBeep.TabIndex = 46;
+            this.cbxInit_WarningBeep.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // gbxInit_Data
             // 
@@ -1887,6 +1898,7 @@ namespace RenraTro
             this.cbxInit_DataDeletion.Name = "cbxInit_DataDeletion";
             this.cbxInit_DataDeletion.Size = new System.Drawing.Size(170, 22);
             this.cbxInit_DataDeletion.TabIndex = 49;
+            this.cbxInit_DataDeletion.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblInit_EntryOptions
             // 
@@ -1908,6 +1920,7 @@ namespace RenraTro
             this.cbxInit_EntryOptions.Name = "cbxInit_EntryOptions";
             this.cbxInit_EntryOptions.Size = new System.Drawing.Size(170, 22);
             this.cbxInit_EntryOptions.TabIndex = 51;
+            this.cbxInit_EntryOptions.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // panInit_DataDeletion
             // 
@@ -1929,6 +1942,7 @@ namespace RenraTro
             this.rdoInit_Press.Tag = "Press any key to continue";
             this.rdoInit_Press.Text = "Press any key to continue";
             this.rdoInit_Press.UseVisualStyleBackColor = true;
+            this.rdoInit_Press.CheckedChanged += new System.EventHandler(this.rdoSetting_CheckedChanged);
             // 
             // rdoInit_StayLCD
             // 
@@ -1939,6 +1953,7 @@ namespace RenraTro
             this.rdoInit_StayLCD.Tag = "Stay on LCD";
             this.rdoInit_StayLCD.Text = "Stay on LCD";
             this.rdoInit_StayLCD.UseVisualStyleBackColor = true;
+            this.rdoInit_StayLCD.CheckedChanged += new System.EventHandler(this.rdoSetting_CheckedChanged);
             // 
             // lblInit_StayLCD
             // 
@@ -1968,6 +1983,7 @@ namespace RenraTro
             this.cbxInit_StayLCD.Name = "cbxInit_StayLCD";
             this.cbxInit_StayLCD.Size = new System.Drawing.Size(70, 22);
             this.cbxInit_StayLCD.TabIndex = 56;
+            this.cbxInit_StayLCD.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // tabFunctionKey
             // 
@@ -1999,6 +2015,7 @@ namespace RenraTro
             this.chkFunc.Tag = "Enable Function Keys";
             this.chkFunc.Text = "Enable Function Keys";
             this.chkFunc.UseVisualStyleBackColor = true;
+            this.chkFunc.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // panFunction
             // 
@@ -2060,6 +2077,7 @@ namespace RenraTro
             this.cbxFunc_1.Name = "cbxFunc_1";
             this.cbxFunc_1.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_1.TabIndex = 62;
+            this.cbxFunc_1.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_2
             // 
@@ -2100,6 +2118,7 @@ namespace RenraTro
             this.cbxFunc_2.Name = "cbxFunc_2";
             this.cbxFunc_2.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_2.TabIndex = 64;
+            this.cbxFunc_2.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_3
             // 
@@ -2140,6 +2159,7 @@ namespace RenraTro
             this.cbxFunc_3.Name = "cbxFunc_3";
             this.cbxFunc_3.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_3.TabIndex = 66;
+            this.cbxFunc_3.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_4
             // 
@@ -2180,6 +2200,7 @@ namespace RenraTro
             this.cbxFunc_4.Name = "cbxFunc_4";
             this.cbxFunc_4.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_4.TabIndex = 68;
+            this.cbxFunc_4.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_5
             // 
@@ -2220,6 +2241,7 @@ namespace RenraTro
             this.cbxFunc_5.Name = "cbxFunc_5";
             this.cbxFunc_5.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_5.TabIndex = 70;
+            this.cbxFunc_5.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_6
             // 
@@ -2260,6 +2282,7 @@ namespace RenraTro
             this.cbxFunc_6.Name = "cbxFunc_6";
             this.cbxFunc_6.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_6.TabIndex = 72;
+            this.cbxFunc_6.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // lblFunc_7
             // 
@@ -2300,6 +2323,7 @@ namespace RenraTro
             this.cbxFunc_7.Name = "cbxFunc_7";
             this.cbxFunc_7.Size = new System.Drawing.Size(200, 22);
             this.cbxFunc_7.TabIndex = 74;
+            this.cbxFunc_7.SelectedIndexChanged += new System.EventHandler(this.cbxSetting_SelectedIndexChanged);
             // 
             // tabSecurity
             // 
@@ -2355,6 +2379,7 @@ namespace RenraTro
             this.txtSecurity_Password.PasswordChar = '*';
             this.txtSecurity_Password.Size = new System.Drawing.Size(150, 22);
             this.txtSecurity_Password.TabIndex = 79;
+            this.txtSecurity_Password.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // lblSecurity_Pwd_1
             // 
@@ -2396,6 +2421,7 @@ namespace RenraTro
             this.chkSecurity_Settings.Tag = "Settings";
             this.chkSecurity_Settings.Text = "Settings";
             this.chkSecurity_Settings.UseVisualStyleBackColor = true;
+            this.chkSecurity_Settings.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_EditData
             // 
@@ -2406,6 +2432,7 @@ namespace RenraTro
             this.chkSecurity_EditData.Tag = "Edit Data";
             this.chkSecurity_EditData.Text = "Edit Data";
             this.chkSecurity_EditData.UseVisualStyleBackColor = true;
+            this.chkSecurity_EditData.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_DeleteData
             // 
@@ -2416,6 +2443,7 @@ namespace RenraTro
             this.chkSecurity_DeleteData.Tag = "Delete Data";
             this.chkSecurity_DeleteData.Text = "Delete Data";
             this.chkSecurity_DeleteData.UseVisualStyleBackColor = true;
+            this.chkSecurity_DeleteData.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_SetDateTime
             // 
@@ -2426,6 +2454,7 @@ namespace RenraTro
             this.chkSecurity_SetDateTime.Tag = "Set Date/Time";
             this.chkSecurity_SetDateTime.Text = "Set Date/Time";
             this.chkSecurity_SetDateTime.UseVisualStyleBackColor = true;
+            this.chkSecurity_SetDateTime.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_LoadApplication
             // 
@@ -2436,6 +2465,7 @@ namespace RenraTro
             this.chkSecurity_LoadApplication.Tag = "Load Application";
             this.chkSecurity_LoadApplication.Text = "Load Application";
             this.chkSecurity_LoadApplication.UseVisualStyleBackColor = true;
+            this.chkSecurity_LoadApplication.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_LoadLookup
             // 
@@ -2446,6 +2476,7 @@ namespace RenraTro
             this.chkSecurity_LoadLookup.Tag = "Load Lookup File";
             this.chkSecurity_LoadLookup.Text = "Load Lookup File";
             this.chkSecurity_LoadLookup.UseVisualStyleBackColor = true;
+            this.chkSecurity_LoadLookup.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // panSecurity_Setting
             // 
@@ -2477,6 +2508,7 @@ namespace RenraTro
             this.chkSecurity_KeyClick.Tag = "Key Click";
             this.chkSecurity_KeyClick.Text = "Key Click";
             this.chkSecurity_KeyClick.UseVisualStyleBackColor = true;
+            this.chkSecurity_KeyClick.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_BarcodeGoodRead
             // 
@@ -2487,6 +2519,7 @@ namespace RenraTro
             this.chkSecurity_BarcodeGoodRead.Tag = "Barcode Good Read";
             this.chkSecurity_BarcodeGoodRead.Text = "Barcode Good Read";
             this.chkSecurity_BarcodeGoodRead.UseVisualStyleBackColor = true;
+            this.chkSecurity_BarcodeGoodRead.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_WarningBeep
             // 
@@ -2497,6 +2530,7 @@ namespace RenraTro
             this.chkSecurity_WarningBeep.Tag = "Warning Beep";
             this.chkSecurity_WarningBeep.Text = "Warning Beep";
             this.chkSecurity_WarningBeep.UseVisualStyleBackColor = true;
+            this.chkSecurity_WarningBeep.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_Backlight
             // 
@@ -2507,6 +2541,7 @@ namespace RenraTro
             this.chkSecurity_Backlight.Tag = "Backlight";
             this.chkSecurity_Backlight.Text = "Backlight";
             this.chkSecurity_Backlight.UseVisualStyleBackColor = true;
+            this.chkSecurity_Backlight.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_DataDeletion
             // 
@@ -2517,6 +2552,7 @@ namespace RenraTro
             this.chkSecurity_DataDeletion.Tag = "Data Deletion";
             this.chkSecurity_DataDeletion.Text = "Data Deletion";
             this.chkSecurity_DataDeletion.UseVisualStyleBackColor = true;
+            this.chkSecurity_DataDeletion.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_EntryOption
             // 
@@ -2527,6 +2563,7 @@ namespace RenraTro
             this.chkSecurity_EntryOption.Tag = "Entry Options";
             this.chkSecurity_EntryOption.Text = "Entry Options";
             this.chkSecurity_EntryOption.UseVisualStyleBackColor = true;
+            this.chkSecurity_EntryOption.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_UploadPort
             // 
@@ -2537,6 +2574,7 @@ namespace RenraTro
             this.chkSecurity_UploadPort.Tag = "Upload Port";
             this.chkSecurity_UploadPort.Text = "Upload Port";
             this.chkSecurity_UploadPort.UseVisualStyleBackColor = true;
+            this.chkSecurity_UploadPort.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_DownloadPort
             // 
@@ -2547,6 +2585,7 @@ namespace RenraTro
             this.chkSecurity_DownloadPort.Tag = "Download Port";
             this.chkSecurity_DownloadPort.Text = "Download Port";
             this.chkSecurity_DownloadPort.UseVisualStyleBackColor = true;
+            this.chkSecurity_DownloadPort.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_Baudrate
             // 
@@ -2557,6 +2596,7 @@ namespace RenraTro
             this.chkSecurity_Baudrate.Tag = "Baudrate";
             this.chkSecurity_Baudrate.Text = "Baudrate";
             this.chkSecurity_Baudrate.UseVisualStyleBackColor = true;
+            this.chkSecurity_Baudrate.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_MobileLink
             // 
@@ -2567,6 +2607,7 @@ namespace RenraTro
             this.chkSecurity_MobileLink.Tag = "Mobile Link";
             this.chkSecurity_MobileLink.Text = "Mobile Link";
             this.chkSecurity_MobileLink.UseVisualStyleBackColor = true;
+            this.chkSecurity_MobileLink.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkSecurity_Comminution
             // 
@@ -2630,6 +2671,7 @@ namespace RenraTro
             this.chkSecurity_AllowUpload.Tag = "Allow to upload the application";
             this.chkSecurity_AllowUpload.Text = "Allow to upload the application";
             this.chkSecurity_AllowUpload.UseVisualStyleBackColor = true;
+            this.chkSecurity_AllowUpload.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // lblSecurity_Password5
             // 
@@ -2648,6 +2690,7 @@ namespace RenraTro
             this.txtSecurity_Password5.PasswordChar = '*';
             this.txtSecurity_Password5.Size = new System.Drawing.Size(150, 22);
             this.txtSecurity_Password5.TabIndex = 107;
+            this.txtSecurity_Password5.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // tabFilename
             // 
@@ -2698,6 +2741,7 @@ namespace RenraTro
             this.chkFn_SaveCollect.Tag = "Save Collected Data";
             this.chkFn_SaveCollect.Text = "Save Collected Data";
             this.chkFn_SaveCollect.UseVisualStyleBackColor = true;
+            this.chkFn_SaveCollect.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // chkFn_Form0
             // 
@@ -2708,6 +2752,7 @@ namespace RenraTro
             this.chkFn_Form0.Tag = "Form 1";
             this.chkFn_Form0.Text = "Form 1";
             this.chkFn_Form0.UseVisualStyleBackColor = true;
+            this.chkFn_Form0.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form0
             // 
@@ -2716,6 +2761,7 @@ namespace RenraTro
             this.txtFn_Form0.Name = "txtFn_Form0";
             this.txtFn_Form0.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form0.TabIndex = 112;
+            this.txtFn_Form0.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form1
             // 
@@ -2726,6 +2772,7 @@ namespace RenraTro
             this.chkFn_Form1.Tag = "Form 2";
             this.chkFn_Form1.Text = "Form 2";
             this.chkFn_Form1.UseVisualStyleBackColor = true;
+            this.chkFn_Form1.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form1
             // 
@@ -2734,6 +2781,7 @@ namespace RenraTro
             this.txtFn_Form1.Name = "txtFn_Form1";
             this.txtFn_Form1.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form1.TabIndex = 114;
+            this.txtFn_Form1.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form2
             // 
@@ -2744,6 +2792,7 @@ namespace RenraTro
             this.chkFn_Form2.Tag = "Form 3";
             this.chkFn_Form2.Text = "Form 3";
             this.chkFn_Form2.UseVisualStyleBackColor = true;
+            this.chkFn_Form2.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form2
             // 
@@ -2752,6 +2801,7 @@ namespace RenraTro
             this.txtFn_Form2.Name = "txtFn_Form2";
             this.txtFn_Form2.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form2.TabIndex = 116;
+            this.txtFn_Form2.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form3
             // 
@@ -2762,6 +2812,7 @@ namespace RenraTro
             this.chkFn_Form3.Tag = "Form 4";
             this.chkFn_Form3.Text = "Form 4";
             this.chkFn_Form3.UseVisualStyleBackColor = true;
+            this.chkFn_Form3.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form3
             // 
@@ -2770,6 +2821,7 @@ namespace RenraTro
             this.txtFn_Form3.Name = "txtFn_Form3";
             this.txtFn_Form3.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form3.TabIndex = 118;
+            this.txtFn_Form3.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form4
             // 
@@ -2780,6 +2832,7 @@ namespace RenraTro
             this.chkFn_Form4.Tag = "Form 5";
             this.chkFn_Form4.Text = "Form 5";
             this.chkFn_Form4.UseVisualStyleBackColor = true;
+            this.chkFn_Form4.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form4
             // 
@@ -2788,6 +2841,7 @@ namespace RenraTro
             this.txtFn_Form4.Name = "txtFn_Form4";
             this.txtFn_Form4.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form4.TabIndex = 120;
+            this.txtFn_Form4.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form5
             // 
@@ -2798,6 +2852,7 @@ namespace RenraTro
             this.chkFn_Form5.Tag = "Form 6";
             this.chkFn_Form5.Text = "Form 6";
             this.chkFn_Form5.UseVisualStyleBackColor = true;
+            this.chkFn_Form5.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form5
             // 
@@ -2806,6 +2861,7 @@ namespace RenraTro
             this.txtFn_Form5.Name = "txtFn_Form5";
             this.txtFn_Form5.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form5.TabIndex = 122;
+            this.txtFn_Form5.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form6
             // 
@@ -2816,6 +2872,7 @@ namespace RenraTro
             this.chkFn_Form6.Tag = "Form 7";
             this.chkFn_Form6.Text = "Form 7";
             this.chkFn_Form6.UseVisualStyleBackColor = true;
+            this.chkFn_Form6.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form6
             // 
@@ -2824,6 +2881,7 @@ namespace RenraTro
             this.txtFn_Form6.Name = "txtFn_Form6";
             this.txtFn_Form6.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form6.TabIndex = 124;
+            this.txtFn_Form6.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form7
             // 
@@ -2834,6 +2892,7 @@ namespace RenraTro
             this.chkFn_Form7.Tag = "Form 8";
             this.chkFn_Form7.Text = "Form 8";
             this.chkFn_Form7.UseVisualStyleBackColor = true;
+            this.chkFn_Form7.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form7
             // 
@@ -2842,6 +2901,7 @@ namespace RenraTro
             this.txtFn_Form7.Name = "txtFn_Form7";
             this.txtFn_Form7.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form7.TabIndex = 126;
+            this.txtFn_Form7.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form8
             // 
@@ -2852,6 +2912,7 @@ namespace RenraTro
             this.chkFn_Form8.Tag = "Form 9";
             this.chkFn_Form8.Text = "Form 9";
             this.chkFn_Form8.UseVisualStyleBackColor = true;
+            this.chkFn_Form8.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form8
             // 
@@ -2860,6 +2921,7 @@ namespace RenraTro
             this.txtFn_Form8.Name = "txtFn_Form8";
             this.txtFn_Form8.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form8.TabIndex = 128;
+            this.txtFn_Form8.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // chkFn_Form9
             // 
@@ -2870,6 +2932,7 @@ namespace RenraTro
             this.chkFn_Form9.Tag = "Form 10";
             this.chkFn_Form9.Text = "Form 10";
             this.chkFn_Form9.UseVisualStyleBackColor = true;
+            this.chkFn_Form9.CheckedChanged += new System.EventHandler(this.chkSetting_CheckedChanged);
             // 
             // txtFn_Form9
             // 
@@ -2878,6 +2941,7 @@ namespace RenraTro
             this.txtFn_Form9.Name = "txtFn_Form9";
             this.txtFn_Form9.Size = new System.Drawing.Size(200, 22);
             this.txtFn_Form9.TabIndex = 130;
+            this.txtFn_Form9.TextChanged += new System.EventHandler(this.txtSetting_TextChanged);
             // 
             // btnInit_Reset
             // 
@@ -2984,6 +3048,7 @@ namespace RenraTro
             this.cbxLaser_ScanMode.Name = "cbxLaser_ScanMode";
             this.cbxLaser_ScanMode.Size = new System.Drawing.Size(180, 22);
             this.cbxLaser_ScanMode.TabIndex = 137;
+            this.cbxLaser_ScanMode.SelectedIndexChanged += new System.EventHandler(this.cbxLaser_SelectedIndexChanged);
             // 
             // lblLaser_TimeOut
             // 
@@ -3014,6 +3079,7 @@ namespace RenraTro
             this.cbxLaser_TimeOut.Name = "cbxLaser_TimeOut";
             this.cbxLaser_TimeOut.Size = new System.Drawing.Size(60, 22);
             this.cbxLaser_TimeOut.TabIndex = 139;
+            this.cbxLaser_TimeOut.SelectedIndexChanged += new System.EventHandler(this.cbxLaser_SelectedIndexChanged);
             // 
             // lblLaser_TimeOutSec
             // 
