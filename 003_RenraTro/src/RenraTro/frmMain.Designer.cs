@@ -3041,9 +3041,7 @@ namespace RenraTro
             "Test",
             "Repeat",
             "Laser",
-            "Auto Power Off",
-            "Alternate",
-            "Aiming"});
+            "Auto Power Off"});
             this.cbxLaser_ScanMode.Location = new System.Drawing.Point(115, 24);
             this.cbxLaser_ScanMode.Name = "cbxLaser_ScanMode";
             this.cbxLaser_ScanMode.Size = new System.Drawing.Size(180, 22);
