@@ -81,6 +81,8 @@ namespace InTheHand.Net.Bluetooth
     {
         internal static readonly Dictionary<string, string> Paired = new Dictionary<string, string>();
         internal static readonly Dictionary<string, List<Guid>> Services = new Dictionary<string, List<Guid>>();
+        /// <summary>Addresses whose SerialPort service was turned on, in the order first turned on.</summary>
+        internal static readonly List<string> SerialPorts = new List<string>();
 
         internal static IEnumerable<string[]> Lines()
         {
@@ -202,6 +204,8 @@ namespace InTheHand.Net.Sockets
                 Stack.Services[key].Remove(service);
                 if (state)
                     Stack.Services[key].Add(service);
+                if (state && service == BluetoothService.SerialPort && !Stack.SerialPorts.Contains(key))
+                    Stack.SerialPorts.Add(key);
             }
         }
     }

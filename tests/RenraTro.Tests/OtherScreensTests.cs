@@ -220,17 +220,17 @@ namespace RenraTro.Tests
         }
 
         [Fact]
-        public void BTMessage_PairsTheDevice_ThenStopsAtTheComPortSearch()
+        public void BTMessage_PairsTheDevice_FindsItsComPort()
         {
-            File.WriteAllText(devices, "radio\ndevice 00:11:22:33:44:55 1234 Z-9000 terminal\n");
+            File.WriteAllText(devices, "radio\ndevice 001122334455 1234 Z-9000 terminal\ndevice 00:11:22:33:44:66 12345678 Other\n");
             using (MessageBoxes boxes = new MessageBoxes(DialogResult.OK))
             {
-                frmBTMessage form = Pair("00:11:22:33:44:55", "1234");
+                frmBTMessage form = Pair("001122334455", "1234");
                 Assert.Equal("", boxes.Text);
                 Assert.Equal("Z-9000 terminal", form.BT_Device_Name);
-                // The port search is WMI, which Mono lacks: no port is found.
-                Assert.Equal("", form.COM);
-                Assert.False(form.Dongle);
+                // The stand-in numbers the ports for the process, so only the form is checked.
+                Assert.Matches("^COM[0-9]+$", form.COM);
+                Assert.True(form.Dongle);
                 Assert.Equal(100, Field<ProgressBar>(form, "pbrCompare").Value);
             }
         }
