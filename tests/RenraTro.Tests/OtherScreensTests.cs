@@ -236,6 +236,22 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void BTMessage_WrongPin_NotPairedAndNoComPort()
+        {
+            File.WriteAllText(devices, "radio\ndevice 001122334455 1234 Z-9000 terminal\n");
+            using (MessageBoxes boxes = new MessageBoxes(DialogResult.OK))
+            {
+                // Turning the serial service on fails for the unpaired device; the form's catch ends it.
+                frmBTMessage form = Pair("001122334455", "0000");
+                Assert.Equal("", boxes.Text);
+                Assert.Equal("Z-9000 terminal", form.BT_Device_Name);
+                Assert.Equal("", form.COM);
+                Assert.False(form.Dongle);
+                Assert.Equal(100, Field<ProgressBar>(form, "pbrCompare").Value);
+            }
+        }
+
+        [Fact]
         public void BTMessage_NoRadio_SaysSo()
         {
             File.Delete(devices);
