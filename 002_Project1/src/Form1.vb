@@ -631,6 +631,10 @@ Partial Friend Class Form1
 			'-----Get port name
 			Result = PortEnumGet(0, 0, Port)
 			Result = PortOpen(Port)
+			If (Result = 0) Then
+				Result = MsgBox("Can't open port!", , "Solution VB")
+				Exit Sub
+			End If
 
 			'-----Start printing
 			Result = SetMeasurement(1, 0)
@@ -665,6 +669,10 @@ Partial Friend Class Form1
         If (PortNum > 0) Then
             Result = PortEnumGet(3, 0, Port)
             Result = PortOpen(Port)
+            If (Result = 0) Then
+                Result = MsgBox("Can't open port!", , "Solution VB")
+                Exit Sub
+            End If
 
             '-----Start printing
             Result = SetMeasurement(1, 0)
@@ -699,6 +707,10 @@ Partial Friend Class Form1
         If (PortNum > 0) Then
             Result = PortEnumGet(2, 0, Port)
             Result = PortOpen(Port)
+            If (Result = 0) Then
+                Result = MsgBox("Can't open port!", , "Solution VB")
+                Exit Sub
+            End If
 
             '-----Start printing
             Result = SetMeasurement(1, 0)
@@ -749,6 +761,10 @@ Partial Friend Class Form1
 			' PortSetupSerial runs before PortOpen so that 115200 baud, 8 data bits, parity 0, 1
 			' stop bit and flow control 1 are in place when the port opens.
 			Result = PortOpen(Port)
+			If (Result = 0) Then
+				Result = MsgBox("Can't open port!", , "Solution VB")
+				Exit Sub
+			End If
 
 			'-----Start printing
 			Result = SetMeasurement(1, 0)
@@ -760,7 +776,7 @@ Partial Friend Class Form1
 			Dim nFontHor As Integer = 1
 			Dim nFontVer As Integer = 1
 			Dim bReverse As Integer = 0
-			Dim nDataLen As Integer = 17
+			Dim nDataLen As Integer = 16
 			Dim pData As String = "Print from RS232"
 
 			Result = PrintText(fX, fY, nRotation, nFontID, nFontHor, nFontVer, bReverse, nDataLen, pData)
@@ -799,7 +815,7 @@ Partial Friend Class Form1
 		Dim nFontHor As Integer = 1
 		Dim nFontVer As Integer = 1
 		Dim bReverse As Integer = 0
-        Dim nDataLen As Integer = 17
+        Dim nDataLen As Integer = 16
         ' The variable is reused for the print text. PortOpen has already taken the port name, so
         ' overwriting it does not change the open port.
         Port = "Print from RS232"
