@@ -276,6 +276,7 @@ namespace TalmeTix
 				this.width = page.width;
 				this.height = page.height;
 				this.size = page.size;
+				this.count = page.count;
 				this.language[0] = page.language[0];
 				this.language[1] = page.language[1];
 

@@ -105,6 +105,10 @@ namespace TalmeTix.Tests
 			{
 				Assert.Equal(8, font.pages[0].width);
 				Assert.Equal(2, font.pages[0].fonts.Count);
+
+				frmMain._PAGE copy = new frmMain._PAGE();
+				copy.Clone(font.pages[0]);
+				Assert.Equal(2, copy.count);
 			}
 		}
 
