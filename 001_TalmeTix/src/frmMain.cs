@@ -110,7 +110,7 @@ namespace TalmeTix
 
 			/// <summary>
 			/// Builds block 0: the file name, a zero byte, then the decimal length as ASCII text.
-			/// Names longer than 125 bytes switch the block to a 1024-byte payload.
+			/// A name and length that do not fit 128 bytes switch the block to a 1024-byte payload.
 			/// </summary>
 			private void FirstPackage(string fname, int flen, ref List<byte[]> package)
 			{
@@ -120,7 +120,7 @@ namespace TalmeTix
 				byte[] crcValue = new byte[2];
 				byte[] first = new byte[1];
 
-				if (byteName.Length > 125)
+				if ((byteName.Length + 1 + byteLength.Length) > 128)
 				{
 					first = new byte[1029]; // 1024 + 3 + 2.
 				}
@@ -131,7 +131,7 @@ namespace TalmeTix
 
 				// Marker 1 means a 128-byte payload and 2 means a 1024-byte payload, matching the
 				// buffer chosen above. Block number 0 goes with complement 255.
-				first[0] = (byte)((byteName.Length > 125) ? 2 : 1);
+				first[0] = (byte)((first.Length == 1029) ? 2 : 1);
 				first[1] = 0;
 				first[2] = 255;
 

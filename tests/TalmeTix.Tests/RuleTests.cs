@@ -78,6 +78,14 @@ namespace TalmeTix.Tests
 			Assert.Equal(new byte[133], blocks[4].Select((b, i) => i < 3 ? (byte)0 : b));
 			Assert.Equal(new byte[] { 1, 0, 255 }, blocks[4].Take(3));
 			Assert.Empty(Blocks("empty.bin", new byte[0]));
+
+			// A 125-byte name leaves no room in 128 bytes for the length text, so block 0 takes 1024.
+			string longName = new string('n', 121) + ".bin";
+			blocks = Blocks(longName, data);
+			Assert.Equal(1029, blocks[0].Length);
+			Assert.Equal(new byte[] { 2, 0, 255 }, blocks[0].Take(3));
+			Assert.Equal(longName + "\02500\0", Encoding.ASCII.GetString(blocks[0], 3, 131));
+			Assert.Equal(Crc(blocks[0]), blocks[0].Skip(1027));
 		}
 
 		[Fact]
