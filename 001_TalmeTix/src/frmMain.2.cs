@@ -1040,7 +1040,7 @@ namespace TalmeTix
 		/// </summary>
 		public bool CalverioFontFromFile(string fn, ref _FONT font)
 		{
-			System.IO.FileStream srcFile = new System.IO.FileStream(fn, System.IO.FileMode.Open);
+			System.IO.FileStream srcFile = new System.IO.FileStream(fn, System.IO.FileMode.Open, System.IO.FileAccess.Read);
 			List<ushort> codings = new System.Collections.Generic.List<ushort>();
 			List<byte[]> languages = new System.Collections.Generic.List<byte[]>();
 			List<ushort> counts = new System.Collections.Generic.List<ushort>();

@@ -46,7 +46,7 @@ namespace TalmeTix
 			/// </summary>
 			public int ConvertBootloadPackage()
 			{
-				FileStream fStream = new FileStream(this.FullName, FileMode.Open);
+				FileStream fStream = new FileStream(this.FullName, FileMode.Open, FileAccess.Read);
 				int nPackages = 0;
 
 				if (this.btyLoad == null)

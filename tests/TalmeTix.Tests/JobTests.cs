@@ -216,6 +216,20 @@ namespace TalmeTix.Tests
 			Assert.Equal("Bootload File Has Finished!!", Upload(f, good));
 			AssertReceived(good);
 
+			// A read-only font file (immutable, so not writable even for root) is read and sent too.
+			Process.Start("chattr", "+i " + good).WaitForExit();
+
+			try
+			{
+				File.Delete(Path.Combine(DeviceFixture.Received, "good.zff"));
+				Assert.Equal("Bootload File Has Finished!!", Upload(f, good));
+				AssertReceived(good);
+			}
+			finally
+			{
+				Process.Start("chattr", "-i " + good).WaitForExit();
+			}
+
 			Ui.C<TextBox>(f, "txtBootLoadFile").Text = bad;
 			Assert.Equal(new[] { "The font file formats are wrong !!" }, Ui.Answer(() => Ui.C<Button>(f, "btnStartBootLoad").PerformClick()));
 			Ui.Close(f);
