@@ -121,6 +121,7 @@ namespace TalmeTix
 			{
 				this.Close();
 				this.Dispose();
+				return;
 			}
 
 			if (System.IO.File.Exists(Application.StartupPath + "\\Logo.jpg") == true)
