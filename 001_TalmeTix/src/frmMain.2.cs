@@ -1213,6 +1213,9 @@ namespace TalmeTix
 						// bytes per row and drops the top 4 bits of the second byte.
 						if (ToBinaryArray(bin, ref pattern, 1, font.pages[i].height, font.pages[i].width) == false)
 						{
+							srcFile.Close();
+							srcFile = null;
+
 							return false;
 						}
 
