@@ -121,6 +121,7 @@ namespace TalmeTix
 			{
 				this.Close();
 				this.Dispose();
+				return;
 			}
 
 			if (System.IO.File.Exists(Application.StartupPath + "\\Logo.jpg") == true)
@@ -1040,7 +1041,7 @@ namespace TalmeTix
 		/// </summary>
 		public bool CalverioFontFromFile(string fn, ref _FONT font)
 		{
-			System.IO.FileStream srcFile = new System.IO.FileStream(fn, System.IO.FileMode.Open);
+			System.IO.FileStream srcFile = new System.IO.FileStream(fn, System.IO.FileMode.Open, System.IO.FileAccess.Read);
 			List<ushort> codings = new System.Collections.Generic.List<ushort>();
 			List<byte[]> languages = new System.Collections.Generic.List<byte[]>();
 			List<ushort> counts = new System.Collections.Generic.List<ushort>();
@@ -1212,6 +1213,9 @@ namespace TalmeTix
 						// bytes per row and drops the top 4 bits of the second byte.
 						if (ToBinaryArray(bin, ref pattern, 1, font.pages[i].height, font.pages[i].width) == false)
 						{
+							srcFile.Close();
+							srcFile = null;
+
 							return false;
 						}
 
