@@ -9,7 +9,7 @@ using System.Text;
 
 namespace Microsoft.Office.Interop.Excel
 {
-    public enum XlFileFormat { xlAddIn = 18 }
+    public enum XlFileFormat { xlWorkbookNormal = -4143 }
 
     public enum XlSaveAsAccessMode { xlNoChange = 1 }
 

@@ -17,7 +17,7 @@ namespace ExcelLibrary.SpreadSheet
         /// <summary>
         /// Every workbook is saved in this format, whatever extension the target path has.
         /// </summary>
-        XlFileFormat xlf = Microsoft.Office.Interop.Excel.XlFileFormat.xlAddIn;
+        XlFileFormat xlf = Microsoft.Office.Interop.Excel.XlFileFormat.xlWorkbookNormal;
         Excel.Application excelApp;
         Excel._Workbook wBook;
         Excel._Worksheet wSheet;
