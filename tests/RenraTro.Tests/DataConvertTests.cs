@@ -146,6 +146,10 @@ namespace RenraTro.Tests
             string nowhere = Path.Combine(dir, "no-such-folder", "out.xls");
             Assert.Equal("-1", new Execl().RunField(nowhere, fn, fields, false, false));
             Assert.Equal("-1", new Execl().RunDelimiter(nowhere, fn, ",", false));
+            // A missing text file writes nothing and is reported as a failure.
+            string none = Path.Combine(dir, "missing.txt");
+            Assert.Equal("-1", new Execl().RunDelimiter(xls, none, ",", false));
+            Assert.Equal("-1", new Execl().RunField(xls, none, fields, false, false));
 
             Assert.Equal("Please select the text file and the Excel file!!", Convert(Path.Combine(dir, "missing.txt"), Path.Combine(dir, "new.xls")));
             Assert.False(File.Exists(Path.Combine(dir, "new.xls")));

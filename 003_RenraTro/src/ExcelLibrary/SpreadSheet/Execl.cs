@@ -10,7 +10,7 @@ namespace ExcelLibrary.SpreadSheet
 {
     /// <summary>
     /// Builds a one-sheet Excel workbook from a text file. Both methods return "" on success and
-    /// "-1" when an exception is caught.
+    /// "-1" when the text file is missing or an exception is caught.
     /// </summary>
     public class Execl
     {
@@ -43,6 +43,7 @@ namespace ExcelLibrary.SpreadSheet
             // Text format on every cell keeps values such as leading-zero codes as written instead
             // of turning them into numbers.
             wSheet.Cells.NumberFormat = "@";
+            System.IO.StreamReader dataReader = null;
 
             try
             {
@@ -53,7 +54,7 @@ namespace ExcelLibrary.SpreadSheet
                     
                     if (System.IO.File.Exists(fn))
                     {
-                        System.IO.StreamReader dataReader = new System.IO.StreamReader(fn, Encoding.Default);
+                        dataReader = new System.IO.StreamReader(fn, Encoding.Default);
                         string streamStr = "";
 
                         streamStr = dataReader.ReadLine();
@@ -88,18 +89,10 @@ namespace ExcelLibrary.SpreadSheet
                     {
                         return ret;
                     }
-                        
-                        wBook.Close(false, Type.Missing, Type.Missing);
-                        excelApp.Quit();
-                        // Releasing the COM object and collecting lets the Excel process exit
-                        // after Quit.
-                        if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
-                        wBook = null;
-                        wSheet = null;
-                        excelApp = null;
-                        GC.Collect();
-
+                    }
+                    else
+                    {
+                        return ret;
                     }
                 }
                 catch
@@ -110,6 +103,22 @@ namespace ExcelLibrary.SpreadSheet
             catch
             {
                 return ret;
+            }
+            finally
+            {
+                // The reader, the workbook and Excel are released on every way out.
+                if (dataReader != null)
+                    dataReader.Close();
+                wBook.Close(false, Type.Missing, Type.Missing);
+                excelApp.Quit();
+                // Releasing the COM object and collecting lets the Excel process exit
+                // after Quit.
+                if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
+                wBook = null;
+                wSheet = null;
+                excelApp = null;
+                GC.Collect();
             }
             return ret = ""; //table 建立成功!!
 
@@ -125,7 +134,7 @@ namespace ExcelLibrary.SpreadSheet
             string stream = "";
             List<string> streamAry = new List<string>();
 
-            // Excel is only started when fn exists. Otherwise nothing is written and "" is
+            // Excel is only started when fn exists. Otherwise nothing is written and "-1" is
             // returned.
             if (System.IO.File.Exists(fn))
             {
@@ -214,15 +223,6 @@ namespace ExcelLibrary.SpreadSheet
                         {
                             return ret;
                         }
-                        //自動關閉 Excel 介面
-                        wBook.Close(false, Type.Missing, Type.Missing);
-                        excelApp.Quit();
-                        if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
-                        wBook = null;
-                        wSheet = null;
-                        excelApp = null;
-                        GC.Collect();
                     }
                     catch
                     {
@@ -233,7 +233,22 @@ namespace ExcelLibrary.SpreadSheet
                 {
                     return ret;
                 }
-                
+                finally
+                {
+                    //自動關閉 Excel 介面
+                    wBook.Close(false, Type.Missing, Type.Missing);
+                    excelApp.Quit();
+                    if (System.Runtime.InteropServices.Marshal.IsComObject(excelApp))
+                        System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp);
+                    wBook = null;
+                    wSheet = null;
+                    excelApp = null;
+                    GC.Collect();
+                }
+            }
+            else
+            {
+                return ret;
             }
             return ret = ""; //table 建立成功!!
         }
