@@ -814,8 +814,7 @@ namespace RenraTro
             }
             else
             {
-                // UPC-A check-digit sending also follows the EAN-13 TCD bit.
-                zacFile.barcode.upc.UPCA_SendCheckDigit = zacFile.symbology.Ean13a.TCD == 1;
+                zacFile.barcode.upc.UPCA_SendCheckDigit = zacFile.symbology.Ean13a.UPCA_TCD == 1;
             }
             // barcode.upc.UPCE_LeadingZero
             if (initial == true)
@@ -842,7 +841,7 @@ namespace RenraTro
             }
             else
             {
-                zacFile.barcode.ue.UPCE2A_Enable = false;
+                zacFile.barcode.ue.UPCE2A_Enable = zacFile.symbology.Upce.Convert_UPCA == 1;
             }
             // barcode.ue.UPCA2E13_Enable
             if (initial == true)
@@ -851,8 +850,7 @@ namespace RenraTro
             }
             else
             {
-                // The UPC-E Convert_UPCA bit drives the UPC-A to EAN-13 option.
-                zacFile.barcode.ue.UPCA2E13_Enable = zacFile.symbology.Upce.Convert_UPCA == 1;
+                zacFile.barcode.ue.UPCA2E13_Enable = zacFile.symbology.Ean13a.Convert_UPCA_E13 == 1;
             }
             // barcode.ue.ISBN_ISSNConversion
             if (initial == true)
