@@ -276,6 +276,7 @@ namespace RenraTro
 
                 cmd = null;
             }
+            retVal = true;
 
             dbRelease();
 
