@@ -25,11 +25,10 @@ namespace QiHe.CodeLib
 
 		public static byte[] ReadBytes( Stream stream, int count )
 		{
-			// The cap uses the stream's total length, not the bytes left after Position. A single
-			// Read may fill less than the buffer.
-			int length = Math.Min( (int)stream.Length, count );
+			// The cap is the bytes left after Position; the array is cut to what Read fills.
+			int length = Math.Min( (int)(stream.Length - stream.Position), count );
 			byte[] buffer = new byte[length];
-			stream.Read( buffer, 0, buffer.Length );
+			Array.Resize( ref buffer, stream.Read( buffer, 0, buffer.Length ) );
 			return buffer;
 		}
 
