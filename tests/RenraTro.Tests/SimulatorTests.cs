@@ -202,6 +202,22 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void PowerKey_WhileAnInputErrorShows_ClosesOnceTheWorkerHasEnded()
+        {
+            Item(0, 0, 2, "QTY:", 0, 3);
+            Open();
+            Press("pcx_1");
+            Type(".");                            // "Wrong data type!" waits for a key
+            Assert.True(Ink(5) > 0);
+            using (new MessageBoxes(DialogResult.Yes))
+            {
+                typeof(frmSimulator).GetMethod("pcxPower_Click", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(sim, new object[] { null, EventArgs.Empty });
+            }
+            Assert.True(sim.IsDisposed);
+            Assert.False(Field<Thread>("m_thread").IsAlive);
+        }
+
+        [Fact]
         public void RunTask_StartsAtMenu1_TwoPages_KeysLeadToTargets_EscToItsTarget()
         {
             design.startup.start_form = 1;
@@ -214,7 +230,12 @@ namespace RenraTro.Tests
             design.menu[0].item[0].next = 1;      // form 1
             design.menu[0].item[8].next = 0x0c;   // menu 2
             design.menu[0].esc = 0;               // end of task
-            design.menu[1].item[0].prompt = Text("1.BACK", 21);
+            for (int i = 0; i < 9; i++)
+            {
+                design.menu[1].item[i].prompt = Text((i + 1) + ".BACK", 21);
+            }
+            design.menu[1].item[7].next = 0x0b;   // menu 1
+            design.menu[1].item[8].next = 0x0c;   // menu 2 again
             design.menu[1].esc = 0x0b;            // menu 1
             Item(0, 0, 2, "QTY:", 0, 5);
             Open();
@@ -232,6 +253,13 @@ namespace RenraTro.Tests
             Assert.Equal(0, Ink(3));
             Press("pcxEnter");
             Assert.Equal(0, Row());               // menu 2 has no caption
+            for (int i = 0; i < 8; i++) Press("pcxRight");
+            // Page 2 without a caption: item 9 on row 0 (item 10 has no prompt); key 1 picks it.
+            Assert.Equal(0, Row());
+            Assert.Equal(0, Ink(1));
+            Press("pcx_1");
+            Assert.Equal(0, Row());               // menu 2 again, on its first page
+            Assert.True(Ink(1) > 0);
             Press("pcxEsc");
             Assert.Equal(1, Row());               // menu 1 again
             Press("pcx_1");
@@ -259,9 +287,13 @@ namespace RenraTro.Tests
             Type(".");                            // not a digit: "Wrong data type!", removed
             Type("0");                            // any key closes the message
             Assert.Equal("", Value(0));
-            Type("7");                            // shorter than min 2: "Data too short!!"
+            Type("7");                            // shorter than min 2, but Enter is not pressed yet
+            Assert.Equal(0, Ink(5));
+            Press("pcxEnter");                    // "Data too short!!", and the item keeps the input
+            Assert.True(Ink(5) > 0);
             Type("0");
             Assert.Equal("7", Value(0));
+            Assert.Equal(0, Ink(5));
             Type("895");                          // max 3: the fourth digit is not taken
             Assert.Equal("789", Value(0));
             Press("pcxBS");

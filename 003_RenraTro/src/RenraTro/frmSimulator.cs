@@ -86,9 +86,10 @@ namespace RenraTro
                 return;
             }
             // WaitKey and every screen loop check exitThread, so the worker leaves its current
-            // screen. The sleep gives it 300 ms to do so.
+            // screen. Messages are pumped until it has ended, so its last drawing calls still
+            // reach the form.
             exitThread = true; // Notify thread to exit
-            Thread.Sleep(300);  // Waiting for Thread to exit
+            while (m_thread.IsAlive) Application.DoEvents();  // Waiting for Thread to exit
         }
         #endregion
         #region --- Title Window move ---
@@ -1354,11 +1355,11 @@ namespace RenraTro
         }
         /// <summary>
         /// Validates the last typed character of dataInfo[index] against the item's data type and
-        /// applies max and min. It returns 0 if the value is acceptable, 1 for a wrong type, or -1
-        /// if the value is too short. On 1 or -1 it shows a message over rows 4-7, waits for any
-        /// key and redraws the whole form.
+        /// applies max, and on Enter min. It returns 0 if the value is acceptable, 1 for a wrong
+        /// type, or -1 if the value is too short. On 1 or -1 it shows a message over rows 4-7, waits
+        /// for any key and redraws the whole form.
         /// </summary>
-        private int CheckInput(String text, byte type, int index, int charmode)
+        private int CheckInput(String text, byte type, int index, int charmode, bool enter)
         {
             char key = ' ';
             int result = 0;
@@ -1414,9 +1415,9 @@ namespace RenraTro
                 }
             }
 
-            // The min check also runs on an empty value, so a field with min > 0 reports "too
-            // short" until it is long enough.
-            if (result == 0 && this.dataInfo[index].text.Length < this.dataInfo[index].min)
+            // The min check runs on Enter only, also on an empty value, so Enter on a field with
+            // min > 0 reports "too short" until the value is long enough.
+            if (result == 0 && enter && this.dataInfo[index].text.Length < this.dataInfo[index].min)
             {
                 result = -1;
             }
@@ -1757,17 +1758,18 @@ namespace RenraTro
                         break;
                 }
 
-                // Enter sets next to 0x64 and leaves here, so CheckInput does not run on Enter. It
-                // runs after the other keys that reach this point.
-                if (this.exitThread || next != 0x00)
+                // Enter sets next to 0x64. CheckInput runs after Enter and the other keys that
+                // reach this point, and checks min on Enter only.
+                if (this.exitThread)
                 {
                     break;
                 }
 
                 // CheckInput returns 1 when the last character had the wrong type and was already
                 // removed, so the cursor steps back one place. It returns -1 when the value is
-                // shorter than min, which leaves the cursor where it is.
-                int checkState = CheckInput(this.dataInfo[index].text, dataType, index, Alpha);
+                // shorter than min on Enter, which leaves the cursor where it is. Either way next
+                // is cleared, so the item keeps the input.
+                int checkState = CheckInput(this.dataInfo[index].text, dataType, index, Alpha, next == 0x64);
                 if (checkState != 0)
                 {
                     next = 0x00;
@@ -1902,9 +1904,9 @@ namespace RenraTro
                     case '2':   // Function 2, if ..
                     case '3':   // Function 3, if ..
                         int tmp = last_hotkey;
-                        // On page 2, keys 1-3 select items 7-9. A key with no item behind it keeps
-                        // the old selection.
-                        last_hotkey = (present == 0x00 ? keyPad - '1' : (keyPad - '1' + 7));
+                        // On page 2, keys 1-3 select the items shown there: 7-9 with a caption,
+                        // 8-9 without. A key with no item behind it keeps the old selection.
+                        last_hotkey = (present == 0x00 ? keyPad - '1' : (keyPad - '1' + 7 + (inputMenu.caption_enable == 0x01 ? 0x00 : 0x01)));
                         if (last_hotkey >= count)
                         {
                             last_hotkey = tmp;
