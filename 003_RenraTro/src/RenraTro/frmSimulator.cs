@@ -1651,11 +1651,11 @@ namespace RenraTro
                                     string strTmp;
                                     if (keypad == '.')
                                     {
-                                        strTmp = msg[10];
+                                        strTmp = msg[11];
                                     }
                                     else if (keypad == '-')
                                     {
-                                        strTmp = msg[11];
+                                        strTmp = msg[10];
                                     }
                                     else
                                     {
