@@ -125,6 +125,7 @@ namespace RenraTro
                 if (COM.Count() >= 1)
                 {
                     deviceCom = COM[0];
+                    deviceComplete = true;
                     BT_Dongle = true;
                     displayProgress("Connect CompPrt.... [" + deviceCom + " ]", Percentage);
                 }
@@ -189,11 +190,8 @@ namespace RenraTro
             if (COM.Count() >= 1)
             {
                 deviceCom = COM[0];
+                deviceComplete = true;
                 BT_Dongle = true;
-                // Unsubscribing once a port is found stops later in-range devices from starting
-                // another pairing.
-                MyBTWin32Events.InRange -= MyBTWin32Events_InRange;
-                delg();
             }
             else
             {
@@ -202,6 +200,9 @@ namespace RenraTro
                 BT_Dongle = false;
             }
 
+            // Unsubscribing before the form closes stops later in-range devices from starting
+            // another pairing.
+            MyBTWin32Events.InRange -= MyBTWin32Events_InRange;
             displayProgress("", pbrCompare.Maximum - pbrCompare.Value);
             pbrCompare.Maximum = 0;
             delg();
