@@ -73,6 +73,7 @@ namespace RenraTro
             {
                 if (System.IO.File.Exists(Application.StartupPath + "\\UpdateLogo_view." + extension[idx]))
                 {
+                    if (plLogo.BackgroundImage != null) plLogo.BackgroundImage.Dispose();
                     plLogo.BackgroundImage = Image.FromFile(Application.StartupPath + "\\UpdateLogo_view." + extension[idx]);
                 }
             }
@@ -264,6 +265,8 @@ namespace RenraTro
             }
             catch
             {
+                // Cancel may have closed the form while the check ran: nothing is left to tell or close.
+                if (IsDisposed) return;
                 MessageBox.Show("Connect interruption !!", frmMain.Message[0], MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 viewClose(true);
             }
