@@ -627,6 +627,23 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void SubtitleFile_EmptyGivesBlankPageTexts()
+        {
+            string fn = Application.StartupPath + "/Subtitle.txt";
+            File.WriteAllText(fn, "");
+            try
+            {
+                Call(f, "Subtitle");
+            }
+            finally
+            {
+                File.Delete(fn);
+            }
+            Assert.Equal("", Ctl<Label>("lblApplication").Text);
+            Assert.Equal("", frmMain.Company);
+        }
+
+        [Fact]
         public void TransferAndToolsMenus_OpenTheirForms()
         {
             // A serial port listed (the transfer tests' pty pair), else the transfer forms close in Load.

@@ -357,7 +357,7 @@ namespace RenraTro
             Website = "";
             // Each line is added to the section named by the latest recognised header. "[end
             // script]" stops collecting until another known header appears.
-            for (line = str.ReadLine().Trim(); line != null; line = str.ReadLine())
+            for (line = str.ReadLine()?.Trim(); line != null; line = str.ReadLine())
             {
                 // A header has to be at least three characters long after trimming, and it must
                 // start with "[" and end with "]".
