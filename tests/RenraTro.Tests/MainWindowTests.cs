@@ -372,6 +372,23 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void BarcodePage_VerificationOffStopsSendingTheCheckDigit()
+        {
+            Page("201");
+            string[][] boxes = { new[] { "chkC39_2", "chkC39_3" }, new[] { "chkLITF25_2", "chkLITF25_1" }, new[] { "chkLI25_2", "chkLI25_1" }, new[] { "chkLMartix25_2", "chkLMartix25_1" } };
+            foreach (string[] b in boxes)
+            {
+                Ctl<CheckBox>(b[0]).Checked = true;
+                Ctl<CheckBox>(b[1]).Checked = true;
+                Ctl<CheckBox>(b[0]).Checked = false;
+            }
+            Func<ZAC.ZACFile, byte[]> tcd = z => new[] { z.symbology.Code39.TCD, z.symbology.Inter25.TCD, z.symbology.Ind25.TCD, z.symbology.Matrix25.TCD };
+            Assert.Equal(new byte[4], tcd(Z));
+            SaveNewOpen();
+            Assert.Equal(new byte[4], tcd(Z));
+        }
+
+        [Fact]
         public void MenuPage_EditsCaptionItemsAndReset()
         {
             Page("301");

@@ -481,10 +481,10 @@ namespace RenraTro
                         chkC39_3.Enabled = zacFile.barcode.code39.CheckDigitVerification;
                         if (!zacFile.barcode.code39.CheckDigitVerification)
                         {
-                            // The file flag is cleared directly because the Setting guard stops
-                            // chkC39_3's own handler from doing it. The symbology TCD byte is left
-                            // as it was.
+                            // The file flag and the symbology TCD byte are cleared directly
+                            // because the Setting guard stops chkC39_3's own handler from doing it.
                             zacFile.barcode.code39.SendCheckDigit = false;
+                            zacFile.symbology.Code39.TCD = 0;
                             chkC39_3.Checked = false;
                         }
                         this.Setting = false; 
@@ -656,13 +656,14 @@ namespace RenraTro
                         zacFile.barcode.interleave25.CheckDigitVerification = chk.Checked;
                         zacFile.symbology.Inter25.VCD = (byte)((chk.Checked) ? 0x01 : 0x00); 
 
-                        // Setting suppresses the nested chkLITF25_1 event. The barcode flag is
-                        // cleared here, but Inter25.TCD is not rewritten by this path.
+                        // Setting suppresses the nested chkLITF25_1 event, so the barcode flag
+                        // and Inter25.TCD are cleared here.
                         this.Setting = true;
                         chkLITF25_1.Enabled = zacFile.barcode.interleave25.CheckDigitVerification;
                         if (!zacFile.barcode.interleave25.CheckDigitVerification)
                         {
                             zacFile.barcode.interleave25.SendCheckDigit = false;
+                            zacFile.symbology.Inter25.TCD = 0;
                             chkLITF25_1.Checked = false;
                         }
                         this.Setting = false;

@@ -617,7 +617,7 @@ namespace RenraTro
                         if (!zacFile.barcode.industry25.CheckDigitVerification)
                         {
                             zacFile.barcode.industry25.SendCheckDigit = false;
-                            zacFile.symbology.Ind25.VCD = 0;
+                            zacFile.symbology.Ind25.TCD = 0;
                             chkLI25_1.Checked = false;
                         }
 
@@ -961,7 +961,7 @@ namespace RenraTro
                         if (!zacFile.barcode.matrix25.CheckDigitVerification)
                         {
                             zacFile.barcode.matrix25.SendCheckDigit = false;
-                            zacFile.symbology.Matrix25.VCD = 0;
+                            zacFile.symbology.Matrix25.TCD = 0;
                             chkLMartix25_1.Checked = false;
                         }
 
