@@ -194,7 +194,7 @@ namespace RenraTro
 
             // Tags that are not numbers stop here. The node is still highlighted, but no panel is
             // switched.
-            if (!this.IsNumeric(e.Node.Tag.ToString())) return;
+            if (!this.IsNumeric(e.Node.Tag.ToString())) { this.Setting = false; return; }
             // The tag encodes the panel and the item. 0 to 5 and 201 are fixed pages, while 3xx,
             // 4xx and 5xx are menu, lookup and form entries whose index is tag minus the hundred.
             // For example, tag 402 loads lookup 2.
