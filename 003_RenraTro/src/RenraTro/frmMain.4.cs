@@ -66,7 +66,7 @@ namespace RenraTro
 				mLang = null;
 				this.Enabled = true;
 
-				if(this.Text.Length > 5 && this.Text.Substring(0,5) == "CALVERIO"){
+				if(this.Text.Length >= 8 && this.Text.Substring(0,8) == "CALVERIO"){
 					title = "CALVERIO";
 				}
 			}
