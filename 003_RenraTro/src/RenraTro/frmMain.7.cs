@@ -102,12 +102,9 @@ namespace RenraTro {
                 System.Windows.Forms.ListViewItem item = lvwMenu.Items[iIndex];
                 item.SubItems[1].Text = "";
                 item.SubItems[2].Text = "Main";
-                // Only the currently highlighted row keeps white text, matching the highlight
-                // colours set in SelectedFormIndex.
-                if (iIndex != idxMenuItem)
-                    item.SubItems[2].ForeColor = System.Drawing.Color.Gray;
-                else
-                    item.SubItems[2].ForeColor = System.Drawing.Color.White;
+                // Every prompt is now empty, so every next-screen cell is gray, the highlighted row
+                // too, as SelectedFormIndex colours a row with an empty prompt.
+                item.SubItems[2].ForeColor = System.Drawing.Color.Gray;
 
                 //change zac data
                 System.Array.Copy(sArray, 0, zacFile.menu[idxMenu].item[iIndex].prompt, 0, sArray.Length);
