@@ -480,7 +480,7 @@ namespace RenraTro
             zacFile.form[idxForm].stamp.date_style = 0;
             zacFile.form[idxForm].stamp.hour_enable = 1;
             zacFile.form[idxForm].stamp.minute_enable = 1;
-            zacFile.form[idxForm].stamp.day_enable = 1;
+            zacFile.form[idxForm].stamp.second_enable = 1;
             zacFile.form[idxForm].stamp.time_separator_enable = 1;
             zacFile.form[idxForm].stamp.time_separator = 58;
             rdoForm_Lookup0.Checked = true;
