@@ -282,7 +282,7 @@ namespace RenraTro
     {
       if (this.selectedItem == null) return;
 
-      if (this.txtForm_Prompt.Text != ((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[6]).Text)
+      if (this.txtForm_Prompt.Text != ((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[2]).Text)
       {
         this.PromptingToArray(this.txtForm_Prompt.Text, ref frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].prompt);
         this.LvwForm_Settings(true, false);
