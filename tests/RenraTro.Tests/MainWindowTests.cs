@@ -242,6 +242,23 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void AgxImport_SavedAsZacWhenNewAsksToSave()
+        {
+            string agx = NewFile(".AGX");
+            File.WriteAllBytes(agx, (byte[])typeof(ZAC).Assembly.GetType("RenraTro.Properties.Resources").GetProperty("agx", BF).GetValue(null));
+            answers.Enqueue(FileAnswer(agx));
+            Ctl<ToolStripMenuItem>("tsmFile_Open").PerformClick();
+            frmMain.zacFile.menu[0].caption = Text("KEPT", 21);
+            string zac = NewFile(".ZAC");
+            answers.Enqueue("Yes");
+            answers.Enqueue(FileAnswer(zac));
+            Ctl<ToolStripMenuItem>("tsmFile_New").PerformClick();
+            Assert.Equal("New File", Z.filename);
+            Assert.True(new ZAC().LoadZAC_ToZAC(zac, ref frmMain.zacFile));
+            Assert.Equal("KEPT", System.Text.Encoding.ASCII.GetString(Z.menu[0].caption, 0, 4));
+        }
+
+        [Fact]
         public void StartupPage_EditsAUserPrompt()
         {
             Page("1");

@@ -129,7 +129,7 @@ namespace RenraTro
                                 this.tsmFile_SaveAs_Click(sender1, e1);
                             }
                             else
-                                this.zac.SaveZAC_ToFile(zacFile);
+                                this.tsmFile_Save_Click(sender, e);
                         }
                         else if (result == DialogResult.Cancel)
                             return;

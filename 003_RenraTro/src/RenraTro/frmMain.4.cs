@@ -86,7 +86,7 @@ namespace RenraTro
 				rst = MessageBox.Show("The file has not been saved, and whether to save the file ?","System Message",MessageBoxButtons.YesNoCancel,MessageBoxIcon.Question);
 
 				if((rst == System.Windows.Forms.DialogResult.Yes)){
-					zac.SaveZAC_ToFile(zacFile);
+					tsmFile_Save_Click(sender,e);
 				}
 				else if((rst == System.Windows.Forms.DialogResult.Cancel)){
 					return;
@@ -133,7 +133,7 @@ namespace RenraTro
 						tsmFile_SaveAs_Click(s,e2);
 					}
 					else{
-						zac.SaveZAC_ToFile(zacFile);
+						tsmFile_Save_Click(sender,e);
 					}
 				}
 				else if((rst == System.Windows.Forms.DialogResult.Cancel)){
