@@ -242,6 +242,23 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void AgxImport_SavedAsZacWhenNewAsksToSave()
+        {
+            string agx = NewFile(".AGX");
+            File.WriteAllBytes(agx, (byte[])typeof(ZAC).Assembly.GetType("RenraTro.Properties.Resources").GetProperty("agx", BF).GetValue(null));
+            answers.Enqueue(FileAnswer(agx));
+            Ctl<ToolStripMenuItem>("tsmFile_Open").PerformClick();
+            frmMain.zacFile.menu[0].caption = Text("KEPT", 21);
+            string zac = NewFile(".ZAC");
+            answers.Enqueue("Yes");
+            answers.Enqueue(FileAnswer(zac));
+            Ctl<ToolStripMenuItem>("tsmFile_New").PerformClick();
+            Assert.Equal("New File", Z.filename);
+            Assert.True(new ZAC().LoadZAC_ToZAC(zac, ref frmMain.zacFile));
+            Assert.Equal("KEPT", System.Text.Encoding.ASCII.GetString(Z.menu[0].caption, 0, 4));
+        }
+
+        [Fact]
         public void StartupPage_EditsAUserPrompt()
         {
             Page("1");
@@ -369,6 +386,23 @@ namespace RenraTro.Tests
             Assert.True(Z.barcode.code128.CheckDigitEnable);
             Assert.Equal(0, Z.barcode.text[0].length);
             Assert.False(frmMain.ZAC_SaveFile);
+        }
+
+        [Fact]
+        public void BarcodePage_VerificationOffStopsSendingTheCheckDigit()
+        {
+            Page("201");
+            string[][] boxes = { new[] { "chkC39_2", "chkC39_3" }, new[] { "chkLITF25_2", "chkLITF25_1" }, new[] { "chkLI25_2", "chkLI25_1" }, new[] { "chkLMartix25_2", "chkLMartix25_1" } };
+            foreach (string[] b in boxes)
+            {
+                Ctl<CheckBox>(b[0]).Checked = true;
+                Ctl<CheckBox>(b[1]).Checked = true;
+                Ctl<CheckBox>(b[0]).Checked = false;
+            }
+            Func<ZAC.ZACFile, byte[]> tcd = z => new[] { z.symbology.Code39.TCD, z.symbology.Inter25.TCD, z.symbology.Ind25.TCD, z.symbology.Matrix25.TCD };
+            Assert.Equal(new byte[4], tcd(Z));
+            SaveNewOpen();
+            Assert.Equal(new byte[4], tcd(Z));
         }
 
         [Fact]
@@ -624,6 +658,23 @@ namespace RenraTro.Tests
             Assert.Equal("ACME", company);
             Assert.Equal("(c) ACME", copyright);
             frmMain.Company = frmMain.Copyright = "";
+        }
+
+        [Fact]
+        public void SubtitleFile_EmptyGivesBlankPageTexts()
+        {
+            string fn = Application.StartupPath + "/Subtitle.txt";
+            File.WriteAllText(fn, "");
+            try
+            {
+                Call(f, "Subtitle");
+            }
+            finally
+            {
+                File.Delete(fn);
+            }
+            Assert.Equal("", Ctl<Label>("lblApplication").Text);
+            Assert.Equal("", frmMain.Company);
         }
 
         [Fact]

@@ -129,7 +129,7 @@ namespace RenraTro
                                 this.tsmFile_SaveAs_Click(sender1, e1);
                             }
                             else
-                                this.zac.SaveZAC_ToFile(zacFile);
+                                this.tsmFile_Save_Click(sender, e);
                         }
                         else if (result == DialogResult.Cancel)
                             return;
@@ -194,7 +194,7 @@ namespace RenraTro
 
             // Tags that are not numbers stop here. The node is still highlighted, but no panel is
             // switched.
-            if (!this.IsNumeric(e.Node.Tag.ToString())) return;
+            if (!this.IsNumeric(e.Node.Tag.ToString())) { this.Setting = false; return; }
             // The tag encodes the panel and the item. 0 to 5 and 201 are fixed pages, while 3xx,
             // 4xx and 5xx are menu, lookup and form entries whose index is tag minus the hundred.
             // For example, tag 402 loads lookup 2.
@@ -357,7 +357,7 @@ namespace RenraTro
             Website = "";
             // Each line is added to the section named by the latest recognised header. "[end
             // script]" stops collecting until another known header appears.
-            for (line = str.ReadLine().Trim(); line != null; line = str.ReadLine())
+            for (line = str.ReadLine()?.Trim(); line != null; line = str.ReadLine())
             {
                 // A header has to be at least three characters long after trimming, and it must
                 // start with "[" and end with "]".

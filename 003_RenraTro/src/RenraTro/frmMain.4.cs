@@ -66,7 +66,7 @@ namespace RenraTro
 				mLang = null;
 				this.Enabled = true;
 
-				if(this.Text.Length > 5 && this.Text.Substring(0,5) == "CALVERIO"){
+				if(this.Text.Length >= 8 && this.Text.Substring(0,8) == "CALVERIO"){
 					title = "CALVERIO";
 				}
 			}
@@ -86,7 +86,7 @@ namespace RenraTro
 				rst = MessageBox.Show("The file has not been saved, and whether to save the file ?","System Message",MessageBoxButtons.YesNoCancel,MessageBoxIcon.Question);
 
 				if((rst == System.Windows.Forms.DialogResult.Yes)){
-					zac.SaveZAC_ToFile(zacFile);
+					tsmFile_Save_Click(sender,e);
 				}
 				else if((rst == System.Windows.Forms.DialogResult.Cancel)){
 					return;
@@ -133,7 +133,7 @@ namespace RenraTro
 						tsmFile_SaveAs_Click(s,e2);
 					}
 					else{
-						zac.SaveZAC_ToFile(zacFile);
+						tsmFile_Save_Click(sender,e);
 					}
 				}
 				else if((rst == System.Windows.Forms.DialogResult.Cancel)){
