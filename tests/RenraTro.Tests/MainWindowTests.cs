@@ -360,6 +360,10 @@ namespace RenraTro.Tests
             Ctl<CheckBox>("chkLC11_2").Checked = true;
             Ctl<ComboBox>("cbxLC11_nCheck").SelectedIndex = 1;
             Ctl<ComboBox>("cbxTelepen_Mode").SelectedIndex = 1;
+            // UPC-A to EAN-13 reaches the symbology bit that Send Application writes.
+            Ctl<CheckBox>("chkUE_2").Checked = false;
+            Ctl<CheckBox>("chkUE_2").Checked = true;
+            Assert.Equal(1, Z.symbology.Ean13a.Convert_UPCA_E13);
             Ctl<TextBox>("txtLaser_Preambe").Text = "PRE";
             Click(Ctl<Button>("btnLaser_UpdatePrePostamble"));
             Assert.Equal("Set Pre/Postamble completed !!", messages[0]);

@@ -397,8 +397,10 @@ namespace RenraTro
                     zacFile.symbology.Upce.Convert_UPCA = (byte)((chk.Checked) ? 0x01 : 0x00);
                     break;
 
-                    // This option is stored only in the barcode section and has no symbology byte.
-                    case "chkUE_2": zacFile.barcode.ue.UPCA2E13_Enable = chk.Checked; break;
+                    case "chkUE_2":
+                        zacFile.barcode.ue.UPCA2E13_Enable = chk.Checked;
+                        zacFile.symbology.Ean13a.Convert_UPCA_E13 = (byte)((chk.Checked) ? 0x01 : 0x00);
+                        break;
 
                     case "chkUE_3":
                         zacFile.barcode.ue.ISBN_ISSNConversion = chk.Checked;
