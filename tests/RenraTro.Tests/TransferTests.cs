@@ -262,6 +262,13 @@ namespace RenraTro.Tests
                     Assert.Equal("Load data completed!!", messages.Last());
                     Assert.Equal(Encoding.UTF8.GetPreamble().Concat(Encoding.ASCII.GetBytes("A001,3\r\nB002,12\r\n"))
                         .Concat(Encoding.Unicode.GetBytes("A001,3\nB002,12\n")), File.ReadAllBytes(file));
+
+                    // ANSI: records in the system code page keep their characters.
+                    File.WriteAllBytes(Path.Combine(dir, "records.txt"), Encoding.Default.GetBytes("Café,5\n"));
+                    Get<ComboBox>(form, "cbxFile_SaveMode").SelectedIndex = 0;
+                    Get<ComboBox>(form, "cbxFile_Encoding").SelectedIndex = 0;
+                    Assert.Equal("Receive data completed !!", Send(form));
+                    Assert.Equal(Encoding.Default.GetPreamble().Concat(Encoding.Default.GetBytes("Café,5\n")), File.ReadAllBytes(file));
                     form.Close();
                 }
             }

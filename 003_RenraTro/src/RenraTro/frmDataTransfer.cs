@@ -887,7 +887,7 @@ namespace RenraTro
         // ASCII.
         switch (cbxFile_Encoding.SelectedIndex) {
             case 0:         // ANSI
-                ecode = Encoding.ASCII;
+                ecode = Encoding.Default;
                 break;
             case 1:         // Unicode Big Endian
                 ecode = Encoding.BigEndianUnicode;
