@@ -2,12 +2,13 @@
 """Stand-in for RenraTro's data terminal (a device): plays it on the device end of a serial line,
 e.g. the far end of a socat pseudo-terminal pair, for the Transfer menu's four forms.
 
-  terminal.py DEVICE FOLDER [--version VZ9K|V106] [--nak N]
+  terminal.py DEVICE FOLDER [--version VZ9K|V106] [--nak N] [--hangup N]
 
 FOLDER holds what the terminal keeps: application.dat (the application it was sent and sends back),
 lookup.txt (the lookup lines it was sent), records.txt (the data records it sends, one a line) and
 clock.txt (the "Time..." clock the host sent). --nak N answers NAK to the first arrival of packet N,
-as a noisy line would.
+as a noisy line would. --hangup N ends the terminal once it has sent N packets of an upload, as a
+pulled cable would (a test then takes the pty pair away as well).
 
 Protocol (all replies in one write):
   VERSION\\r -> VZ9K\\r or V106\\r, then the next 7 bytes: the start command (ZEBEX.0x80 after VZ9K,
@@ -32,10 +33,10 @@ class Timeout(Exception):
 
 
 class Terminal:
-    def __init__(self, device, folder, version, nak):
+    def __init__(self, device, folder, version, nak, hangup):
         self.fd = os.open(device, os.O_RDWR | os.O_NOCTTY)
         tty.setraw(self.fd, termios.TCSANOW)
-        self.folder, self.version, self.nak = folder, version, nak
+        self.folder, self.version, self.nak, self.hangup = folder, version, nak, hangup
         self.buf = b""
 
     def path(self, name):
@@ -113,6 +114,8 @@ class Terminal:
         index = 0
         self.token(5)  # VerACK
         while index < len(packets):
+            if index == self.hangup:
+                sys.exit(0)
             body = packets[index]
             self.send(body + self.sum16(body) + bytes([index % 256]))
             self.token(5)  # AGXTRAN#index
@@ -151,17 +154,19 @@ class Terminal:
 
 
 def main(argv):
-    args, version, nak = [], "VZ9K", -1
+    args, version, nak, hangup = [], "VZ9K", -1, -1
     i = 0
     while i < len(argv):
         if argv[i] == "--version":
             version, i = argv[i + 1], i + 2
         elif argv[i] == "--nak":
             nak, i = int(argv[i + 1]), i + 2
+        elif argv[i] == "--hangup":
+            hangup, i = int(argv[i + 1]), i + 2
         else:
             args.append(argv[i])
             i += 1
-    Terminal(args[0], args[1], version, nak).run()
+    Terminal(args[0], args[1], version, nak, hangup).run()
 
 
 if __name__ == "__main__":

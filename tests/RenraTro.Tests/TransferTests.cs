@@ -211,6 +211,25 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void ReceiveApplication_WhenTheCableIsPulledAfter310Packets_SavesNothing()
+        {
+            File.WriteAllBytes(Path.Combine(dir, "application.dat"), new byte[32700]);
+            StartTerminal("--hangup 310");
+            Process cable = started[0];
+            using (frmUploadZAC up = Open(new frmUploadZAC()))
+            {
+                // The pty pair goes once packet 310 is in: the next read of the port throws.
+                Label msg = Get<Label>(up, "lblMsg");
+                msg.TextChanged += delegate { if (msg.Text == "Upload package 310") cable.Kill(); };
+                Get<TextBox>(up, "txtFile_Directory").Text = dir;
+                Get<TextBox>(up, "txtFile_FileName").Text = "Cut";
+                Assert.Equal("upload application error !!", Send(up));
+                up.Close();
+            }
+            Assert.False(File.Exists(Path.Combine(dir, "Cut.ZAC")));
+        }
+
+        [Fact]
         public void SendLookup_SendsTheFileLines()
         {
             StartTerminal();

@@ -803,7 +803,13 @@ namespace RenraTro
             ReleaseFocus();
 
             // Nothing is saved after a failure or a cancel, because upload_result mirrors sta == 0
-            // from the worker.
+            // from the worker. A worker that threw, e.g. on a dropped line, never set it.
+            if (e.Error != null)
+            {
+                lblMsg.ForeColor = Color.Red;
+                lblMsg.Text = "upload application error !!";
+                return;
+            }
             if (upload_result == false) return;
 
             // A run that the worker reported as successful still saves nothing unless at least 300
