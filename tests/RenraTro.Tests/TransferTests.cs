@@ -188,6 +188,21 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void SendApplication_WithoutASettingsFile_OpensAndSends()
+        {
+            StartTerminal();
+            File.Delete(Path.Combine(dir, "settings.dat"));
+            using (frmSendApplication send = Open(new frmSendApplication(NewDesign(Path.Combine(dir, "design.ZAC")))))
+            {
+                Assert.True(send.Visible);
+                Assert.Equal("Send application completed !!", Send(send));
+                Assert.Equal(Get<byte[]>(send, "package"), File.ReadAllBytes(Path.Combine(dir, "application.dat")));
+                send.Close();
+            }
+            Assert.Contains("Send package 327/327", shown);
+        }
+
+        [Fact]
         public void SendApplication_ToAnOlderTerminal_SendsThe30000ByteApplication_AndResendsOnNak()
         {
             StartTerminal("--version V106 --nak 7");

@@ -252,9 +252,11 @@ namespace RenraTro
             dbCmd.Connection = cnn;
             dbCmd.CommandType = CommandType.Text;
             dbCmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Data Trandfer';";
-            dbReader = dbCmd.ExecuteReader();
+            // A settings file that cannot be opened or read leaves the defaults below.
+            try { dbReader = dbCmd.ExecuteReader(); }
+            catch { dbReader = null; }
             
-            if (dbReader.Read()) {
+            if (dbReader != null && dbReader.Read()) {
                 byte[] dbBinary = new byte[] {};
                 
                 dbBinary = (byte[])dbReader["Content"];
@@ -333,11 +335,14 @@ namespace RenraTro
             dbCmd.Connection = cnn;
             dbCmd.CommandType = CommandType.Text;
             dbCmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Data Trandfer';";
-            dbReader = dbCmd.ExecuteReader();
+            // A settings file that cannot be opened, read or written keeps nothing.
+            try { dbReader = dbCmd.ExecuteReader(); }
+            catch { dbRelease(); return; }
             
             // Whether the row exists decides between INSERT and UPDATE. The name in all three
             // statements must match the one ReadComSetting selects.
             IsSetting = dbReader.Read();
+            dbReader.Close();
             
             dbCmd = null;
             dbCmd = new SqliteCommand();
@@ -351,7 +356,8 @@ namespace RenraTro
             }
             
             dbCmd.Parameters.Add("@btyContent", DbType.Binary).Value = btySetting;
-            dbCmd.ExecuteNonQuery();
+            try { dbCmd.ExecuteNonQuery(); }
+            catch { }
             dbCmd = null;
             dbRelease();
         }

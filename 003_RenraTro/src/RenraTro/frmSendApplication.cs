@@ -240,8 +240,10 @@ namespace RenraTro
             cmd.Connection = cnn;
             cmd.CommandType = System.Data.CommandType.Text;
             cmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Send Application';";
-            dbReader = cmd.ExecuteReader();
-            if (dbReader.Read())
+            // A settings file that cannot be opened or read leaves the defaults below.
+            try { dbReader = cmd.ExecuteReader(); }
+            catch { dbReader = null; }
+            if (dbReader != null && dbReader.Read())
             {
                 byte[] data = (byte[])dbReader["Content"];
                 str = ArrayToPrompting(data, 0, data.Length);
@@ -290,11 +292,14 @@ namespace RenraTro
             cmd.Connection = cnn;
             cmd.CommandType = System.Data.CommandType.Text;
             cmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Send Application';";
-            dbReader = cmd.ExecuteReader();
+            // A settings file that cannot be opened, read or written keeps nothing.
+            try { dbReader = cmd.ExecuteReader(); }
+            catch { dbRelease(); return; }
             if (dbReader.Read())
                 exist = true;
             else
                 exist = false;
+            dbReader.Close();
 
             cmd = null;
             cmd = new SqliteCommand();
@@ -306,7 +311,8 @@ namespace RenraTro
                 cmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Send Application';";
             // This single value fills @btyContent in either statement.
             cmd.Parameters.Add("@btyContent", DbType.Binary).Value = data;
-            cmd.ExecuteNonQuery();
+            try { cmd.ExecuteNonQuery(); }
+            catch { }
 
             cmd = null;
             dbRelease();

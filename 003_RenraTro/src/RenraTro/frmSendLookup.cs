@@ -187,8 +187,10 @@ namespace RenraTro
 
             cmd.CommandType = CommandType.Text;
             cmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Send Lookup';";
-            this.dbReader = cmd.ExecuteReader();
-            if (this.dbReader.Read() == true)
+            // A settings file that cannot be opened or read leaves the defaults below.
+            try { this.dbReader = cmd.ExecuteReader(); }
+            catch { this.dbReader = null; }
+            if (this.dbReader != null && this.dbReader.Read() == true)
             {
                 byte[] gg = (byte[])this.dbReader["Content"];
                 ggSet = this.ArrayToPrompting(gg, 0, gg.Length);
@@ -238,8 +240,11 @@ namespace RenraTro
 
             cmd.CommandType = CommandType.Text;
             cmd.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Send Lookup';";
-            this.dbReader = cmd.ExecuteReader();
+            // A settings file that cannot be opened, read or written keeps nothing.
+            try { this.dbReader = cmd.ExecuteReader(); }
+            catch { this.dbRelease(); return; }
             ggChk = this.dbReader.Read();
+            this.dbReader.Close();
             cmd = null;
             cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
@@ -251,7 +256,8 @@ namespace RenraTro
             else
                 cmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Send Lookup';";
             cmd.Parameters.Add("@btyContent", DbType.Binary).Value = gg;
-            cmd.ExecuteNonQuery();
+            try { cmd.ExecuteNonQuery(); }
+            catch { }
             cmd = null;
             this.dbRelease();
         }

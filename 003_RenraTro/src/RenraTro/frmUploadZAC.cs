@@ -78,7 +78,7 @@ namespace RenraTro
             try
             {
                 // Errors while opening are swallowed, so a bad or missing settings file first
-                // shows up as an exception from the command that follows.
+                // shows up as an exception from the command that follows, which the callers catch.
                 cnn = new SqliteConnection("data source=" + fn);
                 cnn.Open();
             }
@@ -169,8 +169,10 @@ namespace RenraTro
             dbCommand.Connection = cnn;
             dbCommand.CommandType = CommandType.Text;
             dbCommand.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Upload ZAC';";
-            dbReader = dbCommand.ExecuteReader();
-            if (dbReader.Read())
+            // A settings file that cannot be opened or read leaves the defaults below.
+            try { dbReader = dbCommand.ExecuteReader(); }
+            catch { dbReader = null; }
+            if (dbReader != null && dbReader.Read())
             {
                 byte[] com = (byte[])dbReader["Content"];
                 string str = ArrayToPrompting(com, 0, com.Length);
@@ -225,8 +227,11 @@ namespace RenraTro
             dbCommand.Connection = cnn;
             dbCommand.CommandType = CommandType.Text;
             dbCommand.CommandText = "SELECT * FROM SETTINGS WHERE Name = 'Upload ZAC';";
-            dbReader = dbCommand.ExecuteReader();
+            // A settings file that cannot be opened, read or written keeps nothing.
+            try { dbReader = dbCommand.ExecuteReader(); }
+            catch { dbRelease(); return; }
             dbFlag = dbReader.Read();
+            dbReader.Close();
             dbCommand = null;
 
             dbCommand = new SqliteCommand();
@@ -237,7 +242,8 @@ namespace RenraTro
             if (dbFlag == false) dbCommand.CommandText = "INSERT INTO SETTINGS (Name, Content) VALUES ('Upload ZAC',@btyContent);";
             else dbCommand.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Upload ZAC';";
             dbCommand.Parameters.Add("@btyContent", DbType.Binary).Value = value;
-            dbCommand.ExecuteNonQuery();
+            try { dbCommand.ExecuteNonQuery(); }
+            catch { }
             dbCommand = null;
 
             dbRelease();
