@@ -188,6 +188,21 @@ namespace RenraTro.Tests
         }
 
         [Fact]
+        public void SendApplication_WithoutASettingsFile_OpensAndSends()
+        {
+            StartTerminal();
+            File.Delete(Path.Combine(dir, "settings.dat"));
+            using (frmSendApplication send = Open(new frmSendApplication(NewDesign(Path.Combine(dir, "design.ZAC")))))
+            {
+                Assert.True(send.Visible);
+                Assert.Equal("Send application completed !!", Send(send));
+                Assert.Equal(Get<byte[]>(send, "package"), File.ReadAllBytes(Path.Combine(dir, "application.dat")));
+                send.Close();
+            }
+            Assert.Contains("Send package 327/327", shown);
+        }
+
+        [Fact]
         public void SendApplication_ToAnOlderTerminal_SendsThe30000ByteApplication_AndResendsOnNak()
         {
             StartTerminal("--version V106 --nak 7");
@@ -208,6 +223,25 @@ namespace RenraTro.Tests
             StartTerminal();
             Assert.Equal("Insufficient number of packets received!", Receive("Short"));
             Assert.False(File.Exists(Path.Combine(dir, "Short.ZAC")));
+        }
+
+        [Fact]
+        public void ReceiveApplication_WhenTheCableIsPulledAfter310Packets_SavesNothing()
+        {
+            File.WriteAllBytes(Path.Combine(dir, "application.dat"), new byte[32700]);
+            StartTerminal("--hangup 310");
+            Process cable = started[0];
+            using (frmUploadZAC up = Open(new frmUploadZAC()))
+            {
+                // The pty pair goes once packet 310 is in: the next read of the port throws.
+                Label msg = Get<Label>(up, "lblMsg");
+                msg.TextChanged += delegate { if (msg.Text == "Upload package 310") cable.Kill(); };
+                Get<TextBox>(up, "txtFile_Directory").Text = dir;
+                Get<TextBox>(up, "txtFile_FileName").Text = "Cut";
+                Assert.Equal("upload application error !!", Send(up));
+                up.Close();
+            }
+            Assert.False(File.Exists(Path.Combine(dir, "Cut.ZAC")));
         }
 
         [Fact]
@@ -262,6 +296,13 @@ namespace RenraTro.Tests
                     Assert.Equal("Load data completed!!", messages.Last());
                     Assert.Equal(Encoding.UTF8.GetPreamble().Concat(Encoding.ASCII.GetBytes("A001,3\r\nB002,12\r\n"))
                         .Concat(Encoding.Unicode.GetBytes("A001,3\nB002,12\n")), File.ReadAllBytes(file));
+
+                    // ANSI: records in the system code page keep their characters.
+                    File.WriteAllBytes(Path.Combine(dir, "records.txt"), Encoding.Default.GetBytes("Café,5\n"));
+                    Get<ComboBox>(form, "cbxFile_SaveMode").SelectedIndex = 0;
+                    Get<ComboBox>(form, "cbxFile_Encoding").SelectedIndex = 0;
+                    Assert.Equal("Receive data completed !!", Send(form));
+                    Assert.Equal(Encoding.Default.GetPreamble().Concat(Encoding.Default.GetBytes("Café,5\n")), File.ReadAllBytes(file));
                     form.Close();
                 }
             }
