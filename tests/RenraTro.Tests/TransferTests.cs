@@ -168,6 +168,8 @@ namespace RenraTro.Tests
             z.form[0].item[0].aligns = 1;
             z.symbology.Inter25.TCD = 1;
             z.symbology.Italian.TCD = 0;
+            z.barcode.code39.CheckDigitVerification = true;
+            z.barcode.code39.ConcatenationEnable = false;
             byte[] package;
             using (frmSendApplication send = Open(new frmSendApplication(z)))
             {
@@ -185,6 +187,8 @@ namespace RenraTro.Tests
             Assert.Equal(1, back.form[0].item[0].aligns);
             Assert.Equal(1, back.symbology.Inter25.TCD);
             Assert.Equal(0, back.symbology.Italian.TCD);
+            Assert.True(back.barcode.code39.CheckDigitVerification);
+            Assert.False(back.barcode.code39.ConcatenationEnable);
         }
 
         [Fact]

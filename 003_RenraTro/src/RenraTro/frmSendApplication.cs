@@ -1358,7 +1358,7 @@ namespace RenraTro
             Change_Bit (ref newSettings, j + 5, 4, zacFile.barcode.code39.FullCode39_Enable);
             Change_Bit (ref newSettings, j + 5, 5, zacFile.barcode.code39.ITPRConversion);
             Change_Bit (ref newSettings, j + 5, 6, zacFile.barcode.code39.ITPR_TransmitAChar);
-            Change_Bit (ref newSettings, j + 5, 7, zacFile.barcode.code39.CheckDigitVerification);
+            Change_Bit (ref newSettings, j + 5, 7, zacFile.barcode.code39.ConcatenationEnable);
             newSettings[j + 6] = zacFile.barcode.code39.Min;
             newSettings[j + 7] = zacFile.barcode.code39.Max;
             Change_Bit (ref newSettings, j + 8, 0, zacFile.barcode.codabar.Enable);
