@@ -1077,8 +1077,7 @@ Partial Friend Class Form1
 
         Dim Result As Integer
         Dim DLLVersion As Double
-        ' DllAbout already returns a Double, so CDbl leaves the value unchanged.
-        DLLVersion = CDbl(DllAbout(1))
+        DLLVersion = DllAbout(1)
         Dim str As String = "DLL Version: " & DLLVersion
         Result = MsgBox(str, , "Solution VB")
 
