@@ -150,7 +150,7 @@ Partial Friend Class Form1
 		' This fills the string with 24 NUL characters so PortEnumGet has a buffer to write the
 		' port name into. A name plus its terminator must fit in 24 characters. The unused tail
 		' stays NUL, so the name passed to PortOpen ends at the first NUL.
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		' PortNum is read but not tested here. USB item 0 is fetched whatever the count, and the
 		' open result below is the only check made.
@@ -199,7 +199,7 @@ Partial Friend Class Form1
 		'you can use ANSI string as below or use UNICODE string
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -254,7 +254,7 @@ Partial Friend Class Form1
 		'Print Barcode
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -293,7 +293,7 @@ Partial Friend Class Form1
 		'Print Two-Dimensional barcode
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 
 		Dim nCorrectionLevel, nDataLen, bCompression, nModuleWidth, nMaxColumns, nMaxRows, nBarHeight, nTruncated As Integer
 		Dim PortNum As Integer
@@ -336,7 +336,7 @@ Partial Friend Class Form1
 		'Print DataMatrix
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim nColumns, nRows, nSquare, bInverseImage, nDataLen As Integer
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
@@ -376,7 +376,7 @@ Partial Friend Class Form1
 		'the information for use with UPS or the USPS.
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		Dim nDataLen, nRotation, nMode As Integer
 
@@ -412,7 +412,7 @@ Partial Friend Class Form1
 		'Print Image
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer = PortEnumCount(0)
         Result = PortEnumGet(0, 0, Port)
         Result = PortOpen(Port)
@@ -461,7 +461,7 @@ Partial Friend Class Form1
 		'Save Image and Print for further print
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -555,7 +555,7 @@ Partial Friend Class Form1
 		' Print Line
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -592,7 +592,7 @@ Partial Friend Class Form1
 		'Print Box
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -623,7 +623,7 @@ Partial Friend Class Form1
 		'Before printing,you should use getting functions to enumerate and get port name
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		' With no USB port found, the handler does nothing and shows no message.
@@ -662,7 +662,7 @@ Partial Friend Class Form1
 
 	Private Sub SendToEthernet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToEthernet.Click
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
         PortNum = PortEnumCount(3)      ' 3--ETHERNET port              
         ' Only type 3 entries are used. With none found, nothing is sent and no message is shown.
@@ -699,7 +699,7 @@ Partial Friend Class Form1
 
     Private Sub SendToLpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToLpt.Click
         Dim Result As Integer
-        Dim Port As String = New [String]("" & vbNullChar, 24)
+        Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer
         PortNum = PortEnumCount(2)      ' 2--LPT port
 
@@ -745,7 +745,7 @@ Partial Friend Class Form1
 		'but the setting should be as same as the printer's default setting
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		' Type 1 is the RS232 entry in the reference table. With no RS232 port found, the handler
 		' does nothing and shows no message.
@@ -920,7 +920,7 @@ Partial Friend Class Form1
 	Private Sub But_Setting_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles But_Setting.Click
 
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -974,7 +974,7 @@ Partial Friend Class Form1
 
 		'-----open port
 		Dim Result, nPrinterStatus, emulation, ResolutionX, ResolutionY, DistanceX, DistanceY, DistanceW, DistanceW2 As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -985,7 +985,7 @@ Partial Friend Class Form1
 		Else
 			' This 80-character buffer is filled by GetFirmwareVersion and then reused by
 			' GetSerialNumber. It must stay large enough for the longer of the two replies.
-			Dim pBuffer As String = New [String]("" & vbNullChar, 80)
+			Dim pBuffer As String = New String(Chr(0), 80)
 
 			'---------------------------------------------------------
 			'Get emulation type, only support PEPL, please get the return, or you can send command of "UQ" also
@@ -1098,7 +1098,7 @@ Partial Friend Class Form1
 		'=======================================================================
 
 		'Open the port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1139,7 +1139,7 @@ Partial Friend Class Form1
 		'=======================================================================
 
 		'Open the port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1174,7 +1174,7 @@ Partial Friend Class Form1
 		Dim Result As Integer
 
 		'-----open port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1207,7 +1207,7 @@ Partial Friend Class Form1
 		Dim Result As Integer
 
 		'-----open port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1239,7 +1239,7 @@ Partial Friend Class Form1
         Dim vResult, vResult2 As Integer
 
         '-----open port
-        Dim Port As String = New [String]("" & vbNullChar, 24)
+        Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer
         PortNum = PortEnumCount(0)
         vResult = PortEnumGet(0, 0, Port)
