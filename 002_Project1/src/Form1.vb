@@ -1033,7 +1033,7 @@ Partial Friend Class Form1
             '---------------------------------------------------------
             ResolutionX = GetResolution()
             Dim ResolutionStr As String
-            ResolutionStr = CStr(ResolutionX) & " dpi"
+            ResolutionStr = ResolutionX & " dpi"
 
             Result = MsgBox(ResolutionStr, , "Solution VB")
 
@@ -1151,7 +1151,7 @@ Partial Friend Class Form1
 			Result = MsgBox("Can't open port!", , "Solution VB")
 
 		Else
-			Dim lpData As String = CStr(0)
+			Dim lpData As String = "0"
 			Dim fLen As Integer = -1
 			Dim SentLen As Integer
 			Dim str As String
