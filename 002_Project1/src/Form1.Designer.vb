@@ -111,7 +111,7 @@ Imports System.Runtime.CompilerServices
 		Me.But_SendFile2 = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(Me.components)
 		Me.But_Text = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(Me.components)
 		Me.But_TrueTypeFont = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(Me.components)
-		Me.Button1 = New System.Windows.Forms.Button
+		Me.But_FormTest = New System.Windows.Forms.Button
 		Me.GroupBox1 = New System.Windows.Forms.GroupBox
 		Me.GroupBox2 = New System.Windows.Forms.GroupBox
 		Me.GroupBox3 = New System.Windows.Forms.GroupBox
@@ -573,23 +573,23 @@ Imports System.Runtime.CompilerServices
 		Me.Label1.Text = "SBSDK_API Test Functions"
 		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
 		'
-		'Button1
+		'But_FormTest
 		'
-		Me.Button1.BackColor = System.Drawing.SystemColors.Control
-		Me.Button1.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Button1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Button1.Location = New System.Drawing.Point(6, 22)
-		Me.Button1.Name = "Button1"
-		Me.Button1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Button1.Size = New System.Drawing.Size(131, 23)
-		Me.Button1.TabIndex = 29
-		Me.Button1.Text = "Form Test"
-		Me.Button1.UseVisualStyleBackColor = False
+		Me.But_FormTest.BackColor = System.Drawing.SystemColors.Control
+		Me.But_FormTest.Cursor = System.Windows.Forms.Cursors.Default
+		Me.But_FormTest.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.But_FormTest.Location = New System.Drawing.Point(6, 22)
+		Me.But_FormTest.Name = "But_FormTest"
+		Me.But_FormTest.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.But_FormTest.Size = New System.Drawing.Size(131, 23)
+		Me.But_FormTest.TabIndex = 29
+		Me.But_FormTest.Text = "Form Test"
+		Me.But_FormTest.UseVisualStyleBackColor = False
 		'
 		'GroupBox1
 		'
 		Me.GroupBox1.BackColor = System.Drawing.SystemColors.Control
-		Me.GroupBox1.Controls.Add(Me.Button1)
+		Me.GroupBox1.Controls.Add(Me.But_FormTest)
 		Me.GroupBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.GroupBox1.Location = New System.Drawing.Point(502, 15)
 		Me.GroupBox1.Name = "GroupBox1"
@@ -667,7 +667,7 @@ Imports System.Runtime.CompilerServices
 		Me.ResumeLayout(False)
 
 	End Sub
-    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents But_FormTest As System.Windows.Forms.Button
     Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox

@@ -1233,7 +1233,7 @@ Partial Friend Class Form1
         End If
 
 	End Sub
-    Private Sub Button_FormTestClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub But_FormTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_FormTest.Click
 
         Dim filename As String
         Dim vResult, vResult2 As Integer

@@ -116,13 +116,13 @@ Public Class Form1Tests
 	Public Sub FormTestSendsTheFormOnlyOnce()
 		File.Move("Sample_Truncation_Form.prn", "Sample_Truncation_Form.bak")
 		Try
-			Check("Button1", "Can't open file!", "PortOpen USB001|PortClose USB001")
+			Check("But_FormTest", "Can't open file!", "PortOpen USB001|PortClose USB001")
 		Finally
 			File.Move("Sample_Truncation_Form.bak", "Sample_Truncation_Form.prn")
 		End Try
 		Const run As String = "FormExecute ""TRUNCATION""|FormParameterData ""FF12345678""|FormParameterData ""RR87654321""|FormPrint 1 1|PortClose USB001"
-		Check("Button1", "--- Test End ---", "PortOpen USB001|FormSaveByFileA ""Sample_Truncation_Form.prn"" form ""TRUNCATION""|" & run)
-		Check("Button1", "--- Test End ---", "PortOpen USB001|" & run)
+		Check("But_FormTest", "--- Test End ---", "PortOpen USB001|FormSaveByFileA ""Sample_Truncation_Form.prn"" form ""TRUNCATION""|" & run)
+		Check("But_FormTest", "--- Test End ---", "PortOpen USB001|" & run)
 	End Sub
 
 	' With no port configured nothing opens: the USB jobs say so, the Send to jobs stay silent.
