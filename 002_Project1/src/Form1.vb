@@ -973,7 +973,7 @@ Partial Friend Class Form1
 	Private Sub But_Getting_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles But_Getting.Click
 
 		'-----open port
-		Dim Result, nPrinterStatus, emulation, ResolutionX, ResolutionY, DistanceX, DistanceY, DistanceW, DistanceW2 As Integer
+		Dim Result, nPrinterStatus, emulation, ResolutionX, ResolutionY, DistanceDots, DistanceInches, DistanceCm, DistanceMm As Integer
 		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
@@ -1009,11 +1009,11 @@ Partial Friend Class Form1
 			'Get printing distance in unit of dot/inch/cm/mm/km
 			'---------------------------------------------------------
 
-			DistanceX = GetPrintDistance(0)
-			DistanceY = GetPrintDistance(1)
-			DistanceW = GetPrintDistance(2)
-			DistanceW2 = GetPrintDistance(3)
-			Dim str As String = DistanceX & " dots, " & DistanceY & " inchs, " & DistanceW & " cm, " & DistanceW2 & " mm, " & DistanceW / 100 / 1000 & " km"
+			DistanceDots = GetPrintDistance(0)
+			DistanceInches = GetPrintDistance(1)
+			DistanceCm = GetPrintDistance(2)
+			DistanceMm = GetPrintDistance(3)
+			Dim str As String = DistanceDots & " dots, " & DistanceInches & " inchs, " & DistanceCm & " cm, " & DistanceMm & " mm, " & DistanceCm / 100 / 1000 & " km"
 			Result = MsgBox(str, , "Solution VB")
 
 			'---------------------------------------------------------
