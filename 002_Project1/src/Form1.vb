@@ -973,7 +973,7 @@ Partial Friend Class Form1
 	Private Sub But_Getting_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles But_Getting.Click
 
 		'-----open port
-		Dim Result, nPrinterStatus, emulation, ResolutionX, ResolutionY, DistanceDots, DistanceInches, DistanceCm, DistanceMm As Integer
+		Dim Result, nPrinterStatus, emulation, ResolutionX, DistanceDots, DistanceInches, DistanceCm, DistanceMm As Integer
 		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
