@@ -150,7 +150,7 @@ Partial Friend Class Form1
 		' This fills the string with 24 NUL characters so PortEnumGet has a buffer to write the
 		' port name into. A name plus its terminator must fit in 24 characters. The unused tail
 		' stays NUL, so the name passed to PortOpen ends at the first NUL.
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		' PortNum is read but not tested here. USB item 0 is fetched whatever the count, and the
 		' open result below is the only check made.
@@ -199,7 +199,7 @@ Partial Friend Class Form1
 		'you can use ANSI string as below or use UNICODE string
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -254,7 +254,7 @@ Partial Friend Class Form1
 		'Print Barcode
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -293,7 +293,7 @@ Partial Friend Class Form1
 		'Print Two-Dimensional barcode
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 
 		Dim nCorrectionLevel, nDataLen, bCompression, nModuleWidth, nMaxColumns, nMaxRows, nBarHeight, nTruncated As Integer
 		Dim PortNum As Integer
@@ -336,7 +336,7 @@ Partial Friend Class Form1
 		'Print DataMatrix
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim nColumns, nRows, nSquare, bInverseImage, nDataLen As Integer
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
@@ -376,7 +376,7 @@ Partial Friend Class Form1
 		'the information for use with UPS or the USPS.
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		Dim nDataLen, nRotation, nMode As Integer
 
@@ -412,7 +412,7 @@ Partial Friend Class Form1
 		'Print Image
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer = PortEnumCount(0)
         Result = PortEnumGet(0, 0, Port)
         Result = PortOpen(Port)
@@ -461,7 +461,7 @@ Partial Friend Class Form1
 		'Save Image and Print for further print
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -555,7 +555,7 @@ Partial Friend Class Form1
 		' Print Line
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -592,7 +592,7 @@ Partial Friend Class Form1
 		'Print Box
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -623,7 +623,7 @@ Partial Friend Class Form1
 		'Before printing,you should use getting functions to enumerate and get port name
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		' With no USB port found, the handler does nothing and shows no message.
@@ -662,7 +662,7 @@ Partial Friend Class Form1
 
 	Private Sub SendToEthernet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToEthernet.Click
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
         PortNum = PortEnumCount(3)      ' 3--ETHERNET port              
         ' Only type 3 entries are used. With none found, nothing is sent and no message is shown.
@@ -699,7 +699,7 @@ Partial Friend Class Form1
 
     Private Sub SendToLpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToLpt.Click
         Dim Result As Integer
-        Dim Port As String = New [String]("" & vbNullChar, 24)
+        Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer
         PortNum = PortEnumCount(2)      ' 2--LPT port
 
@@ -745,7 +745,7 @@ Partial Friend Class Form1
 		'but the setting should be as same as the printer's default setting
 		'--------------------------------------------------------------------------------
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		' Type 1 is the RS232 entry in the reference table. With no RS232 port found, the handler
 		' does nothing and shows no message.
@@ -920,7 +920,7 @@ Partial Friend Class Form1
 	Private Sub But_Setting_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles But_Setting.Click
 
 		Dim Result As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -973,8 +973,8 @@ Partial Friend Class Form1
 	Private Sub But_Getting_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles But_Getting.Click
 
 		'-----open port
-		Dim Result, nPrinterStatus, emulation, ResolutionX, ResolutionY, DistanceX, DistanceY, DistanceW, DistanceW2 As Integer
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Result, nPrinterStatus, emulation, ResolutionX, DistanceDots, DistanceInches, DistanceCm, DistanceMm As Integer
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -985,7 +985,7 @@ Partial Friend Class Form1
 		Else
 			' This 80-character buffer is filled by GetFirmwareVersion and then reused by
 			' GetSerialNumber. It must stay large enough for the longer of the two replies.
-			Dim pBuffer As String = New [String]("" & vbNullChar, 80)
+			Dim pBuffer As String = New String(Chr(0), 80)
 
 			'---------------------------------------------------------
 			'Get emulation type, only support PEPL, please get the return, or you can send command of "UQ" also
@@ -1009,11 +1009,11 @@ Partial Friend Class Form1
 			'Get printing distance in unit of dot/inch/cm/mm/km
 			'---------------------------------------------------------
 
-			DistanceX = GetPrintDistance(0)
-			DistanceY = GetPrintDistance(1)
-			DistanceW = GetPrintDistance(2)
-			DistanceW2 = GetPrintDistance(3)
-			Dim str As String = DistanceX & " dots, " & DistanceY & " inchs, " & DistanceW & " cm, " & DistanceW2 & " mm, " & DistanceW / 100 / 1000 & " km"
+			DistanceDots = GetPrintDistance(0)
+			DistanceInches = GetPrintDistance(1)
+			DistanceCm = GetPrintDistance(2)
+			DistanceMm = GetPrintDistance(3)
+			Dim str As String = DistanceDots & " dots, " & DistanceInches & " inchs, " & DistanceCm & " cm, " & DistanceMm & " mm, " & DistanceCm / 100 / 1000 & " km"
 			Result = MsgBox(str, , "Solution VB")
 
 			'---------------------------------------------------------
@@ -1033,7 +1033,7 @@ Partial Friend Class Form1
             '---------------------------------------------------------
             ResolutionX = GetResolution()
             Dim ResolutionStr As String
-            ResolutionStr = CStr(ResolutionX) & " dpi"
+            ResolutionStr = ResolutionX & " dpi"
 
             Result = MsgBox(ResolutionStr, , "Solution VB")
 
@@ -1077,8 +1077,7 @@ Partial Friend Class Form1
 
         Dim Result As Integer
         Dim DLLVersion As Double
-        ' DllAbout already returns a Double, so CDbl leaves the value unchanged.
-        DLLVersion = CDbl(DllAbout(1))
+        DLLVersion = DllAbout(1)
         Dim str As String = "DLL Version: " & DLLVersion
         Result = MsgBox(str, , "Solution VB")
 
@@ -1099,7 +1098,7 @@ Partial Friend Class Form1
 		'=======================================================================
 
 		'Open the port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1140,7 +1139,7 @@ Partial Friend Class Form1
 		'=======================================================================
 
 		'Open the port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1152,7 +1151,7 @@ Partial Friend Class Form1
 			Result = MsgBox("Can't open port!", , "Solution VB")
 
 		Else
-			Dim lpData As String = CStr(0)
+			Dim lpData As String = "0"
 			Dim fLen As Integer = -1
 			Dim SentLen As Integer
 			Dim str As String
@@ -1175,7 +1174,7 @@ Partial Friend Class Form1
 		Dim Result As Integer
 
 		'-----open port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1208,7 +1207,7 @@ Partial Friend Class Form1
 		Dim Result As Integer
 
 		'-----open port
-		Dim Port As String = New [String]("" & vbNullChar, 24)
+		Dim Port As String = New String(Chr(0), 24)
 		Dim PortNum As Integer
 		PortNum = PortEnumCount(0)
 		Result = PortEnumGet(0, 0, Port)
@@ -1234,13 +1233,13 @@ Partial Friend Class Form1
         End If
 
 	End Sub
-    Private Sub Button_FormTestClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub But_FormTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_FormTest.Click
 
         Dim filename As String
         Dim vResult, vResult2 As Integer
 
         '-----open port
-        Dim Port As String = New [String]("" & vbNullChar, 24)
+        Dim Port As String = New String(Chr(0), 24)
         Dim PortNum As Integer
         PortNum = PortEnumCount(0)
         vResult = PortEnumGet(0, 0, Port)
