@@ -87,7 +87,7 @@ namespace TalmeTix
 		/// <summary>
 		/// Built-in message texts, added to Default.LNG and lang after the control texts.
 		/// </summary>
-		private string[] Language = new string[] { "Start Auto Upload", 
+		private string[] MessageTexts = new string[] { "Start Auto Upload", 
 					"Stop Auto Upload", 
 					"Try get device message !!",
 					"Communication succeed !!", 
@@ -1640,7 +1640,7 @@ namespace TalmeTix
 		/// <summary>
 		/// Collects control texts from a separate frmMain instance into langArray, writes each one
 		/// as "text = text" to Default.LNG, and seeds lang with identity pairs. The built-in
-		/// messages in Language follow, so translation files can override them too.
+		/// messages in MessageTexts follow, so translation files can override them too.
 		/// </summary>
 		private void CreateLangFile()
 		{
@@ -1670,13 +1670,13 @@ namespace TalmeTix
 				lang.Add(wk);
 			}
 
-			for (int i = 0; i < this.Language.Length; i++)
+			for (int i = 0; i < this.MessageTexts.Length; i++)
 			{
-				wFile.WriteLine(this.Language[i] + " = " + this.Language[i]);
+				wFile.WriteLine(this.MessageTexts[i] + " = " + this.MessageTexts[i]);
 
 				Language._LangInfo wk = new Language._LangInfo();
-				wk.OriText = this.Language[i];
-				wk.ChangeText = this.Language[i];
+				wk.OriText = this.MessageTexts[i];
+				wk.ChangeText = this.MessageTexts[i];
 				lang.Add(wk);
 			}
 
