@@ -1045,7 +1045,7 @@ namespace TalmeTix
 			List<ushort> codings = new System.Collections.Generic.List<ushort>();
 			List<byte[]> languages = new System.Collections.Generic.List<byte[]>();
 			List<ushort> counts = new System.Collections.Generic.List<ushort>();
-			byte[] protect = new byte[10];
+			byte[] buffer = new byte[10];
 			bool retval = true;
 			string comparer = "";
 			ushort section = 0;
@@ -1074,10 +1074,10 @@ namespace TalmeTix
 				font.major = (byte)srcFile.ReadByte(); // Major version.
 				font.minor = (byte)srcFile.ReadByte(); // Minor version.
 
-				memset(ref protect, 0, 0, protect.Length);
-				srcFile.Read(protect, 0, 2); // Sector or pages of file.
+				memset(ref buffer, 0, 0, buffer.Length);
+				srcFile.Read(buffer, 0, 2); // Sector or pages of file.
 				// BitConverter reads in machine byte order, which is little-endian on Windows.
-				section = System.BitConverter.ToUInt16(protect, 0);
+				section = System.BitConverter.ToUInt16(buffer, 0);
 
 				// Section counts of 255 or more are rejected before any map entry is read.
 				if (section >= 0xff)
@@ -1088,10 +1088,10 @@ namespace TalmeTix
 					return false;
 				}
 
-				protect = new byte[4];
-				memset(ref protect, 0, 0, protect.Length);
-				srcFile.Read(protect, 0, 4); // 4 bytes total size(unsigned long) - not including character data.
-				font.total = System.BitConverter.ToUInt32(protect, 0);
+				buffer = new byte[4];
+				memset(ref buffer, 0, 0, buffer.Length);
+				srcFile.Read(buffer, 0, 4); // 4 bytes total size(unsigned long) - not including character data.
+				font.total = System.BitConverter.ToUInt32(buffer, 0);
 
 				// Locale ID (2 Bytes, user defined).
 				srcFile.Read(font.id, 0, 2);
@@ -1100,16 +1100,16 @@ namespace TalmeTix
 				font.multi = (byte)srcFile.ReadByte();
 
 				// Description (32 Bytes, user defined).
-				protect = new byte[33];
-				srcFile.Read(protect, 0, 33);
-				font.description = ByteArrayToString(protect, 0, protect.Length);
+				buffer = new byte[33];
+				srcFile.Read(buffer, 0, 33);
+				font.description = ByteArrayToString(buffer, 0, buffer.Length);
 				font.description = font.description.Replace("\0", "");
 
 				// Check the font end.
-				protect = new byte[10];
+				buffer = new byte[10];
 				srcFile.Seek(srcFile.Length - 10, System.IO.SeekOrigin.Begin);
-				srcFile.Read(protect, 0, 10); // Mark "  FONT END".
-				comparer = ByteArrayToString(protect, 0, protect.Length);
+				srcFile.Read(buffer, 0, 10); // Mark "  FONT END".
+				comparer = ByteArrayToString(buffer, 0, buffer.Length);
 				comparer = comparer.Replace("\0", "");
 
 				if (comparer != "  FONT END")
@@ -1144,7 +1144,7 @@ namespace TalmeTix
 				// Moves to the second per-section table, which starts right after the 6-byte map
 				// entries.
 				srcFile.Seek((section * 6) + 54, System.IO.SeekOrigin.Begin);
-				protect = new byte[4];
+				buffer = new byte[4];
 
 				for (int i = 0; i < section; i++)
 				{
@@ -1158,13 +1158,13 @@ namespace TalmeTix
 
 					// This byte and the 4 bytes read below only advance the stream past the rest
 					// of the 8-byte entry.
-					protect[0] = (byte)srcFile.ReadByte();
+					buffer[0] = (byte)srcFile.ReadByte();
 
 					page.coding = codings[i];
 					page.count = counts[i];
 
-					protect = new byte[4];
-					srcFile.Read(protect, 0, 4);
+					buffer = new byte[4];
+					srcFile.Read(buffer, 0, 4);
 					font.pages.Add(page);
 				}
 
