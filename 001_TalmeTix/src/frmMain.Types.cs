@@ -282,7 +282,7 @@ namespace TalmeTix
 
 				for (int i = 0; i < page.fonts.Count; i++)
 				{
-					byte[,] pattern = new byte[(int)page.width, (int)page.height];
+					byte[,] pattern = new byte[page.width, page.height];
 
 					for (int x = 0; x < page.width; x++)
 					{

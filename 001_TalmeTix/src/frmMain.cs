@@ -837,9 +837,7 @@ namespace TalmeTix
 
 		private string GetFileName(string path)
 		{
-			System.IO.FileInfo file = new System.IO.FileInfo(path);
-
-			return file.Name;
+			return new System.IO.FileInfo(path).Name;
 		}
 
 		//
@@ -948,9 +946,7 @@ namespace TalmeTix
 
 		private string ByteArrayToString(byte[] bt, int offset, int length)
 		{
-			ASCIIEncoding ascii = new ASCIIEncoding();
-
-			return ascii.GetString(bt, offset, length);
+			return new ASCIIEncoding().GetString(bt, offset, length);
 		}
 
 		#endregion
@@ -1416,8 +1412,7 @@ namespace TalmeTix
 			}
 
 			bgwMain.ReportProgress(BL_NORMAL, "Wait for ECHO!!");
-			DateTime t = DateTime.Now;
-			m_timeout = t.Ticks;
+			m_timeout = DateTime.Now.Ticks;
 
 			while (true)
 			{
@@ -1774,13 +1769,10 @@ namespace TalmeTix
 
 		private bool IsNumeric(object Expression)
 		{
-			bool isNum;
 			double retNum;
 
-			isNum = Double.TryParse(Convert.ToString(Expression), System.Globalization.NumberStyles.Any,
+			return Double.TryParse(Convert.ToString(Expression), System.Globalization.NumberStyles.Any,
 					System.Globalization.NumberFormatInfo.InvariantInfo, out retNum);
-
-			return isNum;
 		}
 
 		/// <summary>
