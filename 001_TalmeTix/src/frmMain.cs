@@ -1616,8 +1616,8 @@ namespace TalmeTix
 		#region Private Language Method.
 
 		//
-		// Check if database file exists.
-		// If not, we create one.
+		// Check if the language folder and its files exist.
+		// If not, we create them.
 		//
 		private void InspectDataBase()
 		{
