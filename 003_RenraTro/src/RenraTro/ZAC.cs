@@ -221,7 +221,7 @@ namespace RenraTro
         }
         #endregion
 
-        #region Access Database
+        #region SQLite Database
         private void dbinit(string fn)
         {
             try

@@ -8,7 +8,7 @@ namespace RenraTro
 {
 	public partial class frmMain : Form
     {
-        #region dropped
+        #region Full ASCII list
         /// <summary>
         /// Appends 129 items for codes 0x7F through 0xFF without clearing the list, so item index
         /// equals code minus 0x7F. For example, index 0 is "7F ⌂" and index 1 is "80 Ç".

@@ -1,7 +1,6 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using System.Data.OleDb;
 using System.Drawing.Imaging;
 using Microsoft.VisualBasic;
 #pragma warning disable 0219
@@ -10,7 +9,6 @@ namespace RenraTro
 {
 	public partial class frmMain : System.Windows.Forms.Form
 	{
-        #region frmMain.cs
 
         private void cbxLookUp_Number_SelectedIndexChanged(object sender, EventArgs e)
         {
@@ -529,6 +527,5 @@ namespace RenraTro
             zacFile.form[idxForm].MSQI = (byte)(chkForm_MSQI.Checked ? 1 : 0);
             ZAC_Chenged(false);
         }
-        #endregion
     }
 }
