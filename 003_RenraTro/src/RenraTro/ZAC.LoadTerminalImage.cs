@@ -447,47 +447,47 @@ namespace RenraTro
                 zacFile.symbology.codeid[z].ID[1] = rawdata[18659 + z * 2 + 1];
             }
             // symbology.code39.Enable
-            zacFile.symbology.Code39.Enable = (byte)((Try_Bit(rawdata[12], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code39.Enable = (byte)(Try_Bit(rawdata[12], 7) ? 1 : 0);
             // symbology.code39.STSP
-            zacFile.symbology.Code39.STSP = (byte)((Try_Bit(rawdata[17], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code39.STSP = (byte)(Try_Bit(rawdata[17], 7) ? 1 : 0);
             // symbology.code39.VCD
-            zacFile.symbology.Code39.VCD = (byte)((Try_Bit(rawdata[17], (byte)6) ? 1 : 0));
+            zacFile.symbology.Code39.VCD = (byte)(Try_Bit(rawdata[17], 6) ? 1 : 0);
             // symbology.code39.TCD
-            zacFile.symbology.Code39.TCD = (byte)((Try_Bit(rawdata[17], (byte)5) ? 1 : 0));
+            zacFile.symbology.Code39.TCD = (byte)(Try_Bit(rawdata[17], 5) ? 1 : 0);
             // symbology.code39.FullASCII
-            zacFile.symbology.Code39.FullASCII = (byte)((Try_Bit(rawdata[17], (byte)4) ? 1 : 0));
+            zacFile.symbology.Code39.FullASCII = (byte)(Try_Bit(rawdata[17], 4) ? 1 : 0);
             // symbology.italian.Enable
-            zacFile.symbology.Italian.Enable = (byte)((Try_Bit(rawdata[12], (byte)6) ? 1 : 0));
+            zacFile.symbology.Italian.Enable = (byte)(Try_Bit(rawdata[12], 6) ? 1 : 0);
             // symbology.italian.TCD
-            zacFile.symbology.Italian.TCD = (byte)((Try_Bit(rawdata[17], (byte)3) ? 1 : 0));
+            zacFile.symbology.Italian.TCD = (byte)(Try_Bit(rawdata[17], 3) ? 1 : 0);
             // symbology.french.Enable
-            zacFile.symbology.French.Enable = (byte)((Try_Bit(rawdata[12], (byte)5) ? 1 : 0));
+            zacFile.symbology.French.Enable = (byte)(Try_Bit(rawdata[12], 5) ? 1 : 0);
             // symbology.french.TCD
-            zacFile.symbology.French.TCD = (byte)((Try_Bit(rawdata[17], (byte)2) ? 1 : 0));
+            zacFile.symbology.French.TCD = (byte)(Try_Bit(rawdata[17], 2) ? 1 : 0);
             // symbology.ind25.Enable
-            zacFile.symbology.Ind25.Enable = (byte)((Try_Bit(rawdata[12], (byte)4) ? 1 : 0));
+            zacFile.symbology.Ind25.Enable = (byte)(Try_Bit(rawdata[12], 4) ? 1 : 0);
             // symbology.ind25.VCD
-            zacFile.symbology.Ind25.VCD = (byte)((Try_Bit(rawdata[18], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ind25.VCD = (byte)(Try_Bit(rawdata[18], 7) ? 1 : 0);
             // symbology.ind25.TCD
-            zacFile.symbology.Ind25.TCD = (byte)((Try_Bit(rawdata[18], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ind25.TCD = (byte)(Try_Bit(rawdata[18], 6) ? 1 : 0);
             // symbology.ind25.STSP
             zacFile.symbology.Ind25.STSP = rawdata[18];
             // Only the low two bits of byte 18 are kept, giving a value of 0 to 3. Bits 7..4 of
             // the same byte hold other flags and are dropped here.
             zacFile.symbology.Ind25.STSP = (byte)(zacFile.symbology.Ind25.STSP & 0x03);
             // symbology.ind25.Qualification
-            zacFile.symbology.Ind25.Qualification = (byte)((Try_Bit(rawdata[24], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ind25.Qualification = (byte)(Try_Bit(rawdata[24], 7) ? 1 : 0);
             // symbology.ind25.Max
             zacFile.symbology.Ind25.Max = rawdata[24];
             Clear_bit(ref zacFile.symbology.Ind25.Max, 7);
             // symbology.ind25.Min
             zacFile.symbology.Ind25.Min = rawdata[25];
             // symbology.inter25.Enable
-            zacFile.symbology.Inter25.Enable = (byte)((Try_Bit(rawdata[12], (byte)3) ? 1 : 0));
+            zacFile.symbology.Inter25.Enable = (byte)(Try_Bit(rawdata[12], 3) ? 1 : 0);
             // symbology.inter25.VCD
-            zacFile.symbology.Inter25.VCD = (byte)((Try_Bit(rawdata[17], (byte)1) ? 1 : 0));
+            zacFile.symbology.Inter25.VCD = (byte)(Try_Bit(rawdata[17], 1) ? 1 : 0);
             // symbology.inter25.TCD
-            zacFile.symbology.Inter25.TCD = (byte)((Try_Bit(rawdata[17], (byte)0) ? 1 : 0));
+            zacFile.symbology.Inter25.TCD = (byte)(Try_Bit(rawdata[17], 0) ? 1 : 0);
             // symbology.inter25.STSP
             zacFile.symbology.Inter25.STSP = rawdata[18];
             // Bits 3..2 of byte 18 give a value of 0 to 3. For example, 0x0C gives 3 and 0x04
@@ -495,18 +495,18 @@ namespace RenraTro
             zacFile.symbology.Inter25.STSP &= 0x0c;
             zacFile.symbology.Inter25.STSP >>= 2;
             // symbology.inter25.Qualification
-            zacFile.symbology.Inter25.Qualification = (byte)((Try_Bit(rawdata[26], (byte)7) ? 1 : 0));
+            zacFile.symbology.Inter25.Qualification = (byte)(Try_Bit(rawdata[26], 7) ? 1 : 0);
             // symbology.inter25.Max
             zacFile.symbology.Inter25.Max = rawdata[26];
             Clear_bit(ref zacFile.symbology.Inter25.Max, 7);
             // symbology.inter25.Min
             zacFile.symbology.Inter25.Min = rawdata[27];
             // symbology.matrix25.Enable
-            zacFile.symbology.Matrix25.Enable = (byte)((Try_Bit(rawdata[12], (byte)2) ? 1 : 0));
+            zacFile.symbology.Matrix25.Enable = (byte)(Try_Bit(rawdata[12], 2) ? 1 : 0);
             // symbology.matrix25.VCD
-            zacFile.symbology.Matrix25.VCD = (byte)((Try_Bit(rawdata[18], (byte)5) ? 1 : 0));
+            zacFile.symbology.Matrix25.VCD = (byte)(Try_Bit(rawdata[18], 5) ? 1 : 0);
             // symbology.matrix25.TCD
-            zacFile.symbology.Matrix25.TCD = (byte)((Try_Bit(rawdata[18], (byte)4) ? 1 : 0));
+            zacFile.symbology.Matrix25.TCD = (byte)(Try_Bit(rawdata[18], 4) ? 1 : 0);
             // symbology.matrix25.STSP
             zacFile.symbology.Matrix25.STSP = rawdata[19];
             // Bits 7..6 of byte 19 are used here. Bits 5..3 of the same byte belong to the Codabar
@@ -514,7 +514,7 @@ namespace RenraTro
             zacFile.symbology.Matrix25.STSP &= 0xC0;
             zacFile.symbology.Matrix25.STSP >>= 6;
             // symbology.matrix25.Qualification
-            zacFile.symbology.Matrix25.Qualification = (byte)((Try_Bit(rawdata[28], (byte)7) ? 1 : 0));
+            zacFile.symbology.Matrix25.Qualification = (byte)(Try_Bit(rawdata[28], 7) ? 1 : 0);
             // symbology.matrix25.Max
             zacFile.symbology.Matrix25.Max = rawdata[28];
             Clear_bit(ref zacFile.symbology.Matrix25.Max, 7);
@@ -522,7 +522,7 @@ namespace RenraTro
             zacFile.symbology.Matrix25.Min = rawdata[29];
             byte[] id_order1 = new byte[] { 0, 1, 0, 2, 0, 3, 0, 4 };
             // symbology.codabar.Enable
-            zacFile.symbology.Codabar.Enable = (byte)((Try_Bit(rawdata[12], (byte)1) ? 1 : 0));
+            zacFile.symbology.Codabar.Enable = (byte)(Try_Bit(rawdata[12], 1) ? 1 : 0);
             // symbology.codabar.STSP
             zacFile.symbology.Codabar.STSP = rawdata[19];
             zacFile.symbology.Codabar.STSP &= 0x38;
@@ -533,7 +533,7 @@ namespace RenraTro
             zacFile.symbology.Codabar.STSP = id_order1[zacFile.symbology.Codabar.STSP];
 
             // symbology.msi.Enable
-            zacFile.symbology.Msi.Enable = (byte)((Try_Bit(rawdata[14], (byte)5) ? 1 : 0));
+            zacFile.symbology.Msi.Enable = (byte)(Try_Bit(rawdata[14], 5) ? 1 : 0);
             // symbology.msi.VCD
             zacFile.symbology.Msi.VCD = rawdata[21];
             // Bits 7..6 of byte 21 give VCD as 0 to 3, so this is a two-bit value, not a 0/1 flag
@@ -547,102 +547,102 @@ namespace RenraTro
             zacFile.symbology.Msi.TCD &= 0x30;
             zacFile.symbology.Msi.TCD >>= 4;
             // symbology.msi.Qualification
-            zacFile.symbology.Msi.Qualification = (byte)((Try_Bit(rawdata[30], (byte)7) ? 1 : 0));
+            zacFile.symbology.Msi.Qualification = (byte)(Try_Bit(rawdata[30], 7) ? 1 : 0);
             // symbology.msi.Max
             zacFile.symbology.Msi.Max = rawdata[30];
             Clear_bit(ref zacFile.symbology.Msi.Max, 7);
             // symbology.msi.Min
             zacFile.symbology.Msi.Min = rawdata[31];
             // symbology.plessey.Enable
-            zacFile.symbology.Plessey.Enable = (byte)((Try_Bit(rawdata[14], (byte)4) ? 1 : 0));
-            zacFile.symbology.Plessey.ConvertUK = (byte)((Try_Bit(rawdata[21], (byte)2) ? 1 : 0));
-            zacFile.symbology.Plessey.TCD = (byte)((Try_Bit(rawdata[21], (byte)3) ? 1 : 0));
+            zacFile.symbology.Plessey.Enable = (byte)(Try_Bit(rawdata[14], 4) ? 1 : 0);
+            zacFile.symbology.Plessey.ConvertUK = (byte)(Try_Bit(rawdata[21], 2) ? 1 : 0);
+            zacFile.symbology.Plessey.TCD = (byte)(Try_Bit(rawdata[21], 3) ? 1 : 0);
             // symbology.code93.Enable
-            zacFile.symbology.Code93.Enable = (byte)((Try_Bit(rawdata[12], (byte)0) ? 1 : 0));
+            zacFile.symbology.Code93.Enable = (byte)(Try_Bit(rawdata[12], 0) ? 1 : 0);
             // symbology.upce.Enable
-            zacFile.symbology.Upce.Enable = (byte)((Try_Bit(rawdata[13], (byte)6) ? 1 : 0));
+            zacFile.symbology.Upce.Enable = (byte)(Try_Bit(rawdata[13], 6) ? 1 : 0);
             // symbology.upce.Addon2
-            zacFile.symbology.Upce.Addon2 = (byte)((Try_Bit(rawdata[13], (byte)5) ? 1 : 0));
+            zacFile.symbology.Upce.Addon2 = (byte)(Try_Bit(rawdata[13], 5) ? 1 : 0);
             // symbology.upce.Addon5
-            zacFile.symbology.Upce.Addon5 = (byte)((Try_Bit(rawdata[13], (byte)4) ? 1 : 0));
+            zacFile.symbology.Upce.Addon5 = (byte)(Try_Bit(rawdata[13], 4) ? 1 : 0);
             // symbology.upce.Convert_UPCA
-            zacFile.symbology.Upce.Convert_UPCA = (byte)((Try_Bit(rawdata[21], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.Convert_UPCA = (byte)(Try_Bit(rawdata[21], 1) ? 1 : 0);
             // symbology.upce.System_Number
-            zacFile.symbology.Upce.System_Number = (byte)((Try_Bit(rawdata[22], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.System_Number = (byte)(Try_Bit(rawdata[22], 1) ? 1 : 0);
             // symbology.upce.TCD
-            zacFile.symbology.Upce.TCD = (byte)((Try_Bit(rawdata[22], (byte)5) ? 1 : 0));
+            zacFile.symbology.Upce.TCD = (byte)(Try_Bit(rawdata[22], 5) ? 1 : 0);
             // symbology.upce.UPC_E1_Enable
-            zacFile.symbology.Upce.UPC_E1_Enable = (byte)((Try_Bit(rawdata[16], (byte)6) ? 1 : 0));
-            zacFile.symbology.Upce.UPC_E1_Triple_Check = (byte)((Try_Bit(rawdata[23], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.UPC_E1_Enable = (byte)(Try_Bit(rawdata[16], 6) ? 1 : 0);
+            zacFile.symbology.Upce.UPC_E1_Triple_Check = (byte)(Try_Bit(rawdata[23], 1) ? 1 : 0);
             // symbology.ean8.Enable
-            zacFile.symbology.Ean8.Enable = (byte)((Try_Bit(rawdata[13], (byte)3) ? 1 : 0));
+            zacFile.symbology.Ean8.Enable = (byte)(Try_Bit(rawdata[13], 3) ? 1 : 0);
             // symbology.ean8.Addon2
-            zacFile.symbology.Ean8.Addon2 = (byte)((Try_Bit(rawdata[13], (byte)2) ? 1 : 0));
+            zacFile.symbology.Ean8.Addon2 = (byte)(Try_Bit(rawdata[13], 2) ? 1 : 0);
             // symbology.ean8.Addon5
-            zacFile.symbology.Ean8.Addon5 = (byte)((Try_Bit(rawdata[13], (byte)1) ? 1 : 0));
+            zacFile.symbology.Ean8.Addon5 = (byte)(Try_Bit(rawdata[13], 1) ? 1 : 0);
             // symbology.ean8.ConvertEAN13
-            zacFile.symbology.Ean8.ConvertEAN13 = (byte)((Try_Bit(rawdata[23], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean8.ConvertEAN13 = (byte)(Try_Bit(rawdata[23], 7) ? 1 : 0);
             // symbology.ean8.TCD
-            zacFile.symbology.Ean8.TCD = (byte)((Try_Bit(rawdata[22], (byte)3) ? 1 : 0));
+            zacFile.symbology.Ean8.TCD = (byte)(Try_Bit(rawdata[22], 3) ? 1 : 0);
             // symbology.ean13a.Enable
-            zacFile.symbology.Ean13a.Enable = (byte)((Try_Bit(rawdata[13], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.Enable = (byte)(Try_Bit(rawdata[13], 0) ? 1 : 0);
             // symbology.ean13a.Addon2
-            zacFile.symbology.Ean13a.Addon2 = (byte)((Try_Bit(rawdata[14], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean13a.Addon2 = (byte)(Try_Bit(rawdata[14], 7) ? 1 : 0);
             // symbology.ean13a.Addon5
-            zacFile.symbology.Ean13a.Addon5 = (byte)((Try_Bit(rawdata[14], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ean13a.Addon5 = (byte)(Try_Bit(rawdata[14], 6) ? 1 : 0);
             // symbology.ean13a.ISBN
-            zacFile.symbology.Ean13a.ISBN = (byte)((Try_Bit(rawdata[22], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean13a.ISBN = (byte)(Try_Bit(rawdata[22], 7) ? 1 : 0);
             // symbology.ean13a.ISSN
-            zacFile.symbology.Ean13a.ISSN = (byte)((Try_Bit(rawdata[22], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ean13a.ISSN = (byte)(Try_Bit(rawdata[22], 6) ? 1 : 0);
             // symbology.ean13a.TCD
-            zacFile.symbology.Ean13a.TCD = (byte)((Try_Bit(rawdata[22], (byte)2) ? 1 : 0));
+            zacFile.symbology.Ean13a.TCD = (byte)(Try_Bit(rawdata[22], 2) ? 1 : 0);
             // symbology.ean13a.System_Number
-            zacFile.symbology.Ean13a.System_Number = (byte)((Try_Bit(rawdata[22], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.System_Number = (byte)(Try_Bit(rawdata[22], 0) ? 1 : 0);
             // symbology.ean13a.UPCA_TCD
-            zacFile.symbology.Ean13a.UPCA_TCD = (byte)((Try_Bit(rawdata[22], (byte)4) ? 1 : 0));
+            zacFile.symbology.Ean13a.UPCA_TCD = (byte)(Try_Bit(rawdata[22], 4) ? 1 : 0);
             // symbology.ean13a.Convert_UPCA_E13
-            zacFile.symbology.Ean13a.Convert_UPCA_E13 = (byte)((Try_Bit(rawdata[21], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.Convert_UPCA_E13 = (byte)(Try_Bit(rawdata[21], 0) ? 1 : 0);
             // symbology.ean13a.GTIN
-            zacFile.symbology.Ean13a.GTIN = (byte)((Try_Bit(rawdata[23], (byte)5) ? 1 : 0));
+            zacFile.symbology.Ean13a.GTIN = (byte)(Try_Bit(rawdata[23], 5) ? 1 : 0);
             // symbology.telepen.Enable
-            zacFile.symbology.Telepen.Enable = (byte)((Try_Bit(rawdata[14], (byte)2) ? 1 : 0));
-            zacFile.symbology.Telepen.Orignal = (byte)((Try_Bit(rawdata[14], (byte)1) ? 1 : 0));
+            zacFile.symbology.Telepen.Enable = (byte)(Try_Bit(rawdata[14], 2) ? 1 : 0);
+            zacFile.symbology.Telepen.Orignal = (byte)(Try_Bit(rawdata[14], 1) ? 1 : 0);
             // symbology.gs1_expand.Enable
-            zacFile.symbology.Gs1_Expand.Enable = (byte)((Try_Bit(rawdata[15], (byte)6) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.Enable = (byte)(Try_Bit(rawdata[15], 6) ? 1 : 0);
             // symbology.gs1_expand.CID
-            zacFile.symbology.Gs1_Expand.CID = (byte)((Try_Bit(rawdata[15], (byte)5) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.CID = (byte)(Try_Bit(rawdata[15], 5) ? 1 : 0);
             // symbology.gs1_expand.AID
-            zacFile.symbology.Gs1_Expand.AID = (byte)((Try_Bit(rawdata[15], (byte)4) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.AID = (byte)(Try_Bit(rawdata[15], 4) ? 1 : 0);
             // symbology.gs1_expand.TCD
-            zacFile.symbology.Gs1_Expand.TCD = (byte)((Try_Bit(rawdata[15], (byte)3) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.TCD = (byte)(Try_Bit(rawdata[15], 3) ? 1 : 0);
             // symbology.gs1_expand.ECID
-            zacFile.symbology.Gs1_Expand.ECID = (byte)((Try_Bit(rawdata[16], (byte)7) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.ECID = (byte)(Try_Bit(rawdata[16], 7) ? 1 : 0);
             // symbology.gs1_limit.Enable
-            zacFile.symbology.Gs1_Limit.Enable = (byte)((Try_Bit(rawdata[14], (byte)0) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.Enable = (byte)(Try_Bit(rawdata[14], 0) ? 1 : 0);
             // symbology.gs1_limit.CID
-            zacFile.symbology.Gs1_Limit.CID = (byte)((Try_Bit(rawdata[15], (byte)2) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.CID = (byte)(Try_Bit(rawdata[15], 2) ? 1 : 0);
             // symbology.gs1_limit.AID
-            zacFile.symbology.Gs1_Limit.AID = (byte)((Try_Bit(rawdata[15], (byte)1) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.AID = (byte)(Try_Bit(rawdata[15], 1) ? 1 : 0);
             // symbology.gs1_limit.TCD
-            zacFile.symbology.Gs1_Limit.TCD = (byte)((Try_Bit(rawdata[15], (byte)0) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.TCD = (byte)(Try_Bit(rawdata[15], 0) ? 1 : 0);
             // symbology.code128.Enable
-            zacFile.symbology.Code128.Enable = (byte)((Try_Bit(rawdata[34], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code128.Enable = (byte)(Try_Bit(rawdata[34], 7) ? 1 : 0);
             // symbology.ean128.Enable
-            zacFile.symbology.Ean128.Enable = (byte)((Try_Bit(rawdata[34], (byte)6) ? 1 : 0));
-            zacFile.symbology.Ean128.CID = (byte)((Try_Bit(rawdata[34], (byte)5) ? 1 : 0));
+            zacFile.symbology.Ean128.Enable = (byte)(Try_Bit(rawdata[34], 6) ? 1 : 0);
+            zacFile.symbology.Ean128.CID = (byte)(Try_Bit(rawdata[34], 5) ? 1 : 0);
             // Separate is taken as a whole byte, while the other Ean128 values are single bits of
             // byte 34.
             zacFile.symbology.Ean128.Separate = rawdata[18830];
             // symbology.isbt128.Enable
-            zacFile.symbology.Isbt128.Enable = (byte)((Try_Bit(rawdata[34], (byte)4) ? 1 : 0));
+            zacFile.symbology.Isbt128.Enable = (byte)(Try_Bit(rawdata[34], 4) ? 1 : 0);
             // symbology.coop25.Enable
-            zacFile.symbology.Coop25.Enable = (byte)((Try_Bit(rawdata[14], (byte)3) ? 1 : 0));
+            zacFile.symbology.Coop25.Enable = (byte)(Try_Bit(rawdata[14], 3) ? 1 : 0);
             // symbology.coop25.VCD
-            zacFile.symbology.Coop25.VCD = (byte)((Try_Bit(rawdata[16], (byte)1) ? 1 : 0));
+            zacFile.symbology.Coop25.VCD = (byte)(Try_Bit(rawdata[16], 1) ? 1 : 0);
             // symbology.coop25.TCD
-            zacFile.symbology.Coop25.TCD = (byte)((Try_Bit(rawdata[16], (byte)0) ? 1 : 0));
+            zacFile.symbology.Coop25.TCD = (byte)(Try_Bit(rawdata[16], 0) ? 1 : 0);
             // symbology.negative_barcode
-            zacFile.symbology.Negative_Barcode = (byte)((Try_Bit(rawdata[23], (byte)4) ? 1 : 0));
+            zacFile.symbology.Negative_Barcode = (byte)(Try_Bit(rawdata[23], 4) ? 1 : 0);
             // barcode.CodeID_Enable
             zacFile.barcode.CodeID_Enable = zacFile.symbology.CodeID_Enable;
             // barcode.codeid(0).ID[0]

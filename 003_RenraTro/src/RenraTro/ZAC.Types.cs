@@ -358,15 +358,15 @@ namespace RenraTro
             {
                 if (ID[1] != 0x00)
                 {
-                    length = (byte)2;
+                    length = 2;
                 }
                 else if (ID[0] == 0x00)
                 {
-                    length = (byte)0;
+                    length = 0;
                 }
                 else
                 {
-                    length = (byte)1;
+                    length = 1;
                 }
             }
         };

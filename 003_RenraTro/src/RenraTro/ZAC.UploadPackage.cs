@@ -325,17 +325,17 @@ namespace RenraTro
             // The seven function-key codes are consecutive bytes at 18620 to 18626. The enable
             // flag sits separately at 18644.
             Seek = 18620;
-            zacFile.function_key.fn[0] = (byte)package[Seek++];
-            zacFile.function_key.fn[1] = (byte)package[Seek++];
-            zacFile.function_key.fn[2] = (byte)package[Seek++];
-            zacFile.function_key.fn[3] = (byte)package[Seek++];
-            zacFile.function_key.fn[4] = (byte)package[Seek++];
-            zacFile.function_key.fn[5] = (byte)package[Seek++];
-            zacFile.function_key.fn[6] = (byte)package[Seek++];
+            zacFile.function_key.fn[0] = package[Seek++];
+            zacFile.function_key.fn[1] = package[Seek++];
+            zacFile.function_key.fn[2] = package[Seek++];
+            zacFile.function_key.fn[3] = package[Seek++];
+            zacFile.function_key.fn[4] = package[Seek++];
+            zacFile.function_key.fn[5] = package[Seek++];
+            zacFile.function_key.fn[6] = package[Seek++];
 
             // The ten-byte password occupies 18608 to 18617, directly after the one-byte lock
             // flags at 18596 to 18607.
-            zacFile.security.Password10 = ExtractByteArray(package, (int)18608, 10);
+            zacFile.security.Password10 = ExtractByteArray(package, 18608, 10);
             zacFile.security.Settings = package[18596];
             zacFile.security.EditData = package[18597];
             zacFile.security.DeleteData = package[18598];
@@ -354,7 +354,7 @@ namespace RenraTro
             zacFile.security.WarningBeep = package[18704];
             zacFile.security.AllowUploadAGX = package[18822];
             // The five-byte password follows the AllowUploadAGX flag, at 18823 to 18827.
-            zacFile.security.Password5 = ExtractByteArray(package, (int)18823, 5);
+            zacFile.security.Password5 = ExtractByteArray(package, 18823, 5);
 
             zacFile.save_collect_data = package[18566];
 
@@ -780,7 +780,7 @@ namespace RenraTro
                 zacFile.barcode.rss14.RSS14E_Max = 48;
                 zacFile.barcode.code11.Enable = false;
                 zacFile.barcode.code11.SendCheckDigit = false;
-                zacFile.barcode.code11.OneTwoCheckDigit = (byte)1;
+                zacFile.barcode.code11.OneTwoCheckDigit = 1;
                 zacFile.barcode.code11.Min = 6;
                 zacFile.barcode.code11.Max = 32;
                 zacFile.barcode.matrix25.Enable = false;
