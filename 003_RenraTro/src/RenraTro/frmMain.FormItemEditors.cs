@@ -100,7 +100,7 @@ namespace RenraTro
       {
         case 1:
           // A gray sub-item is not editable for this item, so the click does nothing.
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[1]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[1].ForeColor != Color.Gray)
           {
             // The editor takes the column's width and the row's height, offset by the row's X, so
             // it covers the cell exactly.
@@ -109,66 +109,66 @@ namespace RenraTro
             // The list is rebuilt on every open so it holds exactly these names.
             this.cbxForm_DataType.Items.Clear();
             for (int index1 = 0; index1 < strArray.Length; ++index1)
-              this.cbxForm_DataType.Items.Add((object)strArray[index1]);
-            this.cbxForm_DataType.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+              this.cbxForm_DataType.Items.Add(strArray[index1]);
+            this.cbxForm_DataType.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_DataType.Show();
             this.cbxForm_DataType.Focus();
           } 
           break;
         case 2:
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[2]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[2].ForeColor != Color.Gray)
           {
             this.txtForm_Prompt.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
             this.txtForm_Prompt.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             this.txtForm_Prompt.Show();
-            ((TextBoxBase)this.txtForm_Prompt).MaxLength = frmMain.zacFile.form[this.idxForm].font_size == (byte)0 ? 16 : 12;
-            this.txtForm_Prompt.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+            this.txtForm_Prompt.MaxLength = frmMain.zacFile.form[this.idxForm].font_size == 0 ? 16 : 12;
+            this.txtForm_Prompt.Text = this.selectedItem.SubItems[index].Text;
             // Everything is selected so typing replaces the old prompt.
             this.txtForm_Prompt.SelectAll();
             this.txtForm_Prompt.Focus();
           } 
           break;
         case 3:
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[3]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[3].ForeColor != Color.Gray)
           {
             this.cbxForm_InputType.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
             this.cbxForm_InputType.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
-            this.cbxForm_InputType.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+            this.cbxForm_InputType.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_InputType.Show();
             this.cbxForm_InputType.Focus();
           } 
           break;
         case 4:
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[4]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[4].ForeColor != Color.Gray)
           {
             this.cbxForm_Min.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
             this.cbxForm_Min.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
-            this.cbxForm_Min.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+            this.cbxForm_Min.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_Min.Show();
             this.cbxForm_Min.Focus();
           } 
           break;
         case 5:
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[5]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[5].ForeColor != Color.Gray)
           {
             this.cbxForm_Max.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
             this.cbxForm_Max.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
-            this.cbxForm_Max.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+            this.cbxForm_Max.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_Max.Show();
             this.cbxForm_Max.Focus();
           } 
           break;
         case 6:
-          if (((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[6]).ForeColor != Color.Gray)
+          if (this.lvwForm.Items[this.idxFormItem].SubItems[6].ForeColor != Color.Gray)
           {
             this.cbxForm_Variables.Items.Clear();
             flag = false;
             // A lookup of 0 means the form has no lookup. Otherwise the value is 1-based into
             // zacFile.lookup, hence the "- 1" below.
-            if (frmMain.zacFile.form[this.idxForm].lookup == (byte)0)
+            if (frmMain.zacFile.form[this.idxForm].lookup == 0)
             {
               for (int index1 = 0; index1 < strArray1.Length; ++index1)
-                this.cbxForm_Variables.Items.Add((object)strArray1[index1]);
+                this.cbxForm_Variables.Items.Add(strArray1[index1]);
               flag = true;
             }
             else
@@ -178,28 +178,28 @@ namespace RenraTro
               // items in all. Any other type leaves flag false.
               switch (frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].data_type)
               {
-                case (byte)1:
-                case (byte)4:
-                case (byte)6:
-                case (byte)7:
-                case (byte)14:
-                case (byte)15:
-                  this.cbxForm_Variables.Items.Add((object)"Nil");
-                  for (int index1 = 0; index1 < (int)frmMain.zacFile.lookup[(int)frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index1)
-                    this.cbxForm_Variables.Items.Add((object)("Field" + (index1 + 1).ToString()));
+                case 1:
+                case 4:
+                case 6:
+                case 7:
+                case 14:
+                case 15:
+                  this.cbxForm_Variables.Items.Add("Nil");
+                  for (int index1 = 0; index1 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index1)
+                    this.cbxForm_Variables.Items.Add("Field" + (index1 + 1).ToString());
                   flag = true;
                   break;
-                case (byte)2:
-                case (byte)3:
-                case (byte)5:
-                  this.cbxForm_Variables.Items.Add((object)"Nil");
+                case 2:
+                case 3:
+                case 5:
+                  this.cbxForm_Variables.Items.Add("Nil");
                   int index2;
-                  for (int index1 = 0; index1 < (int)frmMain.zacFile.lookup[(int)frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index1)
-                    this.cbxForm_Variables.Items.Add((object)("Field" + (index1 + 1).ToString()));
-                  for (index2 = 0; index2 < (int)frmMain.zacFile.lookup[(int)frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index2)
-                    this.cbxForm_Variables.Items.Add((object)("-Field" + (index2 + 1).ToString()));
-                  for (index2 = 0; index2 < (int)frmMain.zacFile.lookup[(int)frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index2)
-                    this.cbxForm_Variables.Items.Add((object)("+Field" + (index2 + 1).ToString()));
+                  for (int index1 = 0; index1 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index1)
+                    this.cbxForm_Variables.Items.Add("Field" + (index1 + 1).ToString());
+                  for (index2 = 0; index2 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index2)
+                    this.cbxForm_Variables.Items.Add("-Field" + (index2 + 1).ToString());
+                  for (index2 = 0; index2 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index2)
+                    this.cbxForm_Variables.Items.Add("+Field" + (index2 + 1).ToString());
                   flag = true;
                   break;
               }
@@ -209,7 +209,7 @@ namespace RenraTro
             {
               this.cbxForm_Variables.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
               this.cbxForm_Variables.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
-              this.cbxForm_Variables.Text = ((ListViewItem.ListViewSubItem)this.selectedItem.SubItems[index]).Text;
+              this.cbxForm_Variables.Text = this.selectedItem.SubItems[index].Text;
               this.cbxForm_Variables.Show();
               this.cbxForm_Variables.Focus();
             }
@@ -282,7 +282,7 @@ namespace RenraTro
     {
       if (this.selectedItem == null) return;
 
-      if (this.txtForm_Prompt.Text != ((ListViewItem.ListViewSubItem)this.lvwForm.Items[this.idxFormItem].SubItems[2]).Text)
+      if (this.txtForm_Prompt.Text != this.lvwForm.Items[this.idxFormItem].SubItems[2].Text)
       {
         this.PromptingToArray(this.txtForm_Prompt.Text, ref frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].prompt);
         this.LvwForm_Settings(true, false);
@@ -422,7 +422,7 @@ namespace RenraTro
       {
         // The form's lookup setting picks which table maps the text back, so it must match the one
         // used to fill the list in lvwForm_Click.
-        if (frmMain.zacFile.form[this.idxForm].lookup == (byte)0)
+        if (frmMain.zacFile.form[this.idxForm].lookup == 0)
           frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(strArray1, this.cbxForm_Variables.Text);
         else
           frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(strArray2, this.cbxForm_Variables.Text);
@@ -439,7 +439,7 @@ namespace RenraTro
     private void btnMoreEdit_Click(object sender, EventArgs e)
     {
       Button button = (Button)sender;
-      byte dataType = (byte)0;
+      byte dataType = 0;
       int length = 0;
       int index = 0;
 
@@ -459,7 +459,7 @@ namespace RenraTro
 
       // Data types 7 and 10 (Lookup and Counter in the type list) open frmLookup; every other type
       // opens frmMore. Both dialogs get zacFile itself.
-      Form frmChild = (dataType == (byte)7 || dataType == (byte)10) ? (Form)new frmLookup(frmMain.zacFile, this.idxForm, index) : (Form)new frmMore(frmMain.zacFile, this.idxForm, index);
+      Form frmChild = (dataType == 7 || dataType == 10) ? (Form)new frmLookup(frmMain.zacFile, this.idxForm, index) : (Form)new frmMore(frmMain.zacFile, this.idxForm, index);
       frmChild.ShowDialog();
       // ShowDialog does not dispose a modal form, so it is disposed here after it closes.
       frmChild.Dispose();
