@@ -192,7 +192,7 @@ namespace RenraTro
 
                 if (errMsg == "")
                 {
-                    string[] TItle, ATItle;
+                    string[] ftpVersion, localVersion;
                     for (int i = 0; i < ftpStrInfo.Count; i++)
                     {
                         string temp = ftpStrInfo[i].ToString();
@@ -221,17 +221,17 @@ namespace RenraTro
                         }
                     }
 
-                    TItle = ftpInformation.FinalVersion.Split('.');
-                    ATItle = pcInformation.Version.Split('.');
+                    ftpVersion = ftpInformation.FinalVersion.Split('.');
+                    localVersion = pcInformation.Version.Split('.');
 
-                    double TcntFtp = double.Parse(TItle[TItle.Length - 1]) / Math.Pow(10, TItle[TItle.Length - 1].Length - 1);
-                    double TcntLcl = double.Parse(ATItle[ATItle.Length - 1]) / Math.Pow(10, ATItle[ATItle.Length - 1].Length - 1);
+                    double TcntFtp = double.Parse(ftpVersion[ftpVersion.Length - 1]) / Math.Pow(10, ftpVersion[ftpVersion.Length - 1].Length - 1);
+                    double TcntLcl = double.Parse(localVersion[localVersion.Length - 1]) / Math.Pow(10, localVersion[localVersion.Length - 1].Length - 1);
 
                     for (int i = 0; i < 4; i++)
                     {
-                        if (int.Parse(TItle[i]) != int.Parse(ATItle[i]))
+                        if (int.Parse(ftpVersion[i]) != int.Parse(localVersion[i]))
                         {
-                            if (int.Parse(TItle[i]) < int.Parse(ATItle[i]))
+                            if (int.Parse(ftpVersion[i]) < int.Parse(localVersion[i]))
                             {
                                 OnUpdate = false;
                                 break;
