@@ -179,8 +179,8 @@ namespace RenraTro
         {
             SqliteCommand cmd;
             string[] stAr = new string[] { };
-            bool ggChk = false;
-            string ggSet = "";
+            bool found = false;
+            string record = "";
             this.dbinit(this.m_DevFile);
             cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
@@ -192,21 +192,21 @@ namespace RenraTro
             catch { this.dbReader = null; }
             if (this.dbReader != null && this.dbReader.Read() == true)
             {
-                byte[] gg = (byte[])this.dbReader["Content"];
-                ggSet = this.ArrayToPrompting(gg, 0, gg.Length);
-                stAr = ggSet.Split(new string[] { "\u0003" }, StringSplitOptions.None);
+                byte[] content = (byte[])this.dbReader["Content"];
+                record = this.ArrayToPrompting(content, 0, content.Length);
+                stAr = record.Split(new string[] { "\u0003" }, StringSplitOptions.None);
                 if (stAr.Length >= 4)
                 {
                     this.cbxComport.Text = stAr[0];
                     this.cbxBaudrate.Text = stAr[1];
                     this.cbxDownload.SelectedIndex = int.Parse(stAr[2]);
                     this.txtFile_Directory.Text = stAr[3];
-                    ggChk = true;
+                    found = true;
                 }
             }
             // With no row, or fewer than four fields, each list falls back to its first entry and
             // no file is set.
-            if (ggChk == false)
+            if (found == false)
             {
                 // Load closes the dialog before Initialize when no ports exist, so index 0 is
                 // present here.
@@ -226,14 +226,14 @@ namespace RenraTro
             if (this.started == true)
                 return;
             SqliteCommand cmd;
-            byte[] gg = new byte[] { };
-            bool ggChk = false;
-            string ggSet = "";
+            byte[] content = new byte[] { };
+            bool found = false;
+            string record = "";
             // Record layout is port, baud rate, interface index and file path, separated by
             // U+0003. ReadComSetting accepts it only when all four fields are present. The bytes
             // use the system ANSI code page, which ArrayToPrompting reads back.
-            ggSet = this.cbxComport.Text + "\u0003" + this.cbxBaudrate.Text + "\u0003" + this.cbxDownload.SelectedIndex.ToString() + "\u0003" + this.txtFile_Directory.Text.Trim();
-            PromptingToArray(ggSet, ref gg);
+            record = this.cbxComport.Text + "\u0003" + this.cbxBaudrate.Text + "\u0003" + this.cbxDownload.SelectedIndex.ToString() + "\u0003" + this.txtFile_Directory.Text.Trim();
+            PromptingToArray(record, ref content);
             this.dbinit(this.m_DevFile);
             cmd = new SqliteCommand();
             cmd.Connection = this.cnn;
@@ -243,7 +243,7 @@ namespace RenraTro
             // A settings file that cannot be opened, read or written keeps nothing.
             try { this.dbReader = cmd.ExecuteReader(); }
             catch { this.dbRelease(); return; }
-            ggChk = this.dbReader.Read();
+            found = this.dbReader.Read();
             this.dbReader.Close();
             cmd = null;
             cmd = new SqliteCommand();
@@ -251,11 +251,11 @@ namespace RenraTro
             cmd.CommandType = CommandType.Text;
             // The 'Send Lookup' row is updated if it exists and inserted otherwise, so the table
             // keeps one row for this dialog.
-            if (ggChk == false)
+            if (found == false)
                 cmd.CommandText = "INSERT INTO SETTINGS (Name, Content) VALUES ('Send Lookup',@btyContent);";
             else
                 cmd.CommandText = "UPDATE SETTINGS SET Content = @btyContent WHERE Name = 'Send Lookup';";
-            cmd.Parameters.Add("@btyContent", DbType.Binary).Value = gg;
+            cmd.Parameters.Add("@btyContent", DbType.Binary).Value = content;
             try { cmd.ExecuteNonQuery(); }
             catch { }
             cmd = null;
