@@ -440,7 +440,6 @@ namespace RenraTro
     {
       Button button = (Button)sender;
       byte dataType = 0;
-      int length = 0;
       int index = 0;
 
       string Name = button.Name;

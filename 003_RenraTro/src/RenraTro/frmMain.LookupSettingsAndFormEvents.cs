@@ -3,7 +3,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using System.Drawing.Imaging;
 using Microsoft.VisualBasic;
-#pragma warning disable 0219
 
 namespace RenraTro
 {

@@ -540,7 +540,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawLine(this.DrawLine), new Object[] { x, y, text, reverse });
                 return;
             }
-            Color clrSt = Color.Gainsboro;
             Color clrRv = Color.DimGray;
             if (this.panScreen.BackgroundImage == null) this.CreateBackgroundImage();
             Graphics g = Graphics.FromImage(this.panScreen.BackgroundImage);
@@ -597,10 +596,6 @@ namespace RenraTro
             Color clrRv = Color.DimGray;
             int start_x = x * 8 + 6;
             if (this.panScreen.BackgroundImage == null) this.CreateBackgroundImage();
-            if (text.Length > 0)
-            {
-                string srcChr = text.Substring(text.Length - 1, 1);
-            }
             Graphics g = Graphics.FromImage(this.panScreen.BackgroundImage);
             // Clears from the value's first column to the right edge, so characters left over from
             // a longer earlier value disappear.
