@@ -296,7 +296,7 @@ namespace RenraTro
             // terminal expects. Ordinal 0 is sent as 1, ordinal 1 as 3, and ordinal 5 as 7. Any
             // ordinal outside 0 to 5 throws IndexOutOfRangeException, so a new enum member also
             // needs a table entry.
-            tmp_buff.Add(t_scanModeValue[(int)zacFile.barcode.Scan_Mode]);
+            tmp_buff.Add(t_scanModeValue[zacFile.barcode.Scan_Mode]);
             tmp_buff.Add(zacFile.barcode.Read_Redundancy);
             tmp_buff.Add(zacFile.barcode.TimeOut);
             tmp_buff.Add(zacFile.barcode.Aiming_Duration);
@@ -359,8 +359,8 @@ namespace RenraTro
 
             // Min and max lengths are narrowed to one byte, so a value of 300 would be written as
             // 44.
-            b_content[6] = (byte)zacFile.barcode.code39.Min;
-            b_content[7] = (byte)zacFile.barcode.code39.Max;
+            b_content[6] = zacFile.barcode.code39.Min;
+            b_content[7] = zacFile.barcode.code39.Max;
 
             //arg 26 Codabar
             Change_Bit(ref b_content, 8, 0, zacFile.barcode.codabar.Enable);
@@ -374,59 +374,59 @@ namespace RenraTro
             b_newSetting[0] = (byte)(zacFile.barcode.codabar.STSP << 4);
             b_content[8] &= 0x0f;
             b_content[8] |= b_newSetting[0];
-            b_content[9] = (byte)zacFile.barcode.codabar.Min;
-            b_content[10] = (byte)zacFile.barcode.codabar.Max;
+            b_content[9] = zacFile.barcode.codabar.Min;
+            b_content[10] = zacFile.barcode.codabar.Max;
 
             //arg 27 Interleave25
             Change_Bit(ref b_content, 11, 0, zacFile.barcode.interleave25.Enable);
             Change_Bit(ref b_content, 11, 6, zacFile.barcode.interleave25.SendCheckDigit);
             Change_Bit(ref b_content, 11, 7, zacFile.barcode.interleave25.CheckDigitVerification);
 
-            b_content[12] = (byte)zacFile.barcode.interleave25.Min;
-            b_content[13] = (byte)zacFile.barcode.interleave25.Max;
-            b_content[14] = (byte)zacFile.barcode.interleave25.Fix1;
-            b_content[15] = (byte)zacFile.barcode.interleave25.Fix2;
+            b_content[12] = zacFile.barcode.interleave25.Min;
+            b_content[13] = zacFile.barcode.interleave25.Max;
+            b_content[14] = zacFile.barcode.interleave25.Fix1;
+            b_content[15] = zacFile.barcode.interleave25.Fix2;
 
             //UCC128/EAN128
             Change_Bit(ref b_content, 16, 0, zacFile.barcode.code128.Enable);
             Change_Bit(ref b_content, 16, 4, zacFile.barcode.code128.FNC2_Enable);
             Change_Bit(ref b_content, 16, 6, zacFile.barcode.code128.CheckDigitEnable);
             Change_Bit(ref b_content, 16, 7, zacFile.barcode.code128.SendCheckDigit);
-            b_content[17] = (byte)zacFile.barcode.code128.Min;
-            b_content[18] = (byte)zacFile.barcode.code128.Max;
+            b_content[17] = zacFile.barcode.code128.Min;
+            b_content[18] = zacFile.barcode.code128.Max;
 
             //CODE93
             Change_Bit(ref b_content, 19, 0, zacFile.barcode.code93.Enable);
             Change_Bit(ref b_content, 19, 2, zacFile.barcode.code93.CheckDigitEnable);
             Change_Bit(ref b_content, 19, 3, zacFile.barcode.code93.SendCheckDigit);
-            b_content[20] = (byte)zacFile.barcode.code93.Min;
-            b_content[21] = (byte)zacFile.barcode.code93.Max;
+            b_content[20] = zacFile.barcode.code93.Min;
+            b_content[21] = zacFile.barcode.code93.Max;
 
             //China post
             Change_Bit(ref b_content, 22, 0, zacFile.barcode.chinapost.Enable);
-            b_content[23] = (byte)zacFile.barcode.chinapost.Min;
-            b_content[24] = (byte)zacFile.barcode.chinapost.Max;
+            b_content[23] = zacFile.barcode.chinapost.Min;
+            b_content[24] = zacFile.barcode.chinapost.Max;
 
             //MSI
-            b_content[25] = (byte)zacFile.barcode.msi.MSI_Flag;
+            b_content[25] = zacFile.barcode.msi.MSI_Flag;
             Change_Bit(ref b_content, 25, 0, zacFile.barcode.msi.Enable);
-            b_content[26] = (byte)zacFile.barcode.msi.Min;
-            b_content[27] = (byte)zacFile.barcode.msi.Max;
+            b_content[26] = zacFile.barcode.msi.Min;
+            b_content[27] = zacFile.barcode.msi.Max;
 
             //standard 2 of 5
             Change_Bit(ref b_content, 29, 0, zacFile.barcode.standard25.ReadIATAEnable);
             Change_Bit(ref b_content, 29, 1, zacFile.barcode.standard25.Enable);
             Change_Bit(ref b_content, 29, 6, zacFile.barcode.standard25.SendCheckDigit);
             Change_Bit(ref b_content, 29, 7, zacFile.barcode.standard25.CheckDigitVerification);
-            b_content[30] = (byte)zacFile.barcode.standard25.Min;
-            b_content[31] = (byte)zacFile.barcode.standard25.Max;
+            b_content[30] = zacFile.barcode.standard25.Min;
+            b_content[31] = zacFile.barcode.standard25.Max;
 
             //Industrial 2 of 5
             Change_Bit(ref b_content, 32, 0, zacFile.barcode.industry25.Enable);
             Change_Bit(ref b_content, 32, 6, zacFile.barcode.industry25.SendCheckDigit);
             Change_Bit(ref b_content, 32, 7, zacFile.barcode.industry25.CheckDigitVerification);
-            b_content[33] = (byte)zacFile.barcode.industry25.Min;
-            b_content[34] = (byte)zacFile.barcode.industry25.Max;
+            b_content[33] = zacFile.barcode.industry25.Min;
+            b_content[34] = zacFile.barcode.industry25.Max;
 
             //RSS-14
             Change_Bit(ref b_content, 35, 0, zacFile.barcode.rss14.Enable);
@@ -434,8 +434,8 @@ namespace RenraTro
             Change_Bit(ref b_content, 35, 2, zacFile.barcode.rss14.Expanded_Enable);
             // Byte 36 is left as the template has it, and only the expanded minimum and maximum
             // lengths are written.
-            b_content[37] = (byte)zacFile.barcode.rss14.RSS14E_Min;
-            b_content[38] = (byte)zacFile.barcode.rss14.RSS14E_Max;
+            b_content[37] = zacFile.barcode.rss14.RSS14E_Min;
+            b_content[38] = zacFile.barcode.rss14.RSS14E_Max;
 
             //CODE11
             Change_Bit(ref b_content, 42, 0, zacFile.barcode.code11.Enable);
@@ -448,21 +448,21 @@ namespace RenraTro
             b_newSetting[0] = (byte)(zacFile.barcode.code11.OneTwoCheckDigit << 2);
             b_content[42] &= 0xf3;
             b_content[42] |= b_newSetting[0];
-            b_content[43] = (byte)zacFile.barcode.code11.Min;
-            b_content[44] = (byte)zacFile.barcode.code11.Max;
+            b_content[43] = zacFile.barcode.code11.Min;
+            b_content[44] = zacFile.barcode.code11.Max;
 
             //Code 2 of 5
             Change_Bit(ref b_content, 45, 0, zacFile.barcode.matrix25.Enable);
             Change_Bit(ref b_content, 45, 6, zacFile.barcode.matrix25.SendCheckDigit);
             Change_Bit(ref b_content, 45, 7, zacFile.barcode.matrix25.CheckDigitVerification);
-            b_content[46] = (byte)zacFile.barcode.matrix25.Min;
-            b_content[47] = (byte)zacFile.barcode.matrix25.Max;
+            b_content[46] = zacFile.barcode.matrix25.Min;
+            b_content[47] = zacFile.barcode.matrix25.Max;
 
             //Telepen
             Change_Bit(ref b_content, 48, 0, zacFile.barcode.telepen.Enable);
             Change_Bit(ref b_content, 48, 1, zacFile.barcode.telepen.Mode);
-            b_content[49] = (byte)zacFile.barcode.telepen.Min;
-            b_content[50] = (byte)zacFile.barcode.telepen.Max;
+            b_content[49] = zacFile.barcode.telepen.Min;
+            b_content[50] = zacFile.barcode.telepen.Max;
 
             //Add-On Security
             Change_Bit(ref b_content, 51, 1, zacFile.barcode.ue.EAN8_To_EAN13);

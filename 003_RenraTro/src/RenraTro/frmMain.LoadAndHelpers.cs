@@ -626,7 +626,7 @@ namespace RenraTro
             // data[0] to data[7] hold the bits with the lowest bit first, and each one is expected
             // to be 0 or 1. For example, {1,0,1,0,0,0,0,0} gives 5.
             for (int i = 0; i < 8; i++)
-                num += (byte)(((double)data[i]) * Math.Pow(2, (double)i));
+                num += (byte)(data[i] * Math.Pow(2, i));
 
             return num;
         }

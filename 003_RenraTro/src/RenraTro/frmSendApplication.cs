@@ -331,12 +331,12 @@ namespace RenraTro
 
         private void Set_Bit(ref byte val, byte bit)
         {
-            val |= (byte)(1 << (int)bit);
+            val |= (byte)(1 << bit);
         }
 
         private void Clear_bit(ref byte val, byte bit)
         {
-            val &= (byte)~(1 << (int)bit);
+            val &= (byte)~(1 << bit);
         }
 
         private bool Try_Bit(byte value, byte n)
