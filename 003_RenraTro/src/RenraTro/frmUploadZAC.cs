@@ -100,23 +100,23 @@ namespace RenraTro
         {
             // The bytes are converted from the system ANSI code page to UTF-8 before decoding. The
             // text is cut at the first NUL, so trailing zero padding is dropped.
-            byte[] aa = Encoding.Convert(Encoding.Default, Encoding.UTF8, data);
-            string str = Encoding.UTF8.GetString(aa);
-            int v = str.IndexOf("\0");
-            if (v >= 0) str = str.Substring(0, v);
+            byte[] srcData = Encoding.Convert(Encoding.Default, Encoding.UTF8, data);
+            string str = Encoding.UTF8.GetString(srcData);
+            int index = str.IndexOf("\0");
+            if (index >= 0) str = str.Substring(0, index);
             return str;
         }
 
         // Uncoding String to Byte[]
         private void PromptingToArray(string str, ref byte[] data, bool reset)
         {
-            byte[] bb = Encoding.Unicode.GetBytes(str);
-            byte[] cc = Encoding.Convert(Encoding.Unicode, Encoding.Default, bb);
+            byte[] srcData = Encoding.Unicode.GetBytes(str);
+            byte[] tmpData = Encoding.Convert(Encoding.Unicode, Encoding.Default, srcData);
             // When reset is false, data keeps its size. An encoding longer than data makes
             // Array.Copy throw, and a shorter one leaves zeros at the end.
-            if (reset) data = new byte[cc.Length];
+            if (reset) data = new byte[tmpData.Length];
             memset(ref data, 0, 0, data.Length);
-            Array.Copy(cc, 0, data, 0, cc.Length);
+            Array.Copy(tmpData, 0, data, 0, tmpData.Length);
         }
 
         // initialize
@@ -388,21 +388,21 @@ namespace RenraTro
             if (hComm.IsOpen == false) return;  // COM is closed, no need to read it
             
             List<byte> Bty = new List<byte>();
-            long tt;
+            long starttimes;
             int rdLength;
                
-            tt = DateTime.Now.Ticks;
+            starttimes = DateTime.Now.Ticks;
             rdLength = Count;
             do
             {
                 // recTimeOut is in milliseconds, and one millisecond is 10,000 ticks, so 300 ms is
                 // 3,000,000 ticks. The timer restarts on every byte, which makes this a limit on
                 // the gap between bytes rather than on the whole read.
-                if ((DateTime.Now.Ticks - tt) > (recTimeOut * 10000)) break;
+                if ((DateTime.Now.Ticks - starttimes) > (recTimeOut * 10000)) break;
                 if (hComm.BytesToRead > 0)
                 {
                     Bty.Add((byte)hComm.ReadByte());
-                    tt = DateTime.Now.Ticks;
+                    starttimes = DateTime.Now.Ticks;
                 }
             } while (Bty.Count != rdLength);
             RecvBty = Bty.ToArray();
@@ -416,20 +416,20 @@ namespace RenraTro
             if (hComm.IsOpen == false) return;  // COM is closed, no need to read it
             
             List<byte> Bty = new List<byte>();
-            long tt;
+            long starttimes;
             int rdLength;
 
-            tt = DateTime.Now.Ticks;
+            starttimes = DateTime.Now.Ticks;
             rdLength = (DataType == true) ? -1 : Count;
             do
             {
-                if ((DateTime.Now.Ticks - tt) > (recTimeOut * 10000)) break;
+                if ((DateTime.Now.Ticks - starttimes) > (recTimeOut * 10000)) break;
                 if (hComm.BytesToRead > 0)
                 {
                     Bty.Add((byte)hComm.ReadByte());
                     if ((DataType == true) && (rdLength == -1))
                         rdLength = Bty[0] + 2;
-                    tt = DateTime.Now.Ticks;
+                    starttimes = DateTime.Now.Ticks;
                 }
             } while (Bty.Count < rdLength);
             RecvBty = Bty.ToArray();
@@ -445,27 +445,27 @@ namespace RenraTro
             if (hComm.IsOpen == false) return;  // COM is closed, no need to read it
 
             List<byte> Bty = new List<byte>();
-            long tt;
-            bool fg;
+            long starttimes;
+            bool received;
 
-            tt = DateTime.Now.Ticks;
-            fg = false;
+            starttimes = DateTime.Now.Ticks;
+            received = false;
             do
             {
-                if ((fg == false) && ((DateTime.Now.Ticks - tt) > (recTimeOut * 10000))) break;
+                if ((received == false) && ((DateTime.Now.Ticks - starttimes) > (recTimeOut * 10000))) break;
                 {
-                    if ((fg == true) && ((DateTime.Now.Ticks - tt) > 50000)) break;   // timeout 5 msec
+                    if ((received == true) && ((DateTime.Now.Ticks - starttimes) > 50000)) break;   // timeout 5 msec
                 }
 
                 if (hComm.BytesToRead > 0)
                 {
-                    if (fg == false) fg = true;
+                    if (received == false) received = true;
                     //copy receive data to receive buffer
                     while (hComm.BytesToRead > 0)
                     {
                         Bty.Add((byte)hComm.ReadByte());
                     }
-                    tt = DateTime.Now.Ticks;
+                    starttimes = DateTime.Now.Ticks;
                 }
             } while (true);
             RecvBty = Bty.ToArray();
