@@ -138,7 +138,7 @@ namespace RenraTro.Tests
             Assert.Equal((byte)'M', z.barcode.codeid[0].ID[0]);
 
             Assert.True(new ZAC().SaveZAC_ToFile(z));
-            // The Code 11 count is kept only with verification on (ZAC.3), which the template has off.
+            // The Code 11 count is kept only with verification on (ZAC.LoadZacAndAgx.cs), which the template has off.
             z.barcode.code11.OneTwoCheckDigit = 0;
             AssertSame(z, Open(F("New File.ZAC")), "zac");
         }
