@@ -31,38 +31,38 @@ namespace RenraTro
             // startup.browse_fontSize
             zacFile.startup.browse_fontSize = 0;
             // startup.prompt(0)
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16115U), 16U));
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16131U), 16U));
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16147U), 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16115U, 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16131U, 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16147U, 16U));
             // startup.prompt(1)
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18328U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18344U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18360U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18376U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18392U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18408U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18424U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18440U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25736U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25752U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25768U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25784U), 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18328U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18344U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18360U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18376U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18392U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18408U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18424U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18440U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25736U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25752U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25768U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25784U, 16U));
             // startup.prompt(2)
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17686U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17702U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17718U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17734U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17750U), 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17686U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17702U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17718U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17734U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17750U, 16U));
             // startup.prompt(3)
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16179U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16200U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16221U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16242U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16263U), 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16179U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16200U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16221U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16242U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16263U, 21U));
             //
             // Fix 6.Load Program
             //
-            array2 = GetFragmentArray(rawdata, (16284U), 21U);
+            array2 = GetFragmentArray(rawdata, 16284U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             // The comparison is against the whole decoded prompt, so any other text in this slot
             // passes through unchanged. Only an exact match is replaced, and the 21-byte buffer is
@@ -75,25 +75,25 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16284U), 21U));
+                zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16284U, 21U));
             }
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16305U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16326U), 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16305U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16326U, 21U));
             // startup.prompt(4)
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16672U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16693U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16714U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16735U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16756U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16777U), 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16672U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16693U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16714U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16735U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16756U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16777U, 21U));
             // This line is read out of sequence at 18745, between 16777 and 16798, so it appears
             // as the seventh item.
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (18745U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16798U), 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 18745U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16798U, 21U));
             //
             //Fix  1.MobileLink
             //
-            array = GetFragmentArray(rawdata, (25642U), 21U);
+            array = GetFragmentArray(rawdata, 25642U, 21U);
             text = ArrayToPrompting(array, 0, 21);
             // An exact match of the stored item text is replaced with a fixed 21-byte prompt. Any
             // other text keeps the raw 21 bytes as read.
@@ -103,33 +103,33 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (25642U), 21U));
+                zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 25642U, 21U));
             }
             // startup.prompt(5)
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16347U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16363U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16379U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16395U), 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16347U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16363U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16379U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16395U, 16U));
             // startup.prompt(6)
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16475U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16491U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16507U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16523U), 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16475U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16491U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16507U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16523U, 16U));
             // startup.prompt(7)
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16539U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16555U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16571U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16587U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16603U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16619U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16635U), 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16539U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16555U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16571U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16587U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16603U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16619U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16635U, 16U));
             // startup.prompt(8)
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16819U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16840U), 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16819U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16840U, 21U));
             //
             //  Fix  1.CradleUSB
             //
-            array2 = GetFragmentArray(rawdata, (16861U), 21U);
+            array2 = GetFragmentArray(rawdata, 16861U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             memset(ref array2, 0, 0, array2.Length);
             // The prompt is re-read from the image in the else branch, so clearing array2 before
@@ -141,20 +141,20 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16861U), 21U));
+                zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16861U, 21U));
             }
 
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16882U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16903U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16924U), 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16882U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16903U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16924U, 21U));
             // startup.prompt(9)
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16945U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16966U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16987U), 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16945U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16966U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16987U, 21U));
             //
             //  Fix  1.CradleUSB
             //
-            array2 = GetFragmentArray(rawdata, (17008U), 21U);
+            array2 = GetFragmentArray(rawdata, 17008U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             memset(ref array2, 0, 0, array2.Length);
             // This slot gets the same substitution as the one at offset 16861. Only an exact "1.
@@ -165,128 +165,128 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17008U), 21U));
+                zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17008U, 21U));
             }
 
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17029U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17050U), 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17029U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17050U, 21U));
             // startup.prompt(10)
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17071U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17092U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17113U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17134U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17155U), 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17071U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17092U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17113U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17134U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17155U, 21U));
             // startup.prompt(11)
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17176U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17197U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17218U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17239U), 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17176U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17197U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17218U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17239U, 21U));
             // startup.prompt(12)
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17260U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17281U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17302U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17323U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (18842U), 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17260U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17281U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17302U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17323U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 18842U, 21U));
             // startup.prompt(13)
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17344U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17365U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17386U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17407U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17428U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17449U), 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17344U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17365U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17386U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17407U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17428U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17449U, 21U));
             // startup.prompt(14)
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17470U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17491U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17512U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17533U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17554U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17575U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17596U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17617U), 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17470U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17491U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17512U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17533U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17554U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17575U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17596U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17617U, 21U));
             // startup.prompt(15)
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25673U), 21U));
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25694U), 21U));
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25715U), 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25673U, 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25694U, 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25715U, 21U));
             // startup.prompt(16)
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17766U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17787U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17808U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17829U), 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17766U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17787U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17808U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17829U, 21U));
             // startup.prompt(17)
 
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16411U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16427U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16443U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16459U), 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16411U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16427U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16443U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16459U, 16U));
             // startup.prompt(18)
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17638U), 16U));
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17654U), 16U));
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17670U), 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17638U, 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17654U, 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17670U, 16U));
             // startup.prompt(19)
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17850U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17866U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17882U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17898U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17914U), 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17850U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17866U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17882U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17898U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17914U, 16U));
             // startup.prompt(20)
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17930U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17946U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17962U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17978U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17994U), 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17930U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17946U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17962U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17978U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17994U, 16U));
             // startup.prompt(21)
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18010U), 16U));
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18026U), 16U));
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18042U), 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18010U, 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18026U, 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18042U, 16U));
             // startup.prompt(22)
-            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, (18058U), 16U));
-            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, (18074U), 16U));
+            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, 18058U, 16U));
+            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, 18074U, 16U));
             // startup.prompt(23)
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18090U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18106U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18122U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18138U), 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18090U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18106U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18122U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18138U, 16U));
             // startup.prompt(24)
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18154U), 16U));
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18170U), 16U));
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18186U), 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18154U, 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18170U, 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18186U, 16U));
             // startup.prompt(25)
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25159U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25180U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25201U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25222U), 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25159U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25180U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25201U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25222U, 21U));
             // startup.prompt(26)
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18202U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18223U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18244U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18265U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18286U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18307U), 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18202U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18223U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18244U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18265U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18286U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18307U, 21U));
             // startup.prompt(27)
-            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, (25600U), 21U));
-            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, (25621U), 21U));
+            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, 25600U, 21U));
+            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, 25621U, 21U));
             // startup.prompt(28)
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18863U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18884U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18905U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18926U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18947U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18968U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18989U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19010U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19031U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19052U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19073U), 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18863U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18884U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18905U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18926U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18947U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18968U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18989U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19010U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19031U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19052U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19073U, 21U));
             // startup.prompt(29)
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18456U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18477U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18498U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18724U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18766U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18787U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18808U), 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18456U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18477U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18498U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18724U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18766U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18787U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18808U, 21U));
             // The last item comes from 16051, far before the other items of this prompt.
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (16051U), 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 16051U, 21U));
             // startup.prompt(30)
             zacFile.startup.prompt[30].data.Add(PromptingToArray("1.Disable Cursor", 16U));
             zacFile.startup.prompt[30].data.Add(PromptingToArray("2.Fixed   Cursor", 16U));
