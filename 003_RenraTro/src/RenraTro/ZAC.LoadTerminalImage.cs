@@ -657,7 +657,7 @@ namespace RenraTro
             zacFile.barcode.codeid[1].ID[1] = zacFile.symbology.codeid[4].ID[1];
             zacFile.barcode.codeid[1].ModifyLength();
             // barcode.codeid(2).ID[0]
-            zacFile.barcode.codeid[2].ID[0] = (byte)char.Parse("H");
+            zacFile.barcode.codeid[2].ID[0] = (byte)'H';
             // barcode.codeid(2).ID[1]
             zacFile.barcode.codeid[2].ID[1] = 0;
             zacFile.barcode.codeid[2].ModifyLength();
@@ -702,7 +702,7 @@ namespace RenraTro
             zacFile.barcode.codeid[10].ID[1] = zacFile.symbology.codeid[13].ID[1];
             zacFile.barcode.codeid[10].ModifyLength();
             // barcode.codeid(11).ID[0]
-            zacFile.barcode.codeid[11].ID[0] = (byte)char.Parse("S");
+            zacFile.barcode.codeid[11].ID[0] = (byte)'S';
             // barcode.codeid(11).ID[1]
             zacFile.barcode.codeid[11].ID[1] = 0;
             zacFile.barcode.codeid[11].ModifyLength();
@@ -712,7 +712,7 @@ namespace RenraTro
             zacFile.barcode.codeid[12].ID[1] = zacFile.symbology.codeid[3].ID[1];
             zacFile.barcode.codeid[12].ModifyLength();
             // barcode.codeid(13).ID[0]
-            zacFile.barcode.codeid[13].ID[0] = (byte)char.Parse("O");
+            zacFile.barcode.codeid[13].ID[0] = (byte)'O';
             // barcode.codeid(13).ID[1]
             zacFile.barcode.codeid[13].ID[1] = 0;
             zacFile.barcode.codeid[13].ModifyLength();
@@ -722,22 +722,22 @@ namespace RenraTro
             zacFile.barcode.codeid[14].ID[1] = 0;
             zacFile.barcode.codeid[14].ModifyLength();
             // barcode.codeid(15).ID[0]
-            zacFile.barcode.codeid[15].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[15].ID[0] = (byte)'R';
             // barcode.codeid(15).ID[1]
-            zacFile.barcode.codeid[15].ID[1] = (byte)char.Parse("S");
+            zacFile.barcode.codeid[15].ID[1] = (byte)'S';
             zacFile.barcode.codeid[15].ModifyLength();
             // barcode.codeid(16).ID[0]
-            zacFile.barcode.codeid[16].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[16].ID[0] = (byte)'R';
             // barcode.codeid(16).ID[1]
-            zacFile.barcode.codeid[16].ID[1] = (byte)char.Parse("L");
+            zacFile.barcode.codeid[16].ID[1] = (byte)'L';
             zacFile.barcode.codeid[16].ModifyLength();
             // barcode.codeid(17).ID[0]
-            zacFile.barcode.codeid[17].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[17].ID[0] = (byte)'R';
             // barcode.codeid(17).ID[1]
-            zacFile.barcode.codeid[17].ID[1] = (byte)char.Parse("X");
+            zacFile.barcode.codeid[17].ID[1] = (byte)'X';
             zacFile.barcode.codeid[17].ModifyLength();
             // barcode.codeid(18).ID[0]
-            zacFile.barcode.codeid[18].ID[0] = (byte)char.Parse("T");
+            zacFile.barcode.codeid[18].ID[0] = (byte)'T';
             // barcode.codeid(18).ID[1]
             zacFile.barcode.codeid[18].ID[1] = 0;
             zacFile.barcode.codeid[18].ModifyLength();

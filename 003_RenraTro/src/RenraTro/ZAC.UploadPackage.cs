@@ -653,7 +653,7 @@ namespace RenraTro
                 zacFile.barcode.codeid[1].ID[0] = zacFile.symbology.codeid[4].ID[0];
                 zacFile.barcode.codeid[1].ID[1] = zacFile.symbology.codeid[4].ID[1];
                 zacFile.barcode.codeid[1].ModifyLength();
-                zacFile.barcode.codeid[2].ID[0] = (byte)char.Parse("H");
+                zacFile.barcode.codeid[2].ID[0] = (byte)'H';
                 // A zero second byte marks a one-character ID.
                 zacFile.barcode.codeid[2].ID[1] = 0;
                 zacFile.barcode.codeid[2].ModifyLength();
@@ -681,25 +681,25 @@ namespace RenraTro
                 zacFile.barcode.codeid[10].ID[0] = zacFile.symbology.codeid[13].ID[0];
                 zacFile.barcode.codeid[10].ID[1] = zacFile.symbology.codeid[13].ID[1];
                 zacFile.barcode.codeid[10].ModifyLength();
-                zacFile.barcode.codeid[11].ID[0] = (byte)char.Parse("S");
+                zacFile.barcode.codeid[11].ID[0] = (byte)'S';
                 zacFile.barcode.codeid[11].ID[1] = 0;
                 zacFile.barcode.codeid[11].ModifyLength();
                 zacFile.barcode.codeid[12].ID[0] = zacFile.symbology.codeid[3].ID[0];
                 zacFile.barcode.codeid[12].ID[1] = zacFile.symbology.codeid[3].ID[1];
                 zacFile.barcode.codeid[12].ModifyLength();
-                zacFile.barcode.codeid[13].ID[0] = (byte)char.Parse("O");
+                zacFile.barcode.codeid[13].ID[0] = (byte)'O';
                 zacFile.barcode.codeid[13].ID[1] = 0;
                 zacFile.barcode.codeid[13].ModifyLength();
-                zacFile.barcode.codeid[14].ID[0] = (byte)char.Parse("R");
-                zacFile.barcode.codeid[14].ID[1] = (byte)char.Parse("S");
+                zacFile.barcode.codeid[14].ID[0] = (byte)'R';
+                zacFile.barcode.codeid[14].ID[1] = (byte)'S';
                 zacFile.barcode.codeid[14].ModifyLength();
-                zacFile.barcode.codeid[15].ID[0] = (byte)char.Parse("R");
-                zacFile.barcode.codeid[15].ID[1] = (byte)char.Parse("L");
+                zacFile.barcode.codeid[15].ID[0] = (byte)'R';
+                zacFile.barcode.codeid[15].ID[1] = (byte)'L';
                 zacFile.barcode.codeid[15].ModifyLength();
-                zacFile.barcode.codeid[16].ID[0] = (byte)char.Parse("R");
-                zacFile.barcode.codeid[16].ID[1] = (byte)char.Parse("X");
+                zacFile.barcode.codeid[16].ID[0] = (byte)'R';
+                zacFile.barcode.codeid[16].ID[1] = (byte)'X';
                 zacFile.barcode.codeid[16].ModifyLength();
-                zacFile.barcode.codeid[17].ID[0] = (byte)char.Parse("T");
+                zacFile.barcode.codeid[17].ID[0] = (byte)'T';
                 zacFile.barcode.codeid[17].ID[1] = 0;
                 zacFile.barcode.codeid[17].ModifyLength();
 
