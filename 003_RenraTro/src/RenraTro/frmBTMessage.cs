@@ -88,7 +88,6 @@ namespace RenraTro
             CloseBT delg = new CloseBT(Exit);
             List<string> COM = new List<string>();
             Guid serialUUID = BluetoothService.SerialPort;
-            long dateStart = DateTime.Now.Ticks;
             
             // With no Bluetooth radio, BT_Dongle is set false and the form closes before any
             // pairing is tried.
@@ -218,7 +217,6 @@ namespace RenraTro
         {
 
             List<string> list = new List<string>();
-            long dateStart = DateTime.Now.Ticks;
             list.Clear();
 
             Stopwatch t1 = new Stopwatch();

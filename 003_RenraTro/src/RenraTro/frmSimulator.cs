@@ -688,7 +688,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawTime(this.DrawTime), new Object[] { text });
                 return;
             }
-            Color clrSt = Color.Gainsboro;
             if (this.panTime.BackgroundImage == null) this.CreateTimeImage();
             Graphics g = Graphics.FromImage(this.panTime.BackgroundImage);
             // ClearTime paints the same bitmap that g already draws on, so the new text goes onto
@@ -841,7 +840,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawStrip(this.DrawStrip), new Object[] { method });
                 return;
             }
-            Color clrst = Color.Gainsboro;
             int start_x = 7;
             if (this.panStrip.BackgroundImage == null) this.CreateStripImage();
             this.Alpha = method;
