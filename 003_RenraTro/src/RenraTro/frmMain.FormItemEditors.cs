@@ -74,20 +74,20 @@ namespace RenraTro
         "get&set v7",
         "get&set v8"
       };
-      // columnWidthRight1 is the right edge and LeftColumnWidth the left edge of the column being
+      // endPos is the right edge and startPos the left edge of the column being
       // tested.
-      int columnWidthRight1 = this.lvwForm.Columns[0].Width;
+      int endPos = this.lvwForm.Columns[0].Width;
       int X_Axis = this.X_Axis;
       bool flag = false;
       int index = 0;
-      int LeftColumnWidth = 0;
+      int startPos = 0;
       // The loop stops when X lies strictly inside a column. Example: with widths 40, 100 and 60,
       // X=120 gives index 1, left 40, right 140. An X exactly on an edge, or past the last column,
       // moves on, ending at the last column at most.
-      for (index = 0; index < this.lvwForm.Columns.Count - 1 && (X_Axis <= LeftColumnWidth || X_Axis >= columnWidthRight1); ++index)
+      for (index = 0; index < this.lvwForm.Columns.Count - 1 && (X_Axis <= startPos || X_Axis >= endPos); ++index)
       {
-        LeftColumnWidth = columnWidthRight1;
-        columnWidthRight1 += this.lvwForm.Columns[index + 1].Width;
+        startPos = endPos;
+        endPos += this.lvwForm.Columns[index + 1].Width;
       }
 
       if (index < 0)
@@ -104,8 +104,8 @@ namespace RenraTro
           {
             // The editor takes the column's width and the row's height, offset by the row's X, so
             // it covers the cell exactly.
-            this.cbxForm_DataType.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-            this.cbxForm_DataType.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+            this.cbxForm_DataType.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+            this.cbxForm_DataType.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             // The list is rebuilt on every open so it holds exactly these names.
             this.cbxForm_DataType.Items.Clear();
             for (int index1 = 0; index1 < strArray.Length; ++index1)
@@ -118,8 +118,8 @@ namespace RenraTro
         case 2:
           if (this.lvwForm.Items[this.idxFormItem].SubItems[2].ForeColor != Color.Gray)
           {
-            this.txtForm_Prompt.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-            this.txtForm_Prompt.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+            this.txtForm_Prompt.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+            this.txtForm_Prompt.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             this.txtForm_Prompt.Show();
             this.txtForm_Prompt.MaxLength = frmMain.zacFile.form[this.idxForm].font_size == 0 ? 16 : 12;
             this.txtForm_Prompt.Text = this.selectedItem.SubItems[index].Text;
@@ -131,8 +131,8 @@ namespace RenraTro
         case 3:
           if (this.lvwForm.Items[this.idxFormItem].SubItems[3].ForeColor != Color.Gray)
           {
-            this.cbxForm_InputType.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-            this.cbxForm_InputType.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+            this.cbxForm_InputType.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+            this.cbxForm_InputType.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             this.cbxForm_InputType.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_InputType.Show();
             this.cbxForm_InputType.Focus();
@@ -141,8 +141,8 @@ namespace RenraTro
         case 4:
           if (this.lvwForm.Items[this.idxFormItem].SubItems[4].ForeColor != Color.Gray)
           {
-            this.cbxForm_Min.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-            this.cbxForm_Min.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+            this.cbxForm_Min.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+            this.cbxForm_Min.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             this.cbxForm_Min.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_Min.Show();
             this.cbxForm_Min.Focus();
@@ -151,8 +151,8 @@ namespace RenraTro
         case 5:
           if (this.lvwForm.Items[this.idxFormItem].SubItems[5].ForeColor != Color.Gray)
           {
-            this.cbxForm_Max.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-            this.cbxForm_Max.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+            this.cbxForm_Max.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+            this.cbxForm_Max.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             this.cbxForm_Max.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_Max.Show();
             this.cbxForm_Max.Focus();
@@ -207,8 +207,8 @@ namespace RenraTro
             // Without a list no editor is shown and the cell keeps its text.
             if (flag)
             {
-              this.cbxForm_Variables.Size = new Size(columnWidthRight1 - LeftColumnWidth, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
-              this.cbxForm_Variables.Location = new Point(LeftColumnWidth + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
+              this.cbxForm_Variables.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
+              this.cbxForm_Variables.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
               this.cbxForm_Variables.Text = this.selectedItem.SubItems[index].Text;
               this.cbxForm_Variables.Show();
               this.cbxForm_Variables.Focus();

@@ -229,7 +229,7 @@ namespace RenraTro {
         }
 
         private void lvwMenu_Click(object sender, System.EventArgs e) {
-            int iIndex = lvwMenu.Columns[0].Width;
+            int endPos = lvwMenu.Columns[0].Width;
             int nPos = X_Axis;
             int subItem = 0;
             int startPos = 0;
@@ -238,11 +238,11 @@ namespace RenraTro {
             // recorded on MouseDown falls inside one. If no column matches, subItem ends on the
             // last column.
             for (subItem = 0; subItem < lvwMenu.Columns.Count - 1; subItem++) {
-                if (nPos > startPos && nPos < iIndex)
+                if (nPos > startPos && nPos < endPos)
                     break;
                 else {
-                    startPos = iIndex;
-                    iIndex += lvwMenu.Columns[subItem + 1].Width;
+                    startPos = endPos;
+                    endPos += lvwMenu.Columns[subItem + 1].Width;
                 }
             }
 
@@ -254,7 +254,7 @@ namespace RenraTro {
             Setting = true;
             switch (subItem) {
                 case 1: //item description
-                    txtMenu_ItemName.Size = new System.Drawing.Size(iIndex - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
+                    txtMenu_ItemName.Size = new System.Drawing.Size(endPos - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
                     txtMenu_ItemName.Location = new System.Drawing.Point(startPos + selectedItem.Bounds.X, selectedItem.Bounds.Y);
                     txtMenu_ItemName.Show();
                     txtMenu_ItemName.MaxLength = (zacFile.menu[idxMenu].font_size == 0 ? 16 : 12);
@@ -266,7 +266,7 @@ namespace RenraTro {
                     // This checks the highlighted row rather than the clicked row. It relies on
                     // the selection having already moved to the clicked row.
                     if (lvwMenu.Items[idxMenuItem].SubItems[2].ForeColor != System.Drawing.Color.Gray) {
-                        cbxMenu_NextItem.Size = new System.Drawing.Size(iIndex - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
+                        cbxMenu_NextItem.Size = new System.Drawing.Size(endPos - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
                         cbxMenu_NextItem.Location = new System.Drawing.Point(startPos + selectedItem.Bounds.X, selectedItem.Bounds.Y);
                         cbxMenu_NextItem.Text = selectedItem.SubItems[subItem].Text;
                         cbxMenu_NextItem.Show();
@@ -562,17 +562,17 @@ namespace RenraTro {
         }
 
         private void lvwLookup_Click(object sender, System.EventArgs e) {
-            int iIndex = lvwLookup.Columns[0].Width;
+            int endPos = lvwLookup.Columns[0].Width;
             int nPos = X_Axis;
             int subItem = 0;
             int startPos = 0;
 
             for (subItem = 0; subItem < lvwLookup.Columns.Count - 1; subItem++) {
-                if (nPos > startPos && nPos < iIndex)
+                if (nPos > startPos && nPos < endPos)
                     break;
                 else {
-                    startPos = iIndex;
-                    iIndex += lvwLookup.Columns[subItem + 1].Width;
+                    startPos = endPos;
+                    endPos += lvwLookup.Columns[subItem + 1].Width;
                 }
             }
             if (subItem < 0)
@@ -584,7 +584,7 @@ namespace RenraTro {
                     // The offset can only be edited in fixed mode. A gray offset cell marks
                     // delimited mode.
                     if (lvwLookup.Items[idxLookupItem].SubItems[1].ForeColor != System.Drawing.Color.Gray && nudLookUp_Offset.Enabled) {
-                        nudLookUp_Offset.Size = new System.Drawing.Size(iIndex - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
+                        nudLookUp_Offset.Size = new System.Drawing.Size(endPos - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
                         nudLookUp_Offset.Location = new System.Drawing.Point(startPos + selectedItem.Bounds.X, selectedItem.Bounds.Y);
                         // The cell text must be a valid number. These cells are filled only from
                         // stored values or from the editors.
@@ -595,7 +595,7 @@ namespace RenraTro {
                     break;
                 case 2: //Length
                     if (lvwLookup.Items[idxLookupItem].SubItems[2].ForeColor != System.Drawing.Color.Gray) {
-                        nudLookUp_Length.Size = new System.Drawing.Size(iIndex - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
+                        nudLookUp_Length.Size = new System.Drawing.Size(endPos - startPos, selectedItem.Bounds.Bottom - selectedItem.Bounds.Top);
                         nudLookUp_Length.Location = new System.Drawing.Point(startPos + selectedItem.Bounds.X, selectedItem.Bounds.Y);
                         nudLookUp_Length.Value = decimal.Parse(selectedItem.SubItems[subItem].Text);
                         nudLookUp_Length.Show();
