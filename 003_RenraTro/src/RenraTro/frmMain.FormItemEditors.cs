@@ -458,7 +458,7 @@ namespace RenraTro
 
       // Data types 7 and 10 (Lookup and Counter in the type list) open frmLookup; every other type
       // opens frmMore. Both dialogs get zacFile itself.
-      Form frmChild = (dataType == 7 || dataType == 10) ? (Form)new frmLookup(frmMain.zacFile, this.idxForm, index) : (Form)new frmMore(frmMain.zacFile, this.idxForm, index);
+      Form frmChild = (dataType == 7 || dataType == 10) ? (Form)new frmLookup(frmMain.zacFile, this.idxForm, index) : new frmMore(frmMain.zacFile, this.idxForm, index);
       frmChild.ShowDialog();
       // ShowDialog does not dispose a modal form, so it is disposed here after it closes.
       frmChild.Dispose();
