@@ -942,7 +942,7 @@ namespace RenraTro
                         break;
                     case 'a':   // strip alpha mode
                         // Fn toggles between function and numeric mode.
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         this.DrawStrip(iconMode);
                         break;
                     default:
@@ -1066,7 +1066,7 @@ namespace RenraTro
                         }
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1208,7 +1208,7 @@ namespace RenraTro
                         index = 0x07;
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1323,7 +1323,7 @@ namespace RenraTro
                         hotKey = 7;
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1572,7 +1572,7 @@ namespace RenraTro
                     case 'a':   // strip alpha mode
                         // Fn switches to function mode from any other mode. From function mode it
                         // returns to numeric.
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         continue;
                     case 'b':   // strip alpha mode
