@@ -922,7 +922,7 @@ namespace RenraTro
         /// </summary>
         private void Upload()
         {
-            bool nowTestWaitTimeOut = false;
+            bool escPressed = false;
 
             this.TimeEnable(false);
             this.ClearScreen();
@@ -938,7 +938,7 @@ namespace RenraTro
                 switch (keypad)
                 {
                     case 'E':   // ESC
-                        nowTestWaitTimeOut = true;
+                        escPressed = true;
                         break;
                     case 'a':   // strip alpha mode
                         // Fn toggles between function and numeric mode.
@@ -949,7 +949,7 @@ namespace RenraTro
                         break;
                 }
 
-                if (this.exitThread || nowTestWaitTimeOut)
+                if (this.exitThread || escPressed)
                 {
                     break;
                 }
