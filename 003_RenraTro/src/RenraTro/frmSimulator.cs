@@ -540,7 +540,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawLine(this.DrawLine), new Object[] { x, y, text, reverse });
                 return;
             }
-            Color clrSt = Color.Gainsboro;
             Color clrRv = Color.DimGray;
             if (this.panScreen.BackgroundImage == null) this.CreateBackgroundImage();
             Graphics g = Graphics.FromImage(this.panScreen.BackgroundImage);
@@ -597,10 +596,6 @@ namespace RenraTro
             Color clrRv = Color.DimGray;
             int start_x = x * 8 + 6;
             if (this.panScreen.BackgroundImage == null) this.CreateBackgroundImage();
-            if (text.Length > 0)
-            {
-                string srcChr = text.Substring(text.Length - 1, 1);
-            }
             Graphics g = Graphics.FromImage(this.panScreen.BackgroundImage);
             // Clears from the value's first column to the right edge, so characters left over from
             // a longer earlier value disappear.
@@ -693,7 +688,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawTime(this.DrawTime), new Object[] { text });
                 return;
             }
-            Color clrSt = Color.Gainsboro;
             if (this.panTime.BackgroundImage == null) this.CreateTimeImage();
             Graphics g = Graphics.FromImage(this.panTime.BackgroundImage);
             // ClearTime paints the same bitmap that g already draws on, so the new text goes onto
@@ -846,7 +840,6 @@ namespace RenraTro
                 this.Invoke(new InvokeDrawStrip(this.DrawStrip), new Object[] { method });
                 return;
             }
-            Color clrst = Color.Gainsboro;
             int start_x = 7;
             if (this.panStrip.BackgroundImage == null) this.CreateStripImage();
             this.Alpha = method;
@@ -929,7 +922,7 @@ namespace RenraTro
         /// </summary>
         private void Upload()
         {
-            bool nowTestWaitTimeOut = false;
+            bool escPressed = false;
 
             this.TimeEnable(false);
             this.ClearScreen();
@@ -945,18 +938,18 @@ namespace RenraTro
                 switch (keypad)
                 {
                     case 'E':   // ESC
-                        nowTestWaitTimeOut = true;
+                        escPressed = true;
                         break;
                     case 'a':   // strip alpha mode
                         // Fn toggles between function and numeric mode.
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         this.DrawStrip(iconMode);
                         break;
                     default:
                         break;
                 }
 
-                if (this.exitThread || nowTestWaitTimeOut)
+                if (this.exitThread || escPressed)
                 {
                     break;
                 }
@@ -1073,7 +1066,7 @@ namespace RenraTro
                         }
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1215,7 +1208,7 @@ namespace RenraTro
                         index = 0x07;
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1330,7 +1323,7 @@ namespace RenraTro
                         hotKey = 7;
                         break;
                     case 'a':   // strip alpha mode
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         reDraw = true;
                         break;
@@ -1579,7 +1572,7 @@ namespace RenraTro
                     case 'a':   // strip alpha mode
                         // Fn switches to function mode from any other mode. From function mode it
                         // returns to numeric.
-                        int iconMode = (this.Alpha != (0x00) ? (0x00) : (0x01));
+                        int iconMode = this.Alpha != 0x00 ? 0x00 : 0x01;
                         DrawStrip(iconMode);
                         continue;
                     case 'b':   // strip alpha mode

@@ -626,7 +626,7 @@ namespace RenraTro
             // data[0] to data[7] hold the bits with the lowest bit first, and each one is expected
             // to be 0 or 1. For example, {1,0,1,0,0,0,0,0} gives 5.
             for (int i = 0; i < 8; i++)
-                num += (byte)(((double)data[i]) * Math.Pow(2, (double)i));
+                num += (byte)(data[i] * Math.Pow(2, i));
 
             return num;
         }
@@ -721,45 +721,45 @@ namespace RenraTro
             this.def_Barcode[0x33] = 4;
             this.def_Barcode[110] = 0;
             this.def_Barcode[0x6f] = 1;
-            this.def_Barcode[0x70] = (byte)char.Parse("M");
+            this.def_Barcode[0x70] = (byte)'M';
             this.def_Barcode[0x72] = 1;
-            this.def_Barcode[0x73] = (byte)char.Parse("I");
+            this.def_Barcode[0x73] = (byte)'I';
             this.def_Barcode[0x75] = 1;
-            this.def_Barcode[0x76] = (byte)char.Parse("H");
+            this.def_Barcode[0x76] = (byte)'H';
             this.def_Barcode[120] = 1;
-            this.def_Barcode[0x79] = (byte)char.Parse("E");
+            this.def_Barcode[0x79] = (byte)'E';
             this.def_Barcode[0x7b] = 1;
-            this.def_Barcode[0x7c] = (byte)char.Parse("A");
+            this.def_Barcode[0x7c] = (byte)'A';
             this.def_Barcode[0x7e] = 1;
-            this.def_Barcode[0x7f] = (byte)char.Parse("F");
+            this.def_Barcode[0x7f] = (byte)'F';
             this.def_Barcode[0x81] = 2;
-            this.def_Barcode[130] = (byte)char.Parse("F");
-            this.def_Barcode[0x83] = (byte)char.Parse("F");
+            this.def_Barcode[130] = (byte)'F';
+            this.def_Barcode[0x83] = (byte)'F';
             this.def_Barcode[0x84] = 1;
-            this.def_Barcode[0x85] = (byte)char.Parse("N");
+            this.def_Barcode[0x85] = (byte)'N';
             this.def_Barcode[0x87] = 1;
-            this.def_Barcode[0x88] = (byte)char.Parse("K");
+            this.def_Barcode[0x88] = (byte)'K';
             this.def_Barcode[0x8a] = 1;
-            this.def_Barcode[0x8b] = (byte)char.Parse("L");
+            this.def_Barcode[0x8b] = (byte)'L';
             this.def_Barcode[0x8d] = 1;
-            this.def_Barcode[0x8e] = (byte)char.Parse("P");
+            this.def_Barcode[0x8e] = (byte)'P';
             this.def_Barcode[0x90] = 1;
-            this.def_Barcode[0x91] = (byte)char.Parse("S");
+            this.def_Barcode[0x91] = (byte)'S';
             this.def_Barcode[0x93] = 1;
-            this.def_Barcode[0x94] = (byte)char.Parse("D");
+            this.def_Barcode[0x94] = (byte)'D';
             this.def_Barcode[150] = 1;
-            this.def_Barcode[0x97] = (byte)char.Parse("O");
+            this.def_Barcode[0x97] = (byte)'O';
             this.def_Barcode[0x9c] = 2;
-            this.def_Barcode[0x9d] = (byte)char.Parse("R");
-            this.def_Barcode[0x9e] = (byte)char.Parse("S");
+            this.def_Barcode[0x9d] = (byte)'R';
+            this.def_Barcode[0x9e] = (byte)'S';
             this.def_Barcode[0x9f] = 2;
-            this.def_Barcode[160] = (byte)char.Parse("R");
-            this.def_Barcode[0xa1] = (byte)char.Parse("L");
+            this.def_Barcode[160] = (byte)'R';
+            this.def_Barcode[0xa1] = (byte)'L';
             this.def_Barcode[0xa2] = 2;
-            this.def_Barcode[0xa3] = (byte)char.Parse("R");
-            this.def_Barcode[0xa4] = (byte)char.Parse("X");
+            this.def_Barcode[0xa3] = (byte)'R';
+            this.def_Barcode[0xa4] = (byte)'X';
             this.def_Barcode[0xa5] = 1;
-            this.def_Barcode[0xa6] = (byte)char.Parse("T");
+            this.def_Barcode[0xa6] = (byte)'T';
             // The data is appended to ss.dat only when the file already exists. It is never
             // created here.
             if (File.Exists(Application.StartupPath + @"\" + @"\ss.dat"))

@@ -1,16 +1,13 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using System.Data.OleDb;
 using System.Drawing.Imaging;
 using Microsoft.VisualBasic;
-#pragma warning disable 0219
 
 namespace RenraTro
 {
 	public partial class frmMain : System.Windows.Forms.Form
 	{
-        #region frmMain.cs
 
         private void cbxLookUp_Number_SelectedIndexChanged(object sender, EventArgs e)
         {
@@ -529,6 +526,5 @@ namespace RenraTro
             zacFile.form[idxForm].MSQI = (byte)(chkForm_MSQI.Checked ? 1 : 0);
             ZAC_Chenged(false);
         }
-        #endregion
     }
 }

@@ -31,38 +31,38 @@ namespace RenraTro
             // startup.browse_fontSize
             zacFile.startup.browse_fontSize = 0;
             // startup.prompt(0)
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16115U), 16U));
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16131U), 16U));
-            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, (16147U), 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16115U, 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16131U, 16U));
+            zacFile.startup.prompt[0].data.Add(GetFragmentArray(rawdata, 16147U, 16U));
             // startup.prompt(1)
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18328U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18344U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18360U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18376U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18392U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18408U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18424U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (18440U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25736U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25752U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25768U), 16U));
-            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, (25784U), 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18328U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18344U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18360U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18376U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18392U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18408U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18424U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 18440U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25736U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25752U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25768U, 16U));
+            zacFile.startup.prompt[1].data.Add(GetFragmentArray(rawdata, 25784U, 16U));
             // startup.prompt(2)
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17686U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17702U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17718U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17734U), 16U));
-            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, (17750U), 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17686U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17702U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17718U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17734U, 16U));
+            zacFile.startup.prompt[2].data.Add(GetFragmentArray(rawdata, 17750U, 16U));
             // startup.prompt(3)
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16179U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16200U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16221U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16242U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16263U), 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16179U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16200U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16221U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16242U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16263U, 21U));
             //
             // Fix 6.Load Program
             //
-            array2 = GetFragmentArray(rawdata, (16284U), 21U);
+            array2 = GetFragmentArray(rawdata, 16284U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             // The comparison is against the whole decoded prompt, so any other text in this slot
             // passes through unchanged. Only an exact match is replaced, and the 21-byte buffer is
@@ -75,25 +75,25 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16284U), 21U));
+                zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16284U, 21U));
             }
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16305U), 21U));
-            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, (16326U), 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16305U, 21U));
+            zacFile.startup.prompt[3].data.Add(GetFragmentArray(rawdata, 16326U, 21U));
             // startup.prompt(4)
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16672U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16693U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16714U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16735U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16756U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16777U), 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16672U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16693U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16714U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16735U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16756U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16777U, 21U));
             // This line is read out of sequence at 18745, between 16777 and 16798, so it appears
             // as the seventh item.
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (18745U), 21U));
-            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (16798U), 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 18745U, 21U));
+            zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 16798U, 21U));
             //
             //Fix  1.MobileLink
             //
-            array = GetFragmentArray(rawdata, (25642U), 21U);
+            array = GetFragmentArray(rawdata, 25642U, 21U);
             text = ArrayToPrompting(array, 0, 21);
             // An exact match of the stored item text is replaced with a fixed 21-byte prompt. Any
             // other text keeps the raw 21 bytes as read.
@@ -103,33 +103,33 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, (25642U), 21U));
+                zacFile.startup.prompt[4].data.Add(GetFragmentArray(rawdata, 25642U, 21U));
             }
             // startup.prompt(5)
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16347U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16363U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16379U), 16U));
-            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, (16395U), 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16347U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16363U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16379U, 16U));
+            zacFile.startup.prompt[5].data.Add(GetFragmentArray(rawdata, 16395U, 16U));
             // startup.prompt(6)
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16475U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16491U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16507U), 16U));
-            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, (16523U), 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16475U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16491U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16507U, 16U));
+            zacFile.startup.prompt[6].data.Add(GetFragmentArray(rawdata, 16523U, 16U));
             // startup.prompt(7)
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16539U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16555U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16571U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16587U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16603U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16619U), 16U));
-            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, (16635U), 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16539U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16555U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16571U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16587U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16603U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16619U, 16U));
+            zacFile.startup.prompt[7].data.Add(GetFragmentArray(rawdata, 16635U, 16U));
             // startup.prompt(8)
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16819U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16840U), 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16819U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16840U, 21U));
             //
             //  Fix  1.CradleUSB
             //
-            array2 = GetFragmentArray(rawdata, (16861U), 21U);
+            array2 = GetFragmentArray(rawdata, 16861U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             memset(ref array2, 0, 0, array2.Length);
             // The prompt is re-read from the image in the else branch, so clearing array2 before
@@ -141,20 +141,20 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16861U), 21U));
+                zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16861U, 21U));
             }
 
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16882U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16903U), 21U));
-            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, (16924U), 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16882U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16903U, 21U));
+            zacFile.startup.prompt[8].data.Add(GetFragmentArray(rawdata, 16924U, 21U));
             // startup.prompt(9)
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16945U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16966U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (16987U), 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16945U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16966U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 16987U, 21U));
             //
             //  Fix  1.CradleUSB
             //
-            array2 = GetFragmentArray(rawdata, (17008U), 21U);
+            array2 = GetFragmentArray(rawdata, 17008U, 21U);
             text = ArrayToPrompting(array2, 0, array2.Length);
             memset(ref array2, 0, 0, array2.Length);
             // This slot gets the same substitution as the one at offset 16861. Only an exact "1.
@@ -165,128 +165,128 @@ namespace RenraTro
             }
             else
             {
-                zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17008U), 21U));
+                zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17008U, 21U));
             }
 
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17029U), 21U));
-            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, (17050U), 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17029U, 21U));
+            zacFile.startup.prompt[9].data.Add(GetFragmentArray(rawdata, 17050U, 21U));
             // startup.prompt(10)
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17071U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17092U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17113U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17134U), 21U));
-            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, (17155U), 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17071U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17092U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17113U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17134U, 21U));
+            zacFile.startup.prompt[10].data.Add(GetFragmentArray(rawdata, 17155U, 21U));
             // startup.prompt(11)
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17176U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17197U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17218U), 21U));
-            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, (17239U), 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17176U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17197U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17218U, 21U));
+            zacFile.startup.prompt[11].data.Add(GetFragmentArray(rawdata, 17239U, 21U));
             // startup.prompt(12)
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17260U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17281U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17302U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (17323U), 21U));
-            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, (18842U), 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17260U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17281U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17302U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 17323U, 21U));
+            zacFile.startup.prompt[12].data.Add(GetFragmentArray(rawdata, 18842U, 21U));
             // startup.prompt(13)
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17344U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17365U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17386U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17407U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17428U), 21U));
-            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, (17449U), 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17344U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17365U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17386U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17407U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17428U, 21U));
+            zacFile.startup.prompt[13].data.Add(GetFragmentArray(rawdata, 17449U, 21U));
             // startup.prompt(14)
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17470U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17491U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17512U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17533U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17554U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17575U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17596U), 21U));
-            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, (17617U), 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17470U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17491U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17512U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17533U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17554U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17575U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17596U, 21U));
+            zacFile.startup.prompt[14].data.Add(GetFragmentArray(rawdata, 17617U, 21U));
             // startup.prompt(15)
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25673U), 21U));
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25694U), 21U));
-            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, (25715U), 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25673U, 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25694U, 21U));
+            zacFile.startup.prompt[15].data.Add(GetFragmentArray(rawdata, 25715U, 21U));
             // startup.prompt(16)
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17766U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17787U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17808U), 21U));
-            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, (17829U), 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17766U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17787U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17808U, 21U));
+            zacFile.startup.prompt[16].data.Add(GetFragmentArray(rawdata, 17829U, 21U));
             // startup.prompt(17)
 
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16411U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16427U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16443U), 16U));
-            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, (16459U), 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16411U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16427U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16443U, 16U));
+            zacFile.startup.prompt[17].data.Add(GetFragmentArray(rawdata, 16459U, 16U));
             // startup.prompt(18)
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17638U), 16U));
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17654U), 16U));
-            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, (17670U), 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17638U, 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17654U, 16U));
+            zacFile.startup.prompt[18].data.Add(GetFragmentArray(rawdata, 17670U, 16U));
             // startup.prompt(19)
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17850U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17866U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17882U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17898U), 16U));
-            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, (17914U), 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17850U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17866U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17882U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17898U, 16U));
+            zacFile.startup.prompt[19].data.Add(GetFragmentArray(rawdata, 17914U, 16U));
             // startup.prompt(20)
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17930U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17946U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17962U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17978U), 16U));
-            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, (17994U), 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17930U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17946U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17962U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17978U, 16U));
+            zacFile.startup.prompt[20].data.Add(GetFragmentArray(rawdata, 17994U, 16U));
             // startup.prompt(21)
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18010U), 16U));
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18026U), 16U));
-            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, (18042U), 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18010U, 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18026U, 16U));
+            zacFile.startup.prompt[21].data.Add(GetFragmentArray(rawdata, 18042U, 16U));
             // startup.prompt(22)
-            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, (18058U), 16U));
-            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, (18074U), 16U));
+            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, 18058U, 16U));
+            zacFile.startup.prompt[22].data.Add(GetFragmentArray(rawdata, 18074U, 16U));
             // startup.prompt(23)
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18090U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18106U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18122U), 16U));
-            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, (18138U), 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18090U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18106U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18122U, 16U));
+            zacFile.startup.prompt[23].data.Add(GetFragmentArray(rawdata, 18138U, 16U));
             // startup.prompt(24)
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18154U), 16U));
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18170U), 16U));
-            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, (18186U), 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18154U, 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18170U, 16U));
+            zacFile.startup.prompt[24].data.Add(GetFragmentArray(rawdata, 18186U, 16U));
             // startup.prompt(25)
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25159U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25180U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25201U), 21U));
-            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, (25222U), 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25159U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25180U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25201U, 21U));
+            zacFile.startup.prompt[25].data.Add(GetFragmentArray(rawdata, 25222U, 21U));
             // startup.prompt(26)
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18202U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18223U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18244U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18265U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18286U), 21U));
-            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, (18307U), 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18202U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18223U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18244U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18265U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18286U, 21U));
+            zacFile.startup.prompt[26].data.Add(GetFragmentArray(rawdata, 18307U, 21U));
             // startup.prompt(27)
-            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, (25600U), 21U));
-            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, (25621U), 21U));
+            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, 25600U, 21U));
+            zacFile.startup.prompt[27].data.Add(GetFragmentArray(rawdata, 25621U, 21U));
             // startup.prompt(28)
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18863U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18884U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18905U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18926U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18947U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18968U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (18989U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19010U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19031U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19052U), 21U));
-            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, (19073U), 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18863U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18884U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18905U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18926U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18947U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18968U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 18989U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19010U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19031U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19052U, 21U));
+            zacFile.startup.prompt[28].data.Add(GetFragmentArray(rawdata, 19073U, 21U));
             // startup.prompt(29)
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18456U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18477U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18498U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18724U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18766U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18787U), 21U));
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (18808U), 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18456U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18477U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18498U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18724U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18766U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18787U, 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 18808U, 21U));
             // The last item comes from 16051, far before the other items of this prompt.
-            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, (16051U), 21U));
+            zacFile.startup.prompt[29].data.Add(GetFragmentArray(rawdata, 16051U, 21U));
             // startup.prompt(30)
             zacFile.startup.prompt[30].data.Add(PromptingToArray("1.Disable Cursor", 16U));
             zacFile.startup.prompt[30].data.Add(PromptingToArray("2.Fixed   Cursor", 16U));
@@ -447,47 +447,47 @@ namespace RenraTro
                 zacFile.symbology.codeid[z].ID[1] = rawdata[18659 + z * 2 + 1];
             }
             // symbology.code39.Enable
-            zacFile.symbology.Code39.Enable = (byte)((Try_Bit(rawdata[12], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code39.Enable = (byte)(Try_Bit(rawdata[12], 7) ? 1 : 0);
             // symbology.code39.STSP
-            zacFile.symbology.Code39.STSP = (byte)((Try_Bit(rawdata[17], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code39.STSP = (byte)(Try_Bit(rawdata[17], 7) ? 1 : 0);
             // symbology.code39.VCD
-            zacFile.symbology.Code39.VCD = (byte)((Try_Bit(rawdata[17], (byte)6) ? 1 : 0));
+            zacFile.symbology.Code39.VCD = (byte)(Try_Bit(rawdata[17], 6) ? 1 : 0);
             // symbology.code39.TCD
-            zacFile.symbology.Code39.TCD = (byte)((Try_Bit(rawdata[17], (byte)5) ? 1 : 0));
+            zacFile.symbology.Code39.TCD = (byte)(Try_Bit(rawdata[17], 5) ? 1 : 0);
             // symbology.code39.FullASCII
-            zacFile.symbology.Code39.FullASCII = (byte)((Try_Bit(rawdata[17], (byte)4) ? 1 : 0));
+            zacFile.symbology.Code39.FullASCII = (byte)(Try_Bit(rawdata[17], 4) ? 1 : 0);
             // symbology.italian.Enable
-            zacFile.symbology.Italian.Enable = (byte)((Try_Bit(rawdata[12], (byte)6) ? 1 : 0));
+            zacFile.symbology.Italian.Enable = (byte)(Try_Bit(rawdata[12], 6) ? 1 : 0);
             // symbology.italian.TCD
-            zacFile.symbology.Italian.TCD = (byte)((Try_Bit(rawdata[17], (byte)3) ? 1 : 0));
+            zacFile.symbology.Italian.TCD = (byte)(Try_Bit(rawdata[17], 3) ? 1 : 0);
             // symbology.french.Enable
-            zacFile.symbology.French.Enable = (byte)((Try_Bit(rawdata[12], (byte)5) ? 1 : 0));
+            zacFile.symbology.French.Enable = (byte)(Try_Bit(rawdata[12], 5) ? 1 : 0);
             // symbology.french.TCD
-            zacFile.symbology.French.TCD = (byte)((Try_Bit(rawdata[17], (byte)2) ? 1 : 0));
+            zacFile.symbology.French.TCD = (byte)(Try_Bit(rawdata[17], 2) ? 1 : 0);
             // symbology.ind25.Enable
-            zacFile.symbology.Ind25.Enable = (byte)((Try_Bit(rawdata[12], (byte)4) ? 1 : 0));
+            zacFile.symbology.Ind25.Enable = (byte)(Try_Bit(rawdata[12], 4) ? 1 : 0);
             // symbology.ind25.VCD
-            zacFile.symbology.Ind25.VCD = (byte)((Try_Bit(rawdata[18], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ind25.VCD = (byte)(Try_Bit(rawdata[18], 7) ? 1 : 0);
             // symbology.ind25.TCD
-            zacFile.symbology.Ind25.TCD = (byte)((Try_Bit(rawdata[18], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ind25.TCD = (byte)(Try_Bit(rawdata[18], 6) ? 1 : 0);
             // symbology.ind25.STSP
             zacFile.symbology.Ind25.STSP = rawdata[18];
             // Only the low two bits of byte 18 are kept, giving a value of 0 to 3. Bits 7..4 of
             // the same byte hold other flags and are dropped here.
             zacFile.symbology.Ind25.STSP = (byte)(zacFile.symbology.Ind25.STSP & 0x03);
             // symbology.ind25.Qualification
-            zacFile.symbology.Ind25.Qualification = (byte)((Try_Bit(rawdata[24], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ind25.Qualification = (byte)(Try_Bit(rawdata[24], 7) ? 1 : 0);
             // symbology.ind25.Max
             zacFile.symbology.Ind25.Max = rawdata[24];
             Clear_bit(ref zacFile.symbology.Ind25.Max, 7);
             // symbology.ind25.Min
             zacFile.symbology.Ind25.Min = rawdata[25];
             // symbology.inter25.Enable
-            zacFile.symbology.Inter25.Enable = (byte)((Try_Bit(rawdata[12], (byte)3) ? 1 : 0));
+            zacFile.symbology.Inter25.Enable = (byte)(Try_Bit(rawdata[12], 3) ? 1 : 0);
             // symbology.inter25.VCD
-            zacFile.symbology.Inter25.VCD = (byte)((Try_Bit(rawdata[17], (byte)1) ? 1 : 0));
+            zacFile.symbology.Inter25.VCD = (byte)(Try_Bit(rawdata[17], 1) ? 1 : 0);
             // symbology.inter25.TCD
-            zacFile.symbology.Inter25.TCD = (byte)((Try_Bit(rawdata[17], (byte)0) ? 1 : 0));
+            zacFile.symbology.Inter25.TCD = (byte)(Try_Bit(rawdata[17], 0) ? 1 : 0);
             // symbology.inter25.STSP
             zacFile.symbology.Inter25.STSP = rawdata[18];
             // Bits 3..2 of byte 18 give a value of 0 to 3. For example, 0x0C gives 3 and 0x04
@@ -495,18 +495,18 @@ namespace RenraTro
             zacFile.symbology.Inter25.STSP &= 0x0c;
             zacFile.symbology.Inter25.STSP >>= 2;
             // symbology.inter25.Qualification
-            zacFile.symbology.Inter25.Qualification = (byte)((Try_Bit(rawdata[26], (byte)7) ? 1 : 0));
+            zacFile.symbology.Inter25.Qualification = (byte)(Try_Bit(rawdata[26], 7) ? 1 : 0);
             // symbology.inter25.Max
             zacFile.symbology.Inter25.Max = rawdata[26];
             Clear_bit(ref zacFile.symbology.Inter25.Max, 7);
             // symbology.inter25.Min
             zacFile.symbology.Inter25.Min = rawdata[27];
             // symbology.matrix25.Enable
-            zacFile.symbology.Matrix25.Enable = (byte)((Try_Bit(rawdata[12], (byte)2) ? 1 : 0));
+            zacFile.symbology.Matrix25.Enable = (byte)(Try_Bit(rawdata[12], 2) ? 1 : 0);
             // symbology.matrix25.VCD
-            zacFile.symbology.Matrix25.VCD = (byte)((Try_Bit(rawdata[18], (byte)5) ? 1 : 0));
+            zacFile.symbology.Matrix25.VCD = (byte)(Try_Bit(rawdata[18], 5) ? 1 : 0);
             // symbology.matrix25.TCD
-            zacFile.symbology.Matrix25.TCD = (byte)((Try_Bit(rawdata[18], (byte)4) ? 1 : 0));
+            zacFile.symbology.Matrix25.TCD = (byte)(Try_Bit(rawdata[18], 4) ? 1 : 0);
             // symbology.matrix25.STSP
             zacFile.symbology.Matrix25.STSP = rawdata[19];
             // Bits 7..6 of byte 19 are used here. Bits 5..3 of the same byte belong to the Codabar
@@ -514,7 +514,7 @@ namespace RenraTro
             zacFile.symbology.Matrix25.STSP &= 0xC0;
             zacFile.symbology.Matrix25.STSP >>= 6;
             // symbology.matrix25.Qualification
-            zacFile.symbology.Matrix25.Qualification = (byte)((Try_Bit(rawdata[28], (byte)7) ? 1 : 0));
+            zacFile.symbology.Matrix25.Qualification = (byte)(Try_Bit(rawdata[28], 7) ? 1 : 0);
             // symbology.matrix25.Max
             zacFile.symbology.Matrix25.Max = rawdata[28];
             Clear_bit(ref zacFile.symbology.Matrix25.Max, 7);
@@ -522,7 +522,7 @@ namespace RenraTro
             zacFile.symbology.Matrix25.Min = rawdata[29];
             byte[] id_order1 = new byte[] { 0, 1, 0, 2, 0, 3, 0, 4 };
             // symbology.codabar.Enable
-            zacFile.symbology.Codabar.Enable = (byte)((Try_Bit(rawdata[12], (byte)1) ? 1 : 0));
+            zacFile.symbology.Codabar.Enable = (byte)(Try_Bit(rawdata[12], 1) ? 1 : 0);
             // symbology.codabar.STSP
             zacFile.symbology.Codabar.STSP = rawdata[19];
             zacFile.symbology.Codabar.STSP &= 0x38;
@@ -533,7 +533,7 @@ namespace RenraTro
             zacFile.symbology.Codabar.STSP = id_order1[zacFile.symbology.Codabar.STSP];
 
             // symbology.msi.Enable
-            zacFile.symbology.Msi.Enable = (byte)((Try_Bit(rawdata[14], (byte)5) ? 1 : 0));
+            zacFile.symbology.Msi.Enable = (byte)(Try_Bit(rawdata[14], 5) ? 1 : 0);
             // symbology.msi.VCD
             zacFile.symbology.Msi.VCD = rawdata[21];
             // Bits 7..6 of byte 21 give VCD as 0 to 3, so this is a two-bit value, not a 0/1 flag
@@ -547,102 +547,102 @@ namespace RenraTro
             zacFile.symbology.Msi.TCD &= 0x30;
             zacFile.symbology.Msi.TCD >>= 4;
             // symbology.msi.Qualification
-            zacFile.symbology.Msi.Qualification = (byte)((Try_Bit(rawdata[30], (byte)7) ? 1 : 0));
+            zacFile.symbology.Msi.Qualification = (byte)(Try_Bit(rawdata[30], 7) ? 1 : 0);
             // symbology.msi.Max
             zacFile.symbology.Msi.Max = rawdata[30];
             Clear_bit(ref zacFile.symbology.Msi.Max, 7);
             // symbology.msi.Min
             zacFile.symbology.Msi.Min = rawdata[31];
             // symbology.plessey.Enable
-            zacFile.symbology.Plessey.Enable = (byte)((Try_Bit(rawdata[14], (byte)4) ? 1 : 0));
-            zacFile.symbology.Plessey.ConvertUK = (byte)((Try_Bit(rawdata[21], (byte)2) ? 1 : 0));
-            zacFile.symbology.Plessey.TCD = (byte)((Try_Bit(rawdata[21], (byte)3) ? 1 : 0));
+            zacFile.symbology.Plessey.Enable = (byte)(Try_Bit(rawdata[14], 4) ? 1 : 0);
+            zacFile.symbology.Plessey.ConvertUK = (byte)(Try_Bit(rawdata[21], 2) ? 1 : 0);
+            zacFile.symbology.Plessey.TCD = (byte)(Try_Bit(rawdata[21], 3) ? 1 : 0);
             // symbology.code93.Enable
-            zacFile.symbology.Code93.Enable = (byte)((Try_Bit(rawdata[12], (byte)0) ? 1 : 0));
+            zacFile.symbology.Code93.Enable = (byte)(Try_Bit(rawdata[12], 0) ? 1 : 0);
             // symbology.upce.Enable
-            zacFile.symbology.Upce.Enable = (byte)((Try_Bit(rawdata[13], (byte)6) ? 1 : 0));
+            zacFile.symbology.Upce.Enable = (byte)(Try_Bit(rawdata[13], 6) ? 1 : 0);
             // symbology.upce.Addon2
-            zacFile.symbology.Upce.Addon2 = (byte)((Try_Bit(rawdata[13], (byte)5) ? 1 : 0));
+            zacFile.symbology.Upce.Addon2 = (byte)(Try_Bit(rawdata[13], 5) ? 1 : 0);
             // symbology.upce.Addon5
-            zacFile.symbology.Upce.Addon5 = (byte)((Try_Bit(rawdata[13], (byte)4) ? 1 : 0));
+            zacFile.symbology.Upce.Addon5 = (byte)(Try_Bit(rawdata[13], 4) ? 1 : 0);
             // symbology.upce.Convert_UPCA
-            zacFile.symbology.Upce.Convert_UPCA = (byte)((Try_Bit(rawdata[21], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.Convert_UPCA = (byte)(Try_Bit(rawdata[21], 1) ? 1 : 0);
             // symbology.upce.System_Number
-            zacFile.symbology.Upce.System_Number = (byte)((Try_Bit(rawdata[22], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.System_Number = (byte)(Try_Bit(rawdata[22], 1) ? 1 : 0);
             // symbology.upce.TCD
-            zacFile.symbology.Upce.TCD = (byte)((Try_Bit(rawdata[22], (byte)5) ? 1 : 0));
+            zacFile.symbology.Upce.TCD = (byte)(Try_Bit(rawdata[22], 5) ? 1 : 0);
             // symbology.upce.UPC_E1_Enable
-            zacFile.symbology.Upce.UPC_E1_Enable = (byte)((Try_Bit(rawdata[16], (byte)6) ? 1 : 0));
-            zacFile.symbology.Upce.UPC_E1_Triple_Check = (byte)((Try_Bit(rawdata[23], (byte)1) ? 1 : 0));
+            zacFile.symbology.Upce.UPC_E1_Enable = (byte)(Try_Bit(rawdata[16], 6) ? 1 : 0);
+            zacFile.symbology.Upce.UPC_E1_Triple_Check = (byte)(Try_Bit(rawdata[23], 1) ? 1 : 0);
             // symbology.ean8.Enable
-            zacFile.symbology.Ean8.Enable = (byte)((Try_Bit(rawdata[13], (byte)3) ? 1 : 0));
+            zacFile.symbology.Ean8.Enable = (byte)(Try_Bit(rawdata[13], 3) ? 1 : 0);
             // symbology.ean8.Addon2
-            zacFile.symbology.Ean8.Addon2 = (byte)((Try_Bit(rawdata[13], (byte)2) ? 1 : 0));
+            zacFile.symbology.Ean8.Addon2 = (byte)(Try_Bit(rawdata[13], 2) ? 1 : 0);
             // symbology.ean8.Addon5
-            zacFile.symbology.Ean8.Addon5 = (byte)((Try_Bit(rawdata[13], (byte)1) ? 1 : 0));
+            zacFile.symbology.Ean8.Addon5 = (byte)(Try_Bit(rawdata[13], 1) ? 1 : 0);
             // symbology.ean8.ConvertEAN13
-            zacFile.symbology.Ean8.ConvertEAN13 = (byte)((Try_Bit(rawdata[23], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean8.ConvertEAN13 = (byte)(Try_Bit(rawdata[23], 7) ? 1 : 0);
             // symbology.ean8.TCD
-            zacFile.symbology.Ean8.TCD = (byte)((Try_Bit(rawdata[22], (byte)3) ? 1 : 0));
+            zacFile.symbology.Ean8.TCD = (byte)(Try_Bit(rawdata[22], 3) ? 1 : 0);
             // symbology.ean13a.Enable
-            zacFile.symbology.Ean13a.Enable = (byte)((Try_Bit(rawdata[13], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.Enable = (byte)(Try_Bit(rawdata[13], 0) ? 1 : 0);
             // symbology.ean13a.Addon2
-            zacFile.symbology.Ean13a.Addon2 = (byte)((Try_Bit(rawdata[14], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean13a.Addon2 = (byte)(Try_Bit(rawdata[14], 7) ? 1 : 0);
             // symbology.ean13a.Addon5
-            zacFile.symbology.Ean13a.Addon5 = (byte)((Try_Bit(rawdata[14], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ean13a.Addon5 = (byte)(Try_Bit(rawdata[14], 6) ? 1 : 0);
             // symbology.ean13a.ISBN
-            zacFile.symbology.Ean13a.ISBN = (byte)((Try_Bit(rawdata[22], (byte)7) ? 1 : 0));
+            zacFile.symbology.Ean13a.ISBN = (byte)(Try_Bit(rawdata[22], 7) ? 1 : 0);
             // symbology.ean13a.ISSN
-            zacFile.symbology.Ean13a.ISSN = (byte)((Try_Bit(rawdata[22], (byte)6) ? 1 : 0));
+            zacFile.symbology.Ean13a.ISSN = (byte)(Try_Bit(rawdata[22], 6) ? 1 : 0);
             // symbology.ean13a.TCD
-            zacFile.symbology.Ean13a.TCD = (byte)((Try_Bit(rawdata[22], (byte)2) ? 1 : 0));
+            zacFile.symbology.Ean13a.TCD = (byte)(Try_Bit(rawdata[22], 2) ? 1 : 0);
             // symbology.ean13a.System_Number
-            zacFile.symbology.Ean13a.System_Number = (byte)((Try_Bit(rawdata[22], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.System_Number = (byte)(Try_Bit(rawdata[22], 0) ? 1 : 0);
             // symbology.ean13a.UPCA_TCD
-            zacFile.symbology.Ean13a.UPCA_TCD = (byte)((Try_Bit(rawdata[22], (byte)4) ? 1 : 0));
+            zacFile.symbology.Ean13a.UPCA_TCD = (byte)(Try_Bit(rawdata[22], 4) ? 1 : 0);
             // symbology.ean13a.Convert_UPCA_E13
-            zacFile.symbology.Ean13a.Convert_UPCA_E13 = (byte)((Try_Bit(rawdata[21], (byte)0) ? 1 : 0));
+            zacFile.symbology.Ean13a.Convert_UPCA_E13 = (byte)(Try_Bit(rawdata[21], 0) ? 1 : 0);
             // symbology.ean13a.GTIN
-            zacFile.symbology.Ean13a.GTIN = (byte)((Try_Bit(rawdata[23], (byte)5) ? 1 : 0));
+            zacFile.symbology.Ean13a.GTIN = (byte)(Try_Bit(rawdata[23], 5) ? 1 : 0);
             // symbology.telepen.Enable
-            zacFile.symbology.Telepen.Enable = (byte)((Try_Bit(rawdata[14], (byte)2) ? 1 : 0));
-            zacFile.symbology.Telepen.Orignal = (byte)((Try_Bit(rawdata[14], (byte)1) ? 1 : 0));
+            zacFile.symbology.Telepen.Enable = (byte)(Try_Bit(rawdata[14], 2) ? 1 : 0);
+            zacFile.symbology.Telepen.Orignal = (byte)(Try_Bit(rawdata[14], 1) ? 1 : 0);
             // symbology.gs1_expand.Enable
-            zacFile.symbology.Gs1_Expand.Enable = (byte)((Try_Bit(rawdata[15], (byte)6) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.Enable = (byte)(Try_Bit(rawdata[15], 6) ? 1 : 0);
             // symbology.gs1_expand.CID
-            zacFile.symbology.Gs1_Expand.CID = (byte)((Try_Bit(rawdata[15], (byte)5) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.CID = (byte)(Try_Bit(rawdata[15], 5) ? 1 : 0);
             // symbology.gs1_expand.AID
-            zacFile.symbology.Gs1_Expand.AID = (byte)((Try_Bit(rawdata[15], (byte)4) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.AID = (byte)(Try_Bit(rawdata[15], 4) ? 1 : 0);
             // symbology.gs1_expand.TCD
-            zacFile.symbology.Gs1_Expand.TCD = (byte)((Try_Bit(rawdata[15], (byte)3) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.TCD = (byte)(Try_Bit(rawdata[15], 3) ? 1 : 0);
             // symbology.gs1_expand.ECID
-            zacFile.symbology.Gs1_Expand.ECID = (byte)((Try_Bit(rawdata[16], (byte)7) ? 1 : 0));
+            zacFile.symbology.Gs1_Expand.ECID = (byte)(Try_Bit(rawdata[16], 7) ? 1 : 0);
             // symbology.gs1_limit.Enable
-            zacFile.symbology.Gs1_Limit.Enable = (byte)((Try_Bit(rawdata[14], (byte)0) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.Enable = (byte)(Try_Bit(rawdata[14], 0) ? 1 : 0);
             // symbology.gs1_limit.CID
-            zacFile.symbology.Gs1_Limit.CID = (byte)((Try_Bit(rawdata[15], (byte)2) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.CID = (byte)(Try_Bit(rawdata[15], 2) ? 1 : 0);
             // symbology.gs1_limit.AID
-            zacFile.symbology.Gs1_Limit.AID = (byte)((Try_Bit(rawdata[15], (byte)1) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.AID = (byte)(Try_Bit(rawdata[15], 1) ? 1 : 0);
             // symbology.gs1_limit.TCD
-            zacFile.symbology.Gs1_Limit.TCD = (byte)((Try_Bit(rawdata[15], (byte)0) ? 1 : 0));
+            zacFile.symbology.Gs1_Limit.TCD = (byte)(Try_Bit(rawdata[15], 0) ? 1 : 0);
             // symbology.code128.Enable
-            zacFile.symbology.Code128.Enable = (byte)((Try_Bit(rawdata[34], (byte)7) ? 1 : 0));
+            zacFile.symbology.Code128.Enable = (byte)(Try_Bit(rawdata[34], 7) ? 1 : 0);
             // symbology.ean128.Enable
-            zacFile.symbology.Ean128.Enable = (byte)((Try_Bit(rawdata[34], (byte)6) ? 1 : 0));
-            zacFile.symbology.Ean128.CID = (byte)((Try_Bit(rawdata[34], (byte)5) ? 1 : 0));
+            zacFile.symbology.Ean128.Enable = (byte)(Try_Bit(rawdata[34], 6) ? 1 : 0);
+            zacFile.symbology.Ean128.CID = (byte)(Try_Bit(rawdata[34], 5) ? 1 : 0);
             // Separate is taken as a whole byte, while the other Ean128 values are single bits of
             // byte 34.
             zacFile.symbology.Ean128.Separate = rawdata[18830];
             // symbology.isbt128.Enable
-            zacFile.symbology.Isbt128.Enable = (byte)((Try_Bit(rawdata[34], (byte)4) ? 1 : 0));
+            zacFile.symbology.Isbt128.Enable = (byte)(Try_Bit(rawdata[34], 4) ? 1 : 0);
             // symbology.coop25.Enable
-            zacFile.symbology.Coop25.Enable = (byte)((Try_Bit(rawdata[14], (byte)3) ? 1 : 0));
+            zacFile.symbology.Coop25.Enable = (byte)(Try_Bit(rawdata[14], 3) ? 1 : 0);
             // symbology.coop25.VCD
-            zacFile.symbology.Coop25.VCD = (byte)((Try_Bit(rawdata[16], (byte)1) ? 1 : 0));
+            zacFile.symbology.Coop25.VCD = (byte)(Try_Bit(rawdata[16], 1) ? 1 : 0);
             // symbology.coop25.TCD
-            zacFile.symbology.Coop25.TCD = (byte)((Try_Bit(rawdata[16], (byte)0) ? 1 : 0));
+            zacFile.symbology.Coop25.TCD = (byte)(Try_Bit(rawdata[16], 0) ? 1 : 0);
             // symbology.negative_barcode
-            zacFile.symbology.Negative_Barcode = (byte)((Try_Bit(rawdata[23], (byte)4) ? 1 : 0));
+            zacFile.symbology.Negative_Barcode = (byte)(Try_Bit(rawdata[23], 4) ? 1 : 0);
             // barcode.CodeID_Enable
             zacFile.barcode.CodeID_Enable = zacFile.symbology.CodeID_Enable;
             // barcode.codeid(0).ID[0]
@@ -657,7 +657,7 @@ namespace RenraTro
             zacFile.barcode.codeid[1].ID[1] = zacFile.symbology.codeid[4].ID[1];
             zacFile.barcode.codeid[1].ModifyLength();
             // barcode.codeid(2).ID[0]
-            zacFile.barcode.codeid[2].ID[0] = (byte)char.Parse("H");
+            zacFile.barcode.codeid[2].ID[0] = (byte)'H';
             // barcode.codeid(2).ID[1]
             zacFile.barcode.codeid[2].ID[1] = 0;
             zacFile.barcode.codeid[2].ModifyLength();
@@ -702,7 +702,7 @@ namespace RenraTro
             zacFile.barcode.codeid[10].ID[1] = zacFile.symbology.codeid[13].ID[1];
             zacFile.barcode.codeid[10].ModifyLength();
             // barcode.codeid(11).ID[0]
-            zacFile.barcode.codeid[11].ID[0] = (byte)char.Parse("S");
+            zacFile.barcode.codeid[11].ID[0] = (byte)'S';
             // barcode.codeid(11).ID[1]
             zacFile.barcode.codeid[11].ID[1] = 0;
             zacFile.barcode.codeid[11].ModifyLength();
@@ -712,7 +712,7 @@ namespace RenraTro
             zacFile.barcode.codeid[12].ID[1] = zacFile.symbology.codeid[3].ID[1];
             zacFile.barcode.codeid[12].ModifyLength();
             // barcode.codeid(13).ID[0]
-            zacFile.barcode.codeid[13].ID[0] = (byte)char.Parse("O");
+            zacFile.barcode.codeid[13].ID[0] = (byte)'O';
             // barcode.codeid(13).ID[1]
             zacFile.barcode.codeid[13].ID[1] = 0;
             zacFile.barcode.codeid[13].ModifyLength();
@@ -722,22 +722,22 @@ namespace RenraTro
             zacFile.barcode.codeid[14].ID[1] = 0;
             zacFile.barcode.codeid[14].ModifyLength();
             // barcode.codeid(15).ID[0]
-            zacFile.barcode.codeid[15].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[15].ID[0] = (byte)'R';
             // barcode.codeid(15).ID[1]
-            zacFile.barcode.codeid[15].ID[1] = (byte)char.Parse("S");
+            zacFile.barcode.codeid[15].ID[1] = (byte)'S';
             zacFile.barcode.codeid[15].ModifyLength();
             // barcode.codeid(16).ID[0]
-            zacFile.barcode.codeid[16].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[16].ID[0] = (byte)'R';
             // barcode.codeid(16).ID[1]
-            zacFile.barcode.codeid[16].ID[1] = (byte)char.Parse("L");
+            zacFile.barcode.codeid[16].ID[1] = (byte)'L';
             zacFile.barcode.codeid[16].ModifyLength();
             // barcode.codeid(17).ID[0]
-            zacFile.barcode.codeid[17].ID[0] = (byte)char.Parse("R");
+            zacFile.barcode.codeid[17].ID[0] = (byte)'R';
             // barcode.codeid(17).ID[1]
-            zacFile.barcode.codeid[17].ID[1] = (byte)char.Parse("X");
+            zacFile.barcode.codeid[17].ID[1] = (byte)'X';
             zacFile.barcode.codeid[17].ModifyLength();
             // barcode.codeid(18).ID[0]
-            zacFile.barcode.codeid[18].ID[0] = (byte)char.Parse("T");
+            zacFile.barcode.codeid[18].ID[0] = (byte)'T';
             // barcode.codeid(18).ID[1]
             zacFile.barcode.codeid[18].ID[1] = 0;
             zacFile.barcode.codeid[18].ModifyLength();
