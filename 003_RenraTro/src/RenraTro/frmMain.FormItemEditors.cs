@@ -26,7 +26,7 @@ namespace RenraTro
     {
       // These names are in the same order as the list in cbxForm_DataType_SelectedIndexChanged,
       // which turns the chosen text back into the stored data_type byte.
-      string[] strArray = new string[15]
+      string[] dataTypeNames = new string[15]
       {
         "Nil",
         "Text",
@@ -44,9 +44,9 @@ namespace RenraTro
         "Pause",
         "Alphmeric"
       };
-      // These are the variable choices when the form has no lookup. The order must match strArray1
+      // These are the variable choices when the form has no lookup. The order must match variableNames
       // in cbxForm_Variables_SelectedIndexChanged.
-      string[] strArray1 = new string[25]
+      string[] variableNames = new string[25]
       {
         "Nil",
         "get v1",
@@ -77,8 +77,7 @@ namespace RenraTro
       // endPos is the right edge and startPos the left edge of the column being
       // tested.
       int endPos = this.lvwForm.Columns[0].Width;
-      int X_Axis = this.X_Axis;
-      bool flag = false;
+      bool listFilled = false;
       int index = 0;
       int startPos = 0;
       // The loop stops when X lies strictly inside a column. Example: with widths 40, 100 and 60,
@@ -108,8 +107,8 @@ namespace RenraTro
             this.cbxForm_DataType.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
             // The list is rebuilt on every open so it holds exactly these names.
             this.cbxForm_DataType.Items.Clear();
-            for (int index1 = 0; index1 < strArray.Length; ++index1)
-              this.cbxForm_DataType.Items.Add(strArray[index1]);
+            for (int index1 = 0; index1 < dataTypeNames.Length; ++index1)
+              this.cbxForm_DataType.Items.Add(dataTypeNames[index1]);
             this.cbxForm_DataType.Text = this.selectedItem.SubItems[index].Text;
             this.cbxForm_DataType.Show();
             this.cbxForm_DataType.Focus();
@@ -162,20 +161,20 @@ namespace RenraTro
           if (this.lvwForm.Items[this.idxFormItem].SubItems[6].ForeColor != Color.Gray)
           {
             this.cbxForm_Variables.Items.Clear();
-            flag = false;
+            listFilled = false;
             // A lookup of 0 means the form has no lookup. Otherwise the value is 1-based into
             // zacFile.lookup, hence the "- 1" below.
             if (frmMain.zacFile.form[this.idxForm].lookup == 0)
             {
-              for (int index1 = 0; index1 < strArray1.Length; ++index1)
-                this.cbxForm_Variables.Items.Add(strArray1[index1]);
-              flag = true;
+              for (int index1 = 0; index1 < variableNames.Length; ++index1)
+                this.cbxForm_Variables.Items.Add(variableNames[index1]);
+              listFilled = true;
             }
             else
             {
               // Types 1, 4, 6, 7, 14 and 15 offer plain fields. Types 2, 3 and 5 also offer -Field
               // and +Field. Example: 3 fields give Nil, Field1-3, -Field1-3 and +Field1-3, 10
-              // items in all. Any other type leaves flag false.
+              // items in all. Any other type leaves listFilled false.
               switch (frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].data_type)
               {
                 case 1:
@@ -187,7 +186,7 @@ namespace RenraTro
                   this.cbxForm_Variables.Items.Add("Nil");
                   for (int index1 = 0; index1 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index1)
                     this.cbxForm_Variables.Items.Add("Field" + (index1 + 1).ToString());
-                  flag = true;
+                  listFilled = true;
                   break;
                 case 2:
                 case 3:
@@ -200,12 +199,12 @@ namespace RenraTro
                     this.cbxForm_Variables.Items.Add("-Field" + (index2 + 1).ToString());
                   for (index2 = 0; index2 < frmMain.zacFile.lookup[frmMain.zacFile.form[this.idxForm].lookup - 1].number_of_field; ++index2)
                     this.cbxForm_Variables.Items.Add("+Field" + (index2 + 1).ToString());
-                  flag = true;
+                  listFilled = true;
                   break;
               }
             }
             // Without a list no editor is shown and the cell keeps its text.
-            if (flag)
+            if (listFilled)
             {
               this.cbxForm_Variables.Size = new Size(endPos - startPos, this.selectedItem.Bounds.Bottom - this.selectedItem.Bounds.Top);
               this.cbxForm_Variables.Location = new Point(startPos + this.selectedItem.Bounds.X, this.selectedItem.Bounds.Y);
@@ -221,7 +220,7 @@ namespace RenraTro
 
     private void cbxForm_DataType_SelectedIndexChanged(object sender, EventArgs e)
     {
-      string[] strArray = new string[16]
+      string[] dataTypeNames = new string[16]
       {
         "Nil",
         "Text",
@@ -247,8 +246,8 @@ namespace RenraTro
 
       if (this.selectedItem != null)
       {
-        // The stored byte is the name's position in strArray, so "MSQI" is 15.
-        frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].data_type = (byte)this.IndexOfArray(strArray, this.cbxForm_DataType.Text);
+        // The stored byte is the name's position in dataTypeNames, so "MSQI" is 15.
+        frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].data_type = (byte)this.IndexOfArray(dataTypeNames, this.cbxForm_DataType.Text);
         this.LvwForm_Settings(true, false);
       }
     }
@@ -355,7 +354,7 @@ namespace RenraTro
 
     private void cbxForm_Variables_SelectedIndexChanged(object sender, EventArgs e)
     {
-      string[] strArray1 = new string[25]
+      string[] variableNames = new string[25]
       {
         "Nil",
         "get v1",
@@ -386,7 +385,7 @@ namespace RenraTro
       // The 25 slots assume up to 8 lookup fields, and the stored value is the text's position
       // here, not the combo index. Example: "-Field1" is stored as 9 even when the lookup has only
       // 3 fields.
-      string[] strArray2 = new string[25]
+      string[] fieldNames = new string[25]
       {
         "Nil",
         "Field1",
@@ -423,9 +422,9 @@ namespace RenraTro
         // The form's lookup setting picks which table maps the text back, so it must match the one
         // used to fill the list in lvwForm_Click.
         if (frmMain.zacFile.form[this.idxForm].lookup == 0)
-          frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(strArray1, this.cbxForm_Variables.Text);
+          frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(variableNames, this.cbxForm_Variables.Text);
         else
-          frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(strArray2, this.cbxForm_Variables.Text);
+          frmMain.zacFile.form[this.idxForm].item[this.idxFormItem].variable = (byte)this.IndexOfArray(fieldNames, this.cbxForm_Variables.Text);
         this.LvwForm_Settings(true, false);
       }
     }
