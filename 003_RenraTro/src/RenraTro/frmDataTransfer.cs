@@ -192,19 +192,19 @@ namespace RenraTro
         /// </summary>
         private bool memcmp(byte[] source, int source_offset, byte[] target, int target_offset, int length)
         {
-            bool iswrong = true;
+            bool result = true;
             
             for (int i = 0; i < length; i++) {
                 if (source[source_offset + i] != target[target_offset + i]) {
-                    iswrong = false;
+                    result = false;
                 }
                 
-                if (!iswrong) {
+                if (!result) {
                     break;
                 }
             }
             
-            return iswrong;
+            return result;
         }
         
         private void ReleaseFocus()
@@ -654,22 +654,22 @@ namespace RenraTro
    /// </summary>
    private string CheckOutputFile(string fn)
    {
-   	string rText = "";
+   	string result = "";
    	
    	// An empty return means the path can be used, and anything else is the message to show. Only
    	// the folder must exist, not the file.
    	if (fn == "") {
-   	    rText = "Output file path can't be empty!!";
+   	    result = "Output file path can't be empty!!";
    	}else{
    	    FileInfo finfo = new FileInfo(fn);
    	    if (!finfo.Directory.Exists) {
-   	        rText = "This file path is not valid!!";
+   	        result = "This file path is not valid!!";
    	    }
    	    
    	    finfo = null;
    	}
    	
-   	return rText;
+   	return result;
    }
 
    #endregion
@@ -678,13 +678,13 @@ namespace RenraTro
    
    private void btnSend_Click(object sender, EventArgs e)
    {
-        string sFile;
+        string warning;
         
-        sFile = CheckOutputFile(txtFile_Directory.Text.Trim());
+        warning = CheckOutputFile(txtFile_Directory.Text.Trim());
         ReleaseFocus();
         
-        if (sFile != "") {
-            MessageBox.Show(sFile, "System Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+        if (warning != "") {
+            MessageBox.Show(warning, "System Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
             return;
         }
         

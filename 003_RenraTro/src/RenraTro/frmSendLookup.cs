@@ -113,15 +113,15 @@ namespace RenraTro
         /// </summary>
         private bool memcmp(byte[] source, int source_offset, byte[] target, int target_offset, int length)
         {
-            bool bm = true;
+            bool result = true;
             for (int i = 0; i < length; i++)
             {
                 if (source[source_offset + i] != target[target_offset + i])
-                    bm = false;
-                if (bm == false)
+                    result = false;
+                if (result == false)
                     break;
             }
-            return bm;
+            return result;
         }
 
         private string ArrayToPrompting(byte[] data, int offset, int length)
@@ -178,7 +178,7 @@ namespace RenraTro
         private void ReadComSetting()
         {
             SqliteCommand cmd;
-            string[] stAr = new string[] { };
+            string[] fields = new string[] { };
             bool found = false;
             string record = "";
             this.dbinit(this.m_DevFile);
@@ -194,13 +194,13 @@ namespace RenraTro
             {
                 byte[] content = (byte[])this.dbReader["Content"];
                 record = this.ArrayToPrompting(content, 0, content.Length);
-                stAr = record.Split(new string[] { "\u0003" }, StringSplitOptions.None);
-                if (stAr.Length >= 4)
+                fields = record.Split(new string[] { "\u0003" }, StringSplitOptions.None);
+                if (fields.Length >= 4)
                 {
-                    this.cbxComport.Text = stAr[0];
-                    this.cbxBaudrate.Text = stAr[1];
-                    this.cbxDownload.SelectedIndex = int.Parse(stAr[2]);
-                    this.txtFile_Directory.Text = stAr[3];
+                    this.cbxComport.Text = fields[0];
+                    this.cbxBaudrate.Text = fields[1];
+                    this.cbxDownload.SelectedIndex = int.Parse(fields[2]);
+                    this.txtFile_Directory.Text = fields[3];
                     found = true;
                 }
             }
@@ -370,20 +370,20 @@ namespace RenraTro
         {
             if (this.hComm.IsOpen == false)
                 return false;
-            bool rs = false;
+            bool result = false;
             try
             {
                 // Stale input is dropped before each write, so only bytes arriving after this
                 // packet are read as its reply.
                 this.hComm.DiscardInBuffer();
                 this.hComm.Write(SendArray, Offset, Count);
-                rs = true;
+                result = true;
             }
             catch
             {
-                rs = false;
+                result = false;
             }
-            return rs;
+            return result;
         }
 
         /// <summary>
@@ -443,16 +443,16 @@ namespace RenraTro
 
         private string CheckOutputFile(string fn)
         {
-            string grStr = "";
+            string result = "";
             if (fn == "")
-                grStr = "Output file path can't be empty!!";
+                result = "Output file path can't be empty!!";
             else
             {
                 FileInfo ifile = new FileInfo(fn);
                 if (File.Exists(fn) == false)
-                    grStr = "This file not be found!!";
+                    result = "This file not be found!!";
             }
-            return grStr;
+            return result;
         }
 
 
@@ -461,12 +461,12 @@ namespace RenraTro
         {
             // An empty result means a path was given and the file exists; otherwise it holds the
             // warning to show.
-            string dataPath = this.CheckOutputFile(this.txtFile_Directory.Text.Trim());
+            string warning = this.CheckOutputFile(this.txtFile_Directory.Text.Trim());
             string filePath = this.txtFile_Directory.Text.Trim();
             this.ReleaseFocus();
-            if(dataPath != "")
+            if(warning != "")
             {
-                MessageBox.Show(dataPath, "System Message", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                MessageBox.Show(warning, "System Message", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return;
             }
             StreamReader sr = new StreamReader(filePath, Encoding.UTF8);
@@ -499,9 +499,9 @@ namespace RenraTro
 
             // The end marker goes last so the device gets it only after every line has been
             // acknowledged.
-            byte[] dd = new byte[5];
-            this.StrToByteArray("OVER\r", ref dd);
-            this.lookUpTable.Add(dd);
+            byte[] endMarker = new byte[5];
+            this.StrToByteArray("OVER\r", ref endMarker);
+            this.lookUpTable.Add(endMarker);
             this.tsbMain.Value = 0;
             // Reports run up to Count, one past this maximum, because the end marker is
             // acknowledged like any line. The bar total and the "Send package" count leave the
