@@ -18,16 +18,16 @@ namespace RenraTro
 
             // Default code IDs are stored as two-byte pairs, one pair per symbology slot. A '\0'
             // in the second position marks a one-character ID. The 38 bytes give 19 pairs, so
-            // barcode.codeid must have at most 19 entries or b1[i*2+1] throws.
-            char[] c1 = { 'M', '\0', 'I', '\0', 'H', '\0', 'E', '\0', 'A', '\0', 'F', '\0', 'F', 'F', 'N', '\0', 'K', '\0', 'L', '\0', 'P', '\0', 'S', '\0', 'D', '\0', 'O', '\0', 'G', '\0', 'R', 'S', 'R', 'L', 'R', 'X', 'T', '\0' };
-            byte[] b1 = new byte[38];
-            for (int istep = 0; istep < c1.Length; istep++)
-                b1[istep] = (byte)c1[istep];
+            // barcode.codeid must have at most 19 entries or codeIdBytes[i*2+1] throws.
+            char[] codeIdChars = { 'M', '\0', 'I', '\0', 'H', '\0', 'E', '\0', 'A', '\0', 'F', '\0', 'F', 'F', 'N', '\0', 'K', '\0', 'L', '\0', 'P', '\0', 'S', '\0', 'D', '\0', 'O', '\0', 'G', '\0', 'R', 'S', 'R', 'L', 'R', 'X', 'T', '\0' };
+            byte[] codeIdBytes = new byte[38];
+            for (int istep = 0; istep < codeIdChars.Length; istep++)
+                codeIdBytes[istep] = (byte)codeIdChars[istep];
             //Need to load default code id
             for (int i = 0; i < zacFile.barcode.codeid.Length; ++i)
             {
-                zacFile.barcode.codeid[i].ID[0] = b1[i*2];
-                zacFile.barcode.codeid[i].ID[1] = b1[i*2+1];
+                zacFile.barcode.codeid[i].ID[0] = codeIdBytes[i*2];
+                zacFile.barcode.codeid[i].ID[1] = codeIdBytes[i*2+1];
                 // The length is recomputed after both ID bytes are written, so that it matches the
                 // new pair.
                 zacFile.barcode.codeid[i].ModifyLength();

@@ -367,14 +367,14 @@ namespace RenraTro
                 zacFile.data_file[x].filename = ExtractByteArray(package, (int)Seek + x * 1215 + 1, 16);
             }
 
-            // The high nibble of byte 20 is a device scan-mode code, and tmp1 translates it to the
-            // project's value. For example, 0x30 gives nibble 3, which becomes 1. Only nibbles 0
+            // The high nibble of byte 20 is a device scan-mode code, and scanModeMap translates it to
+            // the project's value. For example, 0x30 gives nibble 3, which becomes 1. Only nibbles 0
             // to 8 have an entry here; a higher nibble throws IndexOutOfRangeException.
-            byte[] tmp1 = new byte[] { 0x04, 0x00, 0x04, 0x01, 0x02, 0x03, 0x04, 0x05, 0x04 };
+            byte[] scanModeMap = new byte[] { 0x04, 0x00, 0x04, 0x01, 0x02, 0x03, 0x04, 0x05, 0x04 };
             zacFile.barcode.Scan_Mode = package[20];
             zacFile.barcode.Scan_Mode = (byte)(zacFile.barcode.Scan_Mode & 0xF0);
             zacFile.barcode.Scan_Mode = (byte)(zacFile.barcode.Scan_Mode >> 0x4);
-            zacFile.barcode.Scan_Mode = tmp1[zacFile.barcode.Scan_Mode];
+            zacFile.barcode.Scan_Mode = scanModeMap[zacFile.barcode.Scan_Mode];
             zacFile.barcode.Read_Redundancy = package[11];
             // Read redundancy is held in bits 2 and 3 of byte 11, giving 0 to 3. For example, 0x0C
             // gives 3.
@@ -438,10 +438,10 @@ namespace RenraTro
             zacFile.symbology.Matrix25.Max = package[Seek + 16];
             Clear_bit(ref zacFile.symbology.Matrix25.Max, 7);
             zacFile.symbology.Matrix25.Min = package[Seek + 17];
-            // tmp6 maps the three Codabar start/stop bits of byte 7 (bits 3 to 5, values 0 to 7).
-            // Odd values map to 1 through 4 and even values map to 0. For example, 0x18 gives 3,
-            // which becomes 2.
-            byte[] tmp6 = new byte[]
+            // codabarStartStopMap maps the three Codabar start/stop bits of byte 7 (bits 3 to 5,
+            // values 0 to 7). Odd values map to 1 through 4 and even values map to 0. For example,
+            // 0x18 gives 3, which becomes 2.
+            byte[] codabarStartStopMap = new byte[]
             {
             0x00,
             0x01,
@@ -456,7 +456,7 @@ namespace RenraTro
             zacFile.symbology.Codabar.STSP = package[Seek + 7];
             zacFile.symbology.Codabar.STSP = (byte)(zacFile.symbology.Codabar.STSP & 0x38);
             zacFile.symbology.Codabar.STSP = (byte)(zacFile.symbology.Codabar.STSP >> 0x3);
-            zacFile.symbology.Codabar.STSP = tmp6[zacFile.symbology.Codabar.STSP];
+            zacFile.symbology.Codabar.STSP = codabarStartStopMap[zacFile.symbology.Codabar.STSP];
             zacFile.symbology.Msi.Enable = (byte)(Try_Bit(package[Seek + 2], 5) ? 1 : 0);
             zacFile.symbology.Msi.VCD = package[Seek + 9];
             // Byte 9 packs the MSI check-digit verification in bits 6 and 7 and the transmit

@@ -224,8 +224,8 @@ namespace RenraTro
                     ftpVersion = ftpInformation.FinalVersion.Split('.');
                     localVersion = pcInformation.Version.Split('.');
 
-                    double TcntFtp = double.Parse(ftpVersion[ftpVersion.Length - 1]) / Math.Pow(10, ftpVersion[ftpVersion.Length - 1].Length - 1);
-                    double TcntLcl = double.Parse(localVersion[localVersion.Length - 1]) / Math.Pow(10, localVersion[localVersion.Length - 1].Length - 1);
+                    double ftpLastPart = double.Parse(ftpVersion[ftpVersion.Length - 1]) / Math.Pow(10, ftpVersion[ftpVersion.Length - 1].Length - 1);
+                    double localLastPart = double.Parse(localVersion[localVersion.Length - 1]) / Math.Pow(10, localVersion[localVersion.Length - 1].Length - 1);
 
                     for (int i = 0; i < 4; i++)
                     {
@@ -241,9 +241,9 @@ namespace RenraTro
                         }
                         else
                         {
-                            if (i == 4 && TcntFtp != TcntLcl)
+                            if (i == 4 && ftpLastPart != localLastPart)
                             {
-                                if (TcntFtp < TcntLcl)
+                                if (ftpLastPart < localLastPart)
                                 {
                                     OnUpdate = false;
                                 }
